@@ -1,0 +1,42 @@
+Partial Class frmBook
+	Inherits JALVEREN.frmGenericRecord
+	Public WithEvents lblCopiesLabel As System.Windows.Forms.Label
+	Public WithEvents Label10 As System.Windows.Forms.Label
+	Public WithEvents txtPoints As System.Windows.Forms.TextBox
+	Public WithEvents txtReadingLevel As System.Windows.Forms.TextBox
+	Public WithEvents Label5 As System.Windows.Forms.Label
+	Public WithEvents Label3 As System.Windows.Forms.Label
+	Public WithEvents _cmdAmazon_1 As System.Windows.Forms.Button
+	Public WithEvents _cmdAmazon_0 As System.Windows.Forms.Button
+	Public WithEvents cmdAddPublisher As System.Windows.Forms.Button
+	Public WithEvents cmbPublishers As System.Windows.Forms.ComboBox
+	Public WithEvents txtISBN As System.Windows.Forms.TextBox
+	Public WithEvents txtPubYear As System.Windows.Forms.TextBox
+	Public WithEvents txtEdition As System.Windows.Forms.TextBox
+	Public WithEvents txtPages As System.Windows.Forms.TextBox
+	Public WithEvents txtCallNum As System.Windows.Forms.TextBox
+	Public WithEvents Label4 As System.Windows.Forms.Label
+	Public WithEvents Label2 As System.Windows.Forms.Label
+	Public WithEvents Label7 As System.Windows.Forms.Label
+	Public WithEvents Label8 As System.Windows.Forms.Label
+	Public WithEvents Label9 As System.Windows.Forms.Label
+	Public WithEvents txtLanguage As System.Windows.Forms.TextBox
+	Public WithEvents Label13 As System.Windows.Forms.Label
+	Public WithEvents frameCopyButtons As System.Windows.Forms.GroupBox
+	Public WithEvents cmdDeleteCopy As System.Windows.Forms.Button
+	Public WithEvents cmdAddCopy As System.Windows.Forms.Button
+	Public WithEvents cmdBookInOut As System.Windows.Forms.Button
+	Public WithEvents cmdEditCopy As System.Windows.Forms.Button
+	Public WithEvents cmdViewCopy As System.Windows.Forms.Button
+	Public WithEvents ListCopies As System.Windows.Forms.ListView
+	Public WithEvents ListView2 As System.Windows.Forms.ListView
+	Public WithEvents Label11 As System.Windows.Forms.Label
+	Public WithEvents txtDesc As System.Windows.Forms.TextBox
+	Public WithEvents txtOtherLang As System.Windows.Forms.TextBox
+	Public WithEvents Label17 As System.Windows.Forms.Label
+	Public WithEvents Label18 As System.Windows.Forms.Label
+	Public WithEvents txtAuthors As System.Windows.Forms.TextBox
+	Public WithEvents cmdAmazonAuthor As System.Windows.Forms.Button
+	Public WithEvents chkEditors As System.Windows.Forms.CheckBox
+	Public WithEvents cmdNewAuthor As System.Windows.Forms.Button
+End Class

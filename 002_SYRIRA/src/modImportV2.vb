@@ -1,0 +1,356 @@
+Imports LibSpacejockWin.Globals
+
+''' <summary>
+''' Reads fixed-length 470-byte author records: a 2-byte flag, 4-byte ID, 40-byte surname, 40-byte
+''' first names and 384 trailing bytes (2 + 4 + 40 + 40 + 384 = 470).
+''' </summary>
+Public Class clsImportV2Authors
+  Public Function Import(ByVal AuthorDatFile As String) As Boolean
+    ' Imports a V2 database AUTHOR.DAT file.
+    Dim ThisAuthor As clsAuthor
+
+    Dim RecordFlag As Boolean
+    Dim ID As Integer
+    Dim Surname(39) As Byte
+    Dim Firstnames(39) As Byte
+    Dim ExtraData(383) As Byte
+
+    Dim FileHandle As Short
+    Dim BookCount As Integer
+
+    Dim Count As Integer
+
+    ' Any failing statement is logged and execution resumes at the next one, so one bad record
+    ' does not stop the import and the function still reaches Import = True.
+    On Error GoTo CatchError
+
+    FileHandle = FreeFile()
+    FileOpen(FileHandle, AuthorDatFile, OpenMode.Binary, OpenAccess.Read)
+
+    BookCount = LOF(FileHandle) / 470
+
+
+    For Count = 1 To BookCount
+      ThisAuthor = New clsAuthor
+
+      ' Seek positions are 1-based, so record 3 starts at byte (2 * 470) + 1 = 941. Seeking per
+      ' record keeps each read aligned however many bytes the previous record consumed.
+      Seek(FileHandle, ((Count - 1) * 470) + 1)
+
+      ' The flag is read only to step past its 2 bytes before the ID.
+      FileGet(FileHandle, RecordFlag)
+      FileGet(FileHandle, ID)
+      FileGet(FileHandle, Surname)
+      FileGet(FileHandle, Firstnames)
+      FileGet(FileHandle, ExtraData)
+
+
+      ThisAuthor.ID = ID
+      ThisAuthor.FirstNames = cHtml.ByteArrayToString(Firstnames)
+      ThisAuthor.Surname = cHtml.ByteArrayToString(Surname)
+
+      cAuthors.AddAuthor(ThisAuthor)
+
+
+    Next
+
+    FileClose(FileHandle)
+
+    ' Sort the authors
+    cAuthors.SortAuthors()
+
+    Import = True
+    Exit Function
+
+CatchError:
+
+    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    Resume Next
+  End Function
+End Class
+
+''' <summary>
+''' Reads fixed-length 686-byte book records, with the size of each field noted beside its
+''' declaration.
+''' </summary>
+Public Class clsImportV2Books
+  Public Function Import(ByVal BookDatFile As String) As Boolean
+
+    Dim ThisBook As clsBook
+
+    Dim RecordFlag As Boolean  ' 2 bytes
+    Dim ID As Integer  ' 4 bytes
+    Dim Title(119) As Byte  ' 120 bytes
+    Dim Authorcode As Integer  ' 4 bytes
+    Dim OriginalTitle(119) As Byte  ' 120 bytes
+    Dim ISBN(14) As Byte  ' 15 bytes
+    Dim PubYear(4) As Byte  ' 5 bytes
+    Dim PubCode As Integer  ' 4 bytes
+    Dim Desc(119) As Byte  ' 120 bytes
+    Dim SecondAuthor As Integer  ' 4 bytes
+    Dim Childrens As Boolean  ' 2 bytes
+    Dim Editors As Boolean  ' 2 bytes
+    Dim Fiction As Boolean  ' 2 bytes
+    Dim BookFormat As Short  ' 2 bytes
+    Dim ShortStories As Boolean  ' 2 bytes
+    Dim Categories(10) As Integer  ' 44 bytes
+    Dim Cost As Decimal
+    Dim ReadingLevel(11) As Byte  ' 12 bytes
+    Dim Points(5) As Byte  ' 6 bytes
+    Dim DateAdded As Date  ' 8 bytes
+    Dim Pages(9) As Byte  ' 10 bytes
+    Dim Edition(9) As Byte  ' 10 bytes
+    Dim BookType As Short  ' 2 bytes
+    Dim CallNum(27) As Byte  ' 28 bytes
+    Dim Language(14) As Byte  ' 15 bytes
+    Dim Extradata(134) As Byte  ' 135 bytes
+
+    Dim Count As Integer
+    Dim CatCount As Short
+    Dim FileHandle As Short
+    Dim BookCount As Integer
+
+    On Error GoTo CatchError
+
+
+    Dim Desclocation As String
+    Dim ThisDesc As String
+
+    Dim ChildrensCat As Integer
+    Dim ShortStoriesCat As Integer
+    Dim FictionCat As Integer
+    Dim NonFictionCat As Integer
+
+
+    ThisDesc = ""
+
+    ' Make sure we have the categories we need
+    ChildrensCat = cCats.CatIDByTitle("Childrens")
+    ' CatIDByTitle gives -1 for a missing title, so the category is created and looked up again to
+    ' get its new ID. These categories carry the record's boolean flags.
+    If ChildrensCat = -1 Then
+      cCats.AddCat("Childrens")
+      ChildrensCat = cCats.CatIDByTitle("Childrens")
+    End If
+
+    ShortStoriesCat = cCats.CatIDByTitle("Short Stories")
+    If ShortStoriesCat = -1 Then
+      cCats.AddCat("Short Stories")
+      ShortStoriesCat = cCats.CatIDByTitle("Short Stories")
+    End If
+
+    FictionCat = cCats.CatIDByTitle("Fiction")
+    If FictionCat = -1 Then
+      cCats.AddCat("Fiction")
+      FictionCat = cCats.CatIDByTitle("Fiction")
+    End If
+
+    NonFictionCat = cCats.CatIDByTitle("Non Fiction")
+    If NonFictionCat = -1 Then
+      cCats.AddCat("Non Fiction")
+      NonFictionCat = cCats.CatIDByTitle("Non Fiction")
+    End If
+
+
+    FileHandle = FreeFile()
+    FileOpen(FileHandle, BookDatFile, OpenMode.Binary, OpenAccess.Read)
+
+    BookCount = LOF(FileHandle) / 686
+
+    For Count = 1 To BookCount
+      ThisBook = New clsBook
+
+      ' Record N starts at byte ((N - 1) * 686) + 1, e.g. the second record at 687.
+      Seek(FileHandle, ((Count - 1) * 686) + 1)
+
+      ' These reads must stay in file order, since each one continues where the last stopped.
+      FileGet(FileHandle, RecordFlag)
+      FileGet(FileHandle, ID)
+      FileGet(FileHandle, Title)
+      FileGet(FileHandle, Authorcode)
+      FileGet(FileHandle, OriginalTitle)
+      FileGet(FileHandle, ISBN)
+      FileGet(FileHandle, PubYear)
+      FileGet(FileHandle, PubCode)
+      FileGet(FileHandle, Desc)
+      FileGet(FileHandle, SecondAuthor)
+      FileGet(FileHandle, Childrens)
+      FileGet(FileHandle, Editors)
+      FileGet(FileHandle, Fiction)
+      FileGet(FileHandle, BookFormat)
+      FileGet(FileHandle, ShortStories)
+      FileGet(FileHandle, Categories)
+      FileGet(FileHandle, Cost)
+      FileGet(FileHandle, ReadingLevel)
+      FileGet(FileHandle, Points)
+      FileGet(FileHandle, DateAdded)
+      FileGet(FileHandle, Pages)
+      FileGet(FileHandle, Edition)
+      FileGet(FileHandle, BookType)
+      FileGet(FileHandle, CallNum)
+      FileGet(FileHandle, Language)
+      FileGet(FileHandle, Extradata)
+
+      ThisBook.ID = ID
+      ThisBook.AddAuthorID(Authorcode)
+      ThisBook.BookFormat = BookFormat
+      ThisBook.CallNum = cHtml.ByteArrayToString(CallNum)
+      ' Categories holds 11 slots (0 to 10, 44 bytes), and only positive IDs are added, so zero
+      ' slots count as empty.
+      For CatCount = 0 To 10
+        If Categories(CatCount) > 0 Then ThisBook.AddCategory(Categories(CatCount))
+      Next
+      If Childrens = True Then
+        ThisBook.AddCategory(ChildrensCat)
+      End If
+      If Childrens = True Then
+        ThisBook.AddCategory(ChildrensCat)
+      End If
+      ThisBook.Cost = Cost
+      ThisBook.DateAdded = DateAdded
+
+      '' Load the description
+      ThisDesc = ""
+      ' The full description is kept in a text file beside the data file, e.g. ID 42 reads
+      ' "<folder>\Desc\Desc_42.txt". ThisDesc is reset beforehand so a failed read does not carry
+      ' over the previous book's text.
+      Desclocation = cFile.PathOnly(BookDatFile) & "\Desc\Desc_" & ID & ".txt"
+      cFile.ReadTextFile(Desclocation, ThisDesc)
+
+
+      ThisBook.Desc = ThisDesc.Trim
+      ' When the text file is empty or holds only "-", the 120-byte description field from the
+      ' record is used instead.
+      If ThisBook.Desc = "" Or ThisBook.Desc = "-" Then ThisBook.Desc = cHtml.ByteArrayToString(Desc)
+
+      ThisBook.Edition = cHtml.ByteArrayToString(Edition)
+      ThisBook.Editors = Editors
+      ThisBook.PubYear = cHtml.ByteArrayToString(PubYear)
+      If Fiction Then
+        ThisBook.AddCategory(FictionCat)
+      End If
+
+      ThisBook.ISBN = cHtml.ByteArrayToString(ISBN)
+      ThisBook.Language = cHtml.ByteArrayToString(Language)
+      ThisBook.OriginalTitle = cHtml.ByteArrayToString(OriginalTitle)
+      ThisBook.Pages = cHtml.ByteArrayToString(Pages)
+      ThisBook.Points = cHtml.ByteArrayToString(Points)
+      ThisBook.PubCode = PubCode
+      ThisBook.ReadingLevel = cHtml.ByteArrayToString(ReadingLevel)
+      ' Zero or a negative value means there is no second author.
+      If SecondAuthor > 0 Then
+        ThisBook.AddAuthorID(SecondAuthor)
+      End If
+      If ShortStories Then
+        ThisBook.AddCategory(ShortStoriesCat)
+      End If
+
+
+      ThisBook.Title = cHtml.ByteArrayToString(Title)
+
+      cBooks.AddBook(ThisBook)
+
+    Next
+
+    FileClose(FileHandle)
+
+    Import = True
+
+    Exit Function
+
+
+CatchError:
+
+    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    Resume Next
+  End Function
+End Class
+
+''' <summary>
+''' Reads fixed-length 94-byte copy records: 2 + 4 + 4 + 8 + 2 + 4 + 8 + 8 + 2 + 2 + 30 + 20 = 94,
+''' with Long and Date taking 8 bytes each.
+''' </summary>
+Public Class clsImportV2Copies
+  Public Function Import(ByVal CopyDatFile As String) As Boolean
+    ' Imports a V2 copies file into the database
+
+    Dim NewCopy As clsCopy
+
+    Dim RecordFlag As Boolean
+    Dim ID As Integer
+    Dim BookCode As Integer
+    Dim DateAcquired As Date
+    Dim OnLoan As Boolean
+    Dim Decom As Integer
+    Dim DateLastLent As Date
+    Dim Price As Long
+    Dim LoanType As Short
+    Dim LocCode As Short
+    Dim Barcode(29) As Byte
+    Dim Extradata(19) As Byte
+
+    Dim Count As Integer
+    Dim FileHandle As Short
+    Dim TotalCount As Integer
+
+    On Error GoTo CatchError
+
+    FileHandle = FreeFile()
+    FileOpen(FileHandle, CopyDatFile, OpenMode.Binary, OpenAccess.Read)
+
+    TotalCount = LOF(FileHandle) / 94
+
+
+    For Count = 1 To TotalCount
+      NewCopy = New clsCopy
+
+      Seek(FileHandle, ((Count - 1) * 94) + 1)
+
+      FileGet(FileHandle, RecordFlag)
+      FileGet(FileHandle, ID)
+      FileGet(FileHandle, BookCode)
+      FileGet(FileHandle, DateAcquired)
+      FileGet(FileHandle, OnLoan)
+      FileGet(FileHandle, Decom)
+      FileGet(FileHandle, DateLastLent)
+      FileGet(FileHandle, Price)
+      FileGet(FileHandle, LoanType)
+      FileGet(FileHandle, LocCode)
+      FileGet(FileHandle, Barcode)
+      FileGet(FileHandle, Extradata)
+
+      NewCopy.ID = ID
+      NewCopy.SetBarcodeByCCopiesOnly(cHtml.ByteArrayToString(Barcode).Trim)
+      ' A blank barcode falls back to the copy's ID as text, so every imported copy gets a
+      ' barcode.
+      If NewCopy.Barcode = "" Then NewCopy.SetBarcodeByCCopiesOnly(NewCopy.ID)
+      NewCopy.BookID = BookCode
+      NewCopy.DateAcquired = DateAcquired
+      NewCopy.DateLastLent = DateLastLent
+      NewCopy.LoanType = LoanType
+      NewCopy.LocationID = LocCode
+      NewCopy.OnLoan = OnLoan
+      NewCopy.Price = Price
+
+      ' Copies attach to books already in cBooks, so the books import has to run before this one
+      ' for BookCode to resolve.
+      cBooks(BookCode).AddCopy(NewCopy)
+
+    Next
+
+    FileClose(FileHandle)
+
+    ' Books are sorted once, after all copies are attached, rather than once per record.
+    cBooks.SortBooks()
+
+    Import = True
+
+    Exit Function
+
+CatchError:
+
+    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    Resume Next
+
+  End Function
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuPrintData As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuLookup As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuBackupData As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuGenRandom As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuStats As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuDeleteDupes As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuUtil As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuLocations As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuBookLabels As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuBookCards As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnupbarloan As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuLoans As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents pbar9 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuListLoans As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuOverdue As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuLibrary As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuPbar1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuGenerateTemplate As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuPickLang As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFontmnu As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents pbarmenu As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuCheckUpdate As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuBookDBWeb As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuLibraryMode As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuManual As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuMainHelp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents cmdApply As System.Windows.Forms.Button
+    Public WithEvents cmdClear As System.Windows.Forms.Button
+    Public WithEvents txtFilter As System.Windows.Forms.TextBox
+    Public WithEvents txtReadingLevel As System.Windows.Forms.TextBox
+    Public WithEvents cmbLocation As System.Windows.Forms.ComboBox
+    Public WithEvents cmbCategory As System.Windows.Forms.ComboBox
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents fraFilters As System.Windows.Forms.GroupBox
+    Public WithEvents TimerReadonlyRefresh As System.Windows.Forms.Timer
+    Public WithEvents cmdAddNew As System.Windows.Forms.Button
+    Public WithEvents TimerUpdate As System.Windows.Forms.Timer
+    Public WithEvents ListBooks As System.Windows.Forms.ListView
+    Public WithEvents ImageListSortIconIndicator As System.Windows.Forms.ImageList
+End Class
