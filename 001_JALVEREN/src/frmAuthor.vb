@@ -2,7 +2,7 @@ Imports SYRIRA
 Imports System.ComponentModel
 Imports System.Windows.Forms
 Imports JALVEREN.modSubs
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 Public Class frmAuthor
 
     Private Sub cmdAbort_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAbort.Click

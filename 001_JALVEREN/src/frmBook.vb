@@ -1,7 +1,7 @@
 Imports SYRIRA
-Imports LibSpacejock
-Imports LibSpacejockWin
-Imports LibSpacejockWin.Globals
+Imports LibLorbeto
+Imports LibLorbetoWin
+Imports LibLorbetoWin.Globals
 
 Partial Public Class frmBook
     Inherits frmGenericRecord
@@ -32,7 +32,7 @@ Partial Public Class frmBook
                 With zCpy
                     ' The item key is the copy ID, and EditSelectedCopy reads it back through the
                     ' item Name.
-                    objNewItem = ListCopies.Items.Add(zCpy.ID, "No." & lngCopyCount, "")
+                    objNewItem = ListCopies.Items.Add(CStr(zCpy.ID), "No." & lngCopyCount, "")
                     objNewItem.SubItems.Add(zCpy.Barcode)
                     objNewItem.Tag = zCpy.ID
                     ' Per-subitem colours are ignored unless this is False, and the Date Due
@@ -519,7 +519,7 @@ ErrHandler:
         ListAllCat.Items.Clear()
 
         For Each objCat In cCats.colCats
-            With ListAllCat.Items.Add(objCat.ID, objCat.Title, "")
+            With ListAllCat.Items.Add(CStr(objCat.ID), objCat.Title, "")
                 .Tag = objCat.ID
             End With
         Next

@@ -85,7 +85,7 @@ Public Class frmLoans
         FrameItems.Visible = True
         FrameItems.BringToFront()
         'show this borrower's items
-        modShared.cBorrowers.FillCurrentLoans(ListCurr, CInt(lblBorrowerID.Text))
+        SYRIRA.modShared.cBorrowers.FillCurrentLoans(ListCurr, CInt(lblBorrowerID.Text))
 
         'remove items alraedy displayed on the loan frame
         For iCount = CShort(ListCurr.Items.Count - 1) To 0 Step -1
@@ -326,11 +326,11 @@ EH:
             L.DateReturned = System.DateTime.FromOADate(0)
 
             'make sure any previous loans are marked as returned
-            modShared.cLoans.BookLoansInByCopy(L.CopyID, L.DateLent)
+            SYRIRA.modShared.cLoans.BookLoansInByCopy(L.CopyID, L.DateLent)
 
-            modShared.cLoans.AddLoan(L)
+            SYRIRA.modShared.cLoans.AddLoan(L)
 
-            Book = modShared.cBooks.BookByID(L.BookID)
+            Book = SYRIRA.modShared.cBooks.BookByID(L.BookID)
             If Book.BookCopyOut(L.CopyID, L.BorrowerID, L.DateLent) = False Then
                 MsgBox("Could not book out " & Book.Title & ". Copy ID '" & CStr(L.CopyID) & "' not found.")
             End If
@@ -348,16 +348,16 @@ EH:
         BorrID = CInt(lblBorrowerID.Text)
 
         For Each LVItem In ListView1.Items
-            LoanID = modShared.cLoans.OutstandingLoanID(BorrID, CInt(LVItem.SubItems.Item(2).Text))
+            LoanID = SYRIRA.modShared.cLoans.OutstandingLoanID(BorrID, CInt(LVItem.SubItems.Item(2).Text))
             If LoanID <> -1 Then
-                modShared.cLoans.MarkLoanAsReturned(BorrID, CInt(LVItem.SubItems.Item(2).Text), DateAndTime.Now)
-                L = modShared.cLoans.LoanByIndex(LoanID)
-                modShared.cLoans.BookLoansInByCopy(L.CopyID, L.DateLent)
-                modShared.cBooks.BookByID(L.BookID).BookCopyIn(CInt(LVItem.SubItems.Item(2).Text))
+                SYRIRA.modShared.cLoans.MarkLoanAsReturned(BorrID, CInt(LVItem.SubItems.Item(2).Text), DateAndTime.Now)
+                L = SYRIRA.modShared.cLoans.LoanByID(LoanID)
+                SYRIRA.modShared.cLoans.BookLoansInByCopy(L.CopyID, L.DateLent)
+                SYRIRA.modShared.cBooks.BookByID(L.BookID).BookCopyIn(CInt(LVItem.SubItems.Item(2).Text))
             Else
                 ' With no open loan for this borrower, the copy's loans are still closed by copy
                 ' alone, but BookCopyIn is not called.
-                modShared.cLoans.BookLoansInByCopy(CInt(LVItem.SubItems.Item(2).Text), DateAndTime.Now)
+                SYRIRA.modShared.cLoans.BookLoansInByCopy(CInt(LVItem.SubItems.Item(2).Text), DateAndTime.Now)
             End If
         Next LVItem
 
@@ -393,9 +393,9 @@ EH:
         Dim Book As New clsBook
 
         If CopyID <> -1 Then
-            Copy = modShared.cBooks.CopyByID(CopyID)
+            Copy = SYRIRA.modShared.cBooks.CopyByID(CopyID)
             If Copy.ID <> -1 Then
-                Book = modShared.cBooks.BookByID(Copy.BookID)
+                Book = SYRIRA.modShared.cBooks.BookByID(Copy.BookID)
                 If Book.ID <> -1 Then
                     Ok = True
                     lblErr.Visible = False

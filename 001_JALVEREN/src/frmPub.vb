@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports SYRIRA.modShared
-Imports LibSpacejockWin.Globals.modGlobals
+Imports LibLorbetoWin.Globals.modGlobals
 Partial Public Class frmPub
     Inherits frmGenericRecord
 

@@ -12,10 +12,10 @@ Public Module modSubs
             For lcntr = 1 To 3
                 ControlItem.BackColor = System.Drawing.Color.Red
                 System.Windows.Forms.Application.DoEvents()
-                LibSpacejockWin.cDelay.Sleep(100)
+                LibLorbetoWin.cDelay.Sleep(100)
                 ControlItem.BackColor = System.Drawing.Color.White
                 System.Windows.Forms.Application.DoEvents()
-                LibSpacejockWin.cDelay.Sleep(100)
+                LibLorbetoWin.cDelay.Sleep(100)
             Next
         Catch ex As Exception
         End Try

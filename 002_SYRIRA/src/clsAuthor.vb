@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' Author record with surname and first names. Lists of authors sort by the LastFirst form.

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' Author list that tracks changes so it is written only when needed.
@@ -21,7 +21,7 @@ Public Class clsAuthors
     End Sub
 
 
-    Public ReadOnly Property colAuthors() As LibSpacejock.clsCollection(Of clsAuthor)
+    Public ReadOnly Property colAuthors() As LibLorbeto.clsCollection(Of clsAuthor)
         Get
             colAuthors = colObjects
         End Get

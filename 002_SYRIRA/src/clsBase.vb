@@ -1,4 +1,4 @@
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' The common fields and load/save logic shared by books, copies and borrowers.

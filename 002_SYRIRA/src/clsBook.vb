@@ -1,5 +1,5 @@
 Imports System.Text
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' One catalogue book: title details, ordered author IDs, category IDs and physical copies keyed by
@@ -194,7 +194,7 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
         Get
             If Index <= colCats.Count Then
                 ' colCats holds only IDs. The category object comes from the shared cCats list.
-                CatByIndex = cCats.Item(colCats.Item(Index))
+                CatByIndex = cCats.CatByID(colCats.Item(Index))
             Else
                 ' Out of range gives an unstored placeholder named "Unknown Category".
                 CatByIndex = New clsCat

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Text
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' Book catalogue kept in the base collection keyed by ID, with side collections of barcodes and

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' Borrower record; the name properties below format the stored fields without changing them.

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Text
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' Borrowers kept in the base collection, with a barcode lookup that maps each barcode to a

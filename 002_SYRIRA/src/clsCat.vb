@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' Category ordered by title.

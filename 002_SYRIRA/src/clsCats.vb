@@ -1,6 +1,6 @@
 Option Explicit On
-Imports LibSpacejock
-Imports LibSpacejockWin.Globals.modGlobals
+Imports LibLorbeto
+Imports LibLorbetoWin.Globals.modGlobals
 ''' <summary>
 ''' Category list keyed by ID. CatTitles is a second index that maps each title to its ID, so titles
 ''' stay unique.

@@ -1,6 +1,6 @@
 Option Strict On
 Option Explicit On
-Imports LibSpacejockWin.Globals.modGlobals
+Imports LibLorbetoWin.Globals.modGlobals
 
 ''' <summary>
 ''' One physical copy of a book: barcode, acquisition date, loan state, price, loan type and

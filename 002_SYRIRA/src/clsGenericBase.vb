@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On
-Imports LibSpacejock
-Imports LibSpacejockWin.Globals.modGlobals
+Imports LibLorbeto
+Imports LibLorbetoWin.Globals.modGlobals
 ''' <summary>
 ''' Ordered items keyed by the string form of their ID, with 1-based indexes. Missed lookups return
 ''' a fresh blank titled "N/A" instead of Nothing.

@@ -1,6 +1,6 @@
 Option Strict On
 Option Explicit On
-Imports LibSpacejockWin.Globals.modGlobals
+Imports LibLorbetoWin.Globals.modGlobals
 ''' <summary>
 ''' A single lending record with the date lent and the date returned.
 ''' </summary>

@@ -1,6 +1,6 @@
 Option Strict On
 Option Explicit On
-Imports LibSpacejockWin.Globals.modGlobals
+Imports LibLorbetoWin.Globals.modGlobals
 ''' <summary>
 ''' Loan list plus colOutstanding, an index of unreturned loans. It maps the key "BorrowerID:CopyID"
 ''' to the loan ID, e.g. borrower 12 and copy 305 give "12:305".

@@ -1,6 +1,6 @@
 Imports System.Text
-Imports LibSpacejock
-Imports LibSpacejockWin.Globals
+Imports LibLorbeto
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' A storage location whose fields are read and written by clsBase.
@@ -73,7 +73,7 @@ Public Class clsLocations
 
   Default Public ReadOnly Property LocationByID(ByVal IDCode As Integer) As clsLocation
     Get
-      LocationByID = LocationByID(IDCode)
+      LocationByID = ByID(IDCode)
     End Get
   End Property
 

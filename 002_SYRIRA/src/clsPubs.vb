@@ -1,6 +1,6 @@
 Imports System.Text
-Imports LibSpacejock
-Imports LibSpacejockWin.Globals
+Imports LibLorbeto
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' A publisher, ordered by title when sorted.
@@ -76,7 +76,7 @@ Public Class clsPubs
 
   Default Public ReadOnly Property PubByID(ByVal IDCode As Integer) As clsPub
     Get
-      PubByID = PubByID(IDCode)
+      PubByID = ByID(IDCode)
     End Get
   End Property
   Public ReadOnly Property PubIDByTitle(ByVal Title As String) As Integer

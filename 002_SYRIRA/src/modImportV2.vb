@@ -1,4 +1,4 @@
-Imports LibSpacejockWin.Globals
+Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' Reads fixed-length 470-byte author records: a 2-byte flag, 4-byte ID, 40-byte surname, 40-byte

@@ -729,8 +729,6 @@ Partial Friend Class frmMain
         '
         Me.ImageListSortIconIndicator.ImageStream = CType(resources.GetObject("ImageListSortIconIndicator.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImageListSortIconIndicator.TransparentColor = System.Drawing.Color.FromArgb(192, 192, 192)
-        Me.ImageListSortIconIndicator.Images.SetKeyName(0, "")
-        Me.ImageListSortIconIndicator.Images.SetKeyName(1, "")
         '
         'TabControl1
         '

@@ -14,10 +14,6 @@ Imports JALVEREN.frmBorrower
 Imports JALVEREN.frmCat
 Imports JALVEREN.frmPub
 Imports SYRIRA
-Imports SYRIRA.clsBase
-Imports SYRIRA.clsGenericBase(Of SYRIRA.clsBorrower)
-Imports SYRIRA.clsGenericBase(Of SYRIRA.clsCat)
-Imports SYRIRA.clsGenericBase(Of SYRIRA.clsLocation)
 Imports SYRIRA.modShared
 Imports LibLorbetoWin
 Imports LibLorbetoWin.Globals
@@ -361,7 +357,6 @@ L0:
             Case BookList
 
                 BookForm = New frmBook
-                cBooks.BookByID(iID)
                 BookForm.EditBook(iID)
                 If BookForm.Cancelled Then Exit Sub
                 FillBookGrid()

@@ -1,8 +1,8 @@
 Imports System.ComponentModel
 Imports System.IO
-Imports LibSpacejock
-Imports LibSpacejockWin
-Imports LibSpacejockWin.Globals
+Imports LibLorbeto
+Imports LibLorbetoWin
+Imports LibLorbetoWin.Globals
 Imports JALVEREN
 Imports SYRIRA
 
@@ -14,8 +14,6 @@ Partial Friend Class frmMain
     ' Variables to hold book titles, authors and publishers
     '  in a collection
 
-    Const UpdateURL As String = "http://updates.example/versions/BookDB3_current.txt"
-    Const DetailsURL As String = "http://updates.example/versions/BookDB3_details.txt"
 
     Public Sub mnuManual_Click(eventSender As Object, eventArgs As EventArgs) Handles mnuManual.Click
 
@@ -455,10 +453,10 @@ ErrHandler:
     Private Sub AddCatToList(ByVal ThisRec As clsCat)
         If FilterString <> "" Then
             If InStr(1, ThisRec.Title, FilterString, CompareMethod.Text) <> 0 Then
-                ListCat.Items.Add(ThisRec.ID, ThisRec.Title, "").Tag = CStr(ThisRec.ID)
+                ListCat.Items.Add(CStr(ThisRec.ID), ThisRec.Title, "").Tag = CStr(ThisRec.ID)
             End If
         Else
-            ListCat.Items.Add(ThisRec.ID, ThisRec.Title, "").Tag = CStr(ThisRec.ID)
+            ListCat.Items.Add(CStr(ThisRec.ID), ThisRec.Title, "").Tag = CStr(ThisRec.ID)
         End If
     End Sub
 
@@ -467,12 +465,12 @@ ErrHandler:
 
         If FilterString <> "" Then
             If InStr(1, ThisRec.Surname, FilterString, CompareMethod.Text) <> 0 Or InStr(1, ThisRec.FirstName, FilterString, CompareMethod.Text) <> 0 Then
-                newItem = ListBorr.Items.Add(ThisRec.ID, ThisRec.LastFirstClass, "")
+                newItem = ListBorr.Items.Add(CStr(ThisRec.ID), ThisRec.LastFirstClass, "")
                 newItem.SubItems.Add(ThisRec.Contact)
                 newItem.Tag = CStr(ThisRec.ID)
             End If
         Else
-            newItem = ListBorr.Items.Add(ThisRec.ID, ThisRec.LastFirstClass, "")
+            newItem = ListBorr.Items.Add(CStr(ThisRec.ID), ThisRec.LastFirstClass, "")
             newItem.SubItems.Add(ThisRec.Contact)
             newItem.Tag = CStr(ThisRec.ID)
         End If

@@ -11,7 +11,7 @@ Imports SYRIRA.modShared
 Partial Friend Class frmMain
 	Inherits System.Windows.Forms.Form
 
-	Private Enum ShowWhat
+	Friend Enum ShowWhat
 		BookList
 		AuthorList
 		PubList
@@ -128,13 +128,13 @@ Partial Friend Class frmMain
 		Dim SecA As String = ""
 
 		NewLVI = New ListViewItem(ThisRec.Title)
-		A = modShared.cAuthors.AuthorByID(ThisRec.AuthorCode).LastFirst
-		P = modShared.cPubs.PubByID(ThisRec.PubCode).Title
+		A = SYRIRA.modShared.cAuthors.AuthorByID(ThisRec.AuthorCode).LastFirst
+		P = SYRIRA.modShared.cPubs.PubByID(ThisRec.PubCode).Title
 
 		' A second author is shown only when its code is above zero, giving "A & B" from the two
 		' LastFirst names.
 		If ThisRec.SecondAuthorCode > 0 Then
-			SecA = " & " & modShared.cAuthors.AuthorByID(CInt(ThisRec.SecondAuthorCode)).LastFirst
+			SecA = " & " & SYRIRA.modShared.cAuthors.AuthorByID(CInt(ThisRec.SecondAuthorCode)).LastFirst
 		Else
 			SecA = ""
 		End If

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports LibSpacejockWin.Globals.modGlobals
+Imports LibLorbetoWin.Globals.modGlobals
 
 Partial Friend Class frmZ39
 	

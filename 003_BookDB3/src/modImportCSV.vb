@@ -186,9 +186,9 @@ Module modImportCSV
                         End If
                         ' Looking up before adding lets rows naming the same author share one
                         ' record.
-                        Author.ID = modShared.cAuthors.AuthorPresent(Author.Surname, Author.FirstNames)
+                        Author.ID = SYRIRA.modShared.cAuthors.AuthorPresent(Author.Surname, Author.FirstNames)
                         If Author.ID = -1 Then
-                            modShared.cAuthors.AddAuthor(Author)
+                            SYRIRA.modShared.cAuthors.AddAuthor(Author)
                         End If
                         B.AuthorCode = Author.ID
 
@@ -228,9 +228,9 @@ Module modImportCSV
                             ' A second author left as "Unknown" is not stored, and
                             ' SecondAuthorCode stays -1.
                             If Author.Surname <> "Unknown" Then
-                                Author.ID = modShared.cAuthors.AuthorPresent(Author.Surname, Author.FirstNames)
+                                Author.ID = SYRIRA.modShared.cAuthors.AuthorPresent(Author.Surname, Author.FirstNames)
                                 If Author.ID = -1 Then
-                                    modShared.cAuthors.AddAuthor(Author)
+                                    SYRIRA.modShared.cAuthors.AddAuthor(Author)
                                 End If
                                 B.SecondAuthorCode = Author.ID
                             End If

@@ -13,6 +13,24 @@ Module modSubs
     ''' </summary>
     Dim FormatNames(12) As String
 
+    ''' <summary>
+    ''' A book's format code; 0 means none is set.
+    ''' </summary>
+    Public Enum BookFormats
+        Paperback = 1
+        Hardback
+        Reference
+        Comic
+        eBook
+        Magazine
+        VideoVHS
+        WholeMusic
+        Equipment
+        Other
+        DVD
+        cdrom
+    End Enum
+
 #Region "Define constants"
     ''' <summary>
     ''' Pitch equals label size, so default labels touch: 3 × 10.2 = 30.6 across and 12 × 6.5 = 78
