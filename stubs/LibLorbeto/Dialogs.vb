@@ -154,7 +154,15 @@ Namespace LibLorbetoWin
     ''' </summary>
     Public Class frmUpdater
         Inherits Form
+        ''' <summary>The user's choice not to check at start (setting NoAutoCheck).</summary>
         Public Property NoAutoCheck As Boolean
+            Get
+                Return Globals.modGlobals.cSettings.sGet("NoAutoCheck", False)
+            End Get
+            Set(value As Boolean)
+                Globals.modGlobals.cSettings.sSet("NoAutoCheck", value)
+            End Set
+        End Property
         Public Event Finished()
         Public Event Status(Message As String)
         Public Event InstallFile(UpdatePath As String, UpdateFilename As String)
