@@ -354,3 +354,312 @@ CatchError:
 
   End Function
 End Class
+
+''' <summary>
+''' Reads fixed-length 46-byte publisher records: a 2-byte flag, 4-byte ID and 40-byte name
+''' (2 + 4 + 40 = 46). The BookDB2 layout is not known, so this is the plainest one for a name.
+''' </summary>
+Public Class clsImportV2Pubs
+  Public Function Import(ByVal PubDatFile As String) As Boolean
+    ' Imports a V2 database PUBLISHERS.DAT file.
+    Dim ThisPub As clsPub
+
+    Dim RecordFlag As Boolean
+    Dim ID As Integer
+    Dim PubName(39) As Byte
+
+    Dim FileHandle As Short
+    Dim TotalCount As Integer
+
+    Dim Count As Integer
+
+    On Error GoTo CatchError
+
+    FileHandle = FreeFile()
+    FileOpen(FileHandle, PubDatFile, OpenMode.Binary, OpenAccess.Read)
+
+    TotalCount = LOF(FileHandle) / 46
+
+
+    For Count = 1 To TotalCount
+      ThisPub = New clsPub
+
+      Seek(FileHandle, ((Count - 1) * 46) + 1)
+
+      FileGet(FileHandle, RecordFlag)
+      FileGet(FileHandle, ID)
+      FileGet(FileHandle, PubName)
+
+      ' The ID is kept, so the books' PubCode still points at this publisher.
+      ThisPub.ID = ID
+      ThisPub.Title = cHtml.ByteArrayToString(PubName)
+
+      cPubs.AddPub(ThisPub)
+
+    Next
+
+    FileClose(FileHandle)
+
+    cPubs.SortPubs()
+
+    Import = True
+    Exit Function
+
+CatchError:
+
+    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    Resume Next
+  End Function
+End Class
+
+''' <summary>
+''' Reads fixed-length 206-byte borrower records: a 2-byte flag, 4-byte ID, then 40 bytes each for
+''' surname, first name, contact, class and barcode (2 + 4 + 5 * 40 = 206). The BookDB2 layout is
+''' not known, so this is the plainest one for the fields clsBorrower holds.
+''' </summary>
+Public Class clsImportV2Borrowers
+  Public Function Import(ByVal BorrowerDatFile As String) As Boolean
+    ' Imports a V2 database BORROWERS.DAT file.
+    Dim ThisBorrower As clsBorrower
+
+    Dim RecordFlag As Boolean
+    Dim ID As Integer
+    Dim Surname(39) As Byte
+    Dim FirstName(39) As Byte
+    Dim Contact(39) As Byte
+    Dim BorrowerClass(39) As Byte
+    Dim Barcode(39) As Byte
+
+    Dim FileHandle As Short
+    Dim TotalCount As Integer
+
+    Dim Count As Integer
+
+    On Error GoTo CatchError
+
+    FileHandle = FreeFile()
+    FileOpen(FileHandle, BorrowerDatFile, OpenMode.Binary, OpenAccess.Read)
+
+    TotalCount = LOF(FileHandle) / 206
+
+
+    For Count = 1 To TotalCount
+      ThisBorrower = New clsBorrower
+
+      Seek(FileHandle, ((Count - 1) * 206) + 1)
+
+      FileGet(FileHandle, RecordFlag)
+      FileGet(FileHandle, ID)
+      FileGet(FileHandle, Surname)
+      FileGet(FileHandle, FirstName)
+      FileGet(FileHandle, Contact)
+      FileGet(FileHandle, BorrowerClass)
+      FileGet(FileHandle, Barcode)
+
+      ThisBorrower.ID = ID
+      ThisBorrower.Surname = cHtml.ByteArrayToString(Surname)
+      ThisBorrower.FirstName = cHtml.ByteArrayToString(FirstName)
+      ThisBorrower.Contact = cHtml.ByteArrayToString(Contact)
+      ThisBorrower.strClass = cHtml.ByteArrayToString(BorrowerClass)
+      ' A blank barcode is left for AddBorrower to generate.
+      ThisBorrower.Barcode = cHtml.ByteArrayToString(Barcode).Trim
+
+      cBorrowers.AddBorrower(ThisBorrower)
+
+    Next
+
+    FileClose(FileHandle)
+
+    Import = True
+    Exit Function
+
+CatchError:
+
+    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    Resume Next
+  End Function
+End Class
+
+''' <summary>
+''' Reads fixed-length 46-byte category records: a 2-byte flag, 4-byte ID and 40-byte title
+''' (2 + 4 + 40 = 46). The BookDB2 layout is not known, so this is the plainest one for a title.
+''' </summary>
+Public Class clsImportV2Cat
+  Public Function Import(ByVal CatDatFile As String) As Boolean
+    ' Imports a V2 database CATEGORIES.DAT file.
+    Dim ThisCat As clsCat
+
+    Dim RecordFlag As Boolean
+    Dim ID As Integer
+    Dim Title(39) As Byte
+
+    Dim FileHandle As Short
+    Dim TotalCount As Integer
+
+    Dim Count As Integer
+
+    On Error GoTo CatchError
+
+    FileHandle = FreeFile()
+    FileOpen(FileHandle, CatDatFile, OpenMode.Binary, OpenAccess.Read)
+
+    TotalCount = LOF(FileHandle) / 46
+
+
+    For Count = 1 To TotalCount
+      ThisCat = New clsCat
+
+      Seek(FileHandle, ((Count - 1) * 46) + 1)
+
+      FileGet(FileHandle, RecordFlag)
+      FileGet(FileHandle, ID)
+      FileGet(FileHandle, Title)
+
+      ' The ID is kept, so the books' category slots still point at this category. A title
+      ' already in cCats is refused by AddCat.
+      ThisCat.ID = ID
+      ThisCat.Title = cHtml.ByteArrayToString(Title)
+
+      cCats.AddCat(ThisCat)
+
+    Next
+
+    FileClose(FileHandle)
+
+    Import = True
+    Exit Function
+
+CatchError:
+
+    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    Resume Next
+  End Function
+End Class
+
+''' <summary>
+''' Reads fixed-length 46-byte location records: a 2-byte flag, 4-byte ID and 40-byte title
+''' (2 + 4 + 40 = 46). The BookDB2 layout is not known, so this is the plainest one for a title.
+''' </summary>
+Public Class clsImportV2Locations
+  Public Function Import(ByVal LocationDatFile As String) As Boolean
+    ' Imports a V2 database LOCATIONS.DAT file.
+    Dim ThisLocation As clsLocation
+
+    Dim RecordFlag As Boolean
+    Dim ID As Integer
+    Dim Title(39) As Byte
+
+    Dim FileHandle As Short
+    Dim TotalCount As Integer
+
+    Dim Count As Integer
+
+    On Error GoTo CatchError
+
+    FileHandle = FreeFile()
+    FileOpen(FileHandle, LocationDatFile, OpenMode.Binary, OpenAccess.Read)
+
+    TotalCount = LOF(FileHandle) / 46
+
+
+    For Count = 1 To TotalCount
+      ThisLocation = New clsLocation
+
+      Seek(FileHandle, ((Count - 1) * 46) + 1)
+
+      FileGet(FileHandle, RecordFlag)
+      FileGet(FileHandle, ID)
+      FileGet(FileHandle, Title)
+
+      ' The ID is kept, so the copies' LocationID still points here. A location with the same
+      ' ID, such as a padded "Location 3", is replaced.
+      ThisLocation.ID = ID
+      ThisLocation.Title = cHtml.ByteArrayToString(Title)
+
+      cLocations.Add(ThisLocation)
+
+    Next
+
+    FileClose(FileHandle)
+
+    Import = True
+    Exit Function
+
+CatchError:
+
+    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    Resume Next
+  End Function
+End Class
+
+''' <summary>
+''' Reads fixed-length 34-byte loan records: 2 + 4 + 4 + 4 + 4 + 8 + 8 = 34, a 2-byte flag, 4-byte
+''' ID, BookID, CopyID and BorrowerID, then the dates lent and returned (8 bytes each). A loan not
+''' yet returned holds date zero, read as 1899-12-30. The BookDB2 layout is not known, so this is
+''' the plainest one for the fields clsLoan holds.
+''' </summary>
+Public Class clsImportV2Loans
+  Public Function Import(ByVal LoanDatFile As String) As Boolean
+    ' Imports a V2 database LOANS.DAT file.
+    Dim ThisLoan As clsLoan
+
+    Dim RecordFlag As Boolean
+    Dim ID As Integer
+    Dim BookCode As Integer
+    Dim CopyCode As Integer
+    Dim BorrowerCode As Integer
+    Dim DateLent As Date
+    Dim DateReturned As Date
+
+    Dim FileHandle As Short
+    Dim TotalCount As Integer
+
+    Dim Count As Integer
+
+    On Error GoTo CatchError
+
+    FileHandle = FreeFile()
+    FileOpen(FileHandle, LoanDatFile, OpenMode.Binary, OpenAccess.Read)
+
+    TotalCount = LOF(FileHandle) / 34
+
+
+    For Count = 1 To TotalCount
+      ThisLoan = New clsLoan
+
+      Seek(FileHandle, ((Count - 1) * 34) + 1)
+
+      FileGet(FileHandle, RecordFlag)
+      FileGet(FileHandle, ID)
+      FileGet(FileHandle, BookCode)
+      FileGet(FileHandle, CopyCode)
+      FileGet(FileHandle, BorrowerCode)
+      FileGet(FileHandle, DateLent)
+      FileGet(FileHandle, DateReturned)
+
+      ThisLoan.ID = ID
+      ThisLoan.BookID = BookCode
+      ThisLoan.CopyID = CopyCode
+      ThisLoan.BorrowerID = BorrowerCode
+      ThisLoan.DateLent = DateLent
+      ThisLoan.DateReturned = DateReturned
+
+      cLoans.AddLoan(ThisLoan)
+
+      ' The copy record holds no borrower, so a copy still out is given its borrower here, as
+      ' Book In reads it. Copies have to be imported before loans.
+      If ThisLoan.OnLoan Then cBooks(BookCode).ChangeBorrowerIDInCopy(CopyCode, BorrowerCode)
+
+    Next
+
+    FileClose(FileHandle)
+
+    Import = True
+    Exit Function
+
+CatchError:
+
+    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    Resume Next
+  End Function
+End Class
