@@ -24,9 +24,11 @@ Friend Module TestHelpers
         Return folder
     End Function
 
-    ''' <summary>Fresh settings that open the database in dbFolder (an empty folder gives an empty database).</summary>
+    ''' <summary>Fresh settings that open the database in dbFolder (a folder with no XML files gives an empty database).</summary>
     Public Function SettingsOpening(dbFolder As String, ParamArray iniLines As String()) As String
-        Return FreshSettings({"PreviousFile=" & Path.Combine(dbFolder, "Test.BookDB3")}.Concat(iniLines).ToArray)
+        Dim marker As String = Path.Combine(dbFolder, "Test.BookDB3")
+        If Not File.Exists(marker) Then File.WriteAllText(marker, "")
+        Return FreshSettings({"PreviousFile=" & marker}.Concat(iniLines).ToArray)
     End Function
 
     ''' <summary>The main window, shown as the program shows it at start.</summary>
