@@ -54,12 +54,18 @@ Namespace LibLorbeto.SJFile
             End Try
         End Function
 
+        ''' <summary>Nothing when the file can't be created.</summary>
         Public Function OpenOutputUnicodeStream(path As String) As StreamWriter
-            Return New StreamWriter(path, False, Encoding.UTF8)
+            Return CreateOutputUnicodeFile(path)
         End Function
 
+        ''' <summary>Nothing when the file can't be created.</summary>
         Public Function OpenOutputAsciiStream(path As String) As StreamWriter
-            Return New StreamWriter(path, False, Encoding.ASCII)
+            Try
+                Return New StreamWriter(path, False, Encoding.ASCII)
+            Catch ex As Exception
+                Return Nothing
+            End Try
         End Function
 
         ''' <summary>Nothing when the file can't be created.</summary>
@@ -81,7 +87,7 @@ Namespace LibLorbeto.SJFile
 
         Public Function FolderIsEmpty(path As String) As Boolean
             If Not Directory.Exists(path) Then Return True
-            Return Not Directory.EnumerateFileSystemEntries(path).Any
+            Return Not Directory.EnumerateFiles(path).Any
         End Function
 
         ''' <summary>Adds the names of the files in folder whose extension is ext ("*.htm" or ".htm").</summary>

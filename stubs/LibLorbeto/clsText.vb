@@ -29,12 +29,15 @@ Namespace LibLorbeto
     End Class
 
     Public Class clsHtml
-        ''' <summary>A fixed-width ANSI field from an old random-access record: stops at the first NUL.</summary>
+        ''' <summary>
+        ''' A fixed-width ANSI (Windows-1252) field from an old random-access record: stops at the
+        ''' first NUL.
+        ''' </summary>
         Public Function ByteArrayToString(b() As Byte) As String
             If b Is Nothing Then Return ""
             Dim n As Integer = Array.IndexOf(b, CByte(0))
             If n < 0 Then n = b.Length
-            Return Text.Encoding.Default.GetString(b, 0, n)
+            Return Text.Encoding.GetEncoding(1252).GetString(b, 0, n)
         End Function
     End Class
 
@@ -93,7 +96,7 @@ Namespace LibLorbeto
             If Not File.Exists(path) Then Exit Sub
             For Each line As String In File.ReadAllLines(path)
                 Dim p As Integer = line.IndexOf("="c)
-                If p > 0 Then values(line.Substring(0, p)) = line.Substring(p + 1)
+                If p > 0 Then values(line.Substring(0, p).Trim) = line.Substring(p + 1).Trim
             Next
         End Sub
 

@@ -59,7 +59,7 @@ Namespace LibLorbeto
 
         Public Function ExtractCData(xml As String, startTag As String, endTag As String) As String
             Dim s As String = Raw(xml, startTag, endTag)
-            If s.StartsWith("<![CDATA[") AndAlso s.EndsWith("]]>") Then Return s.Substring(9, s.Length - 12)
+            If s.StartsWith("<![CDATA[") AndAlso s.EndsWith("]]>") Then Return s.Substring(9, s.Length - 12).Replace("]]><![CDATA[", "")
             Return Unescape(s)
         End Function
 
@@ -84,7 +84,8 @@ Namespace LibLorbeto
         End Function
 
         Public Function EncloseCData(value As String, startTag As String, endTag As String) As String
-            Return startTag & "<![CDATA[" & (If(value, "")).Replace("]]>", "]] >") & "]]>" & endTag
+            ' A "]]>" in the value is split over two sections, which ExtractCData joins again.
+            Return startTag & "<![CDATA[" & (If(value, "")).Replace("]]>", "]]]]><![CDATA[>") & "]]>" & endTag
         End Function
 
         ''' <summary>
