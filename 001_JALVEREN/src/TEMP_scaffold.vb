@@ -7,10 +7,3 @@ Partial Public Class frmBook
     Private Sub CheckItem()
     End Sub
 End Class
-Public Class frmBorrower
-    Inherits frmGenericRecord
-    Public Sub EditBorrower(ID As Integer)
-    End Sub
-    Public Sub AddBorrower()
-    End Sub
-End Class

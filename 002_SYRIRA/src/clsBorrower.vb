@@ -133,6 +133,9 @@ Public Class clsBorrower
         Tmp = vbTab & vbTab & cXML.EncloseCData(mvarClass, "<Class>", "</Class>")
         str = cText.JoinStrings(str, Tmp & vbCrLf)
 
+        Tmp = vbTab & vbTab & cXML.EncloseCData(mvarBarcode, "<Barcode>", "</Barcode>")
+        str = cText.JoinStrings(str, Tmp & vbCrLf)
+
         DataAsXML = str & vbTab & "</Borrower>"
         Exit Function
 
