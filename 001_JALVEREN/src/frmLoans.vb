@@ -25,7 +25,7 @@ Public Class frmLoans
         ' An empty list gives an upper bound of -1, so the loop body never runs. Counts above
         ' 32767 overflow the Short.
         For iCount = 0 To CShort(ListCurr.Items.Count - 1)
-            Code = Extractcode(ListCurr.Items(iCount).Text)
+            Code = ListCurr.Items(iCount).Name
             CheckAndAdd(CInt(Code))
         Next iCount
 
@@ -90,8 +90,8 @@ Public Class frmLoans
         'remove items alraedy displayed on the loan frame
         For iCount = CShort(ListCurr.Items.Count - 1) To 0 Step -1
             ' Exact match, with sub-items included, so a code equal to any column of a scanned row
-            ' hides the item.
-            If ListView1.FindItemWithText(Extractcode(ListCurr.Items(iCount).Text), True, 0, False) IsNot Nothing Then
+            ' hides the item. FindItemWithText raises on an empty list, so that is tested first.
+            If ListView1.Items.Count > 0 AndAlso ListView1.FindItemWithText(ListCurr.Items(iCount).Name, True, 0, False) IsNot Nothing Then
                 ListCurr.Items.RemoveAt(iCount)
             End If
 
@@ -137,6 +137,23 @@ Public Class frmLoans
         Dim KeyCode As Short = CShort(eventArgs.KeyCode)
         Dim Shift As Short = CShort(eventArgs.KeyData \ &H10000)
 
+        ' Each key acts only on the frame that shows its button.
+        Select Case KeyCode
+            Case 115 'F4
+                If FrameMain.Visible Then
+                    cmdOUT.PerformClick()
+                ElseIf FrameBorr.Visible Then
+                    cmdPickBorr.PerformClick()
+                End If
+            Case 119 'F8
+                If FrameMain.Visible Then cmdIN.PerformClick()
+            Case 120 'F9
+                If FrameLoans.Visible Then cmdCancel.PerformClick()
+            Case 122 'F11
+                If FrameLoans.Visible Then cmdClearList.PerformClick()
+            Case 123 'F12
+                cmdExit.PerformClick()
+        End Select
     End Sub
 
     Private Sub frmLoans_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -158,16 +175,16 @@ Public Class frmLoans
         ShowBorrowerFrame()
     End Sub
 
-    Private Sub lstCurrentBooks_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub lstCurrentBooks_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListCurr.DoubleClick
         Dim Code As String
 
         If ListCurr.FocusedItem IsNot Nothing Then
 
-            Code = ListCurr.FocusedItem.Text
+            ' FillCurrentLoans keeps the copy ID in the item's Name.
+            Code = ListCurr.FocusedItem.Name
             FrameItems.Visible = False
             System.Windows.Forms.Application.DoEvents()
 
-            Code = Extractcode(Code)
             CheckAndAdd(CInt(Code))
 
         End If
