@@ -129,4 +129,50 @@ ErrRoutine:
         Resume Next
     End Sub
 
+    ''' <summary>
+    ''' Lists the loans still out; the due date is the copy's loan type in days after the date
+    ''' lent, as the borrower's record shows it.
+    ''' </summary>
+    Private Sub FillLoansGrid()
+        On Error GoTo ErrRoutine
+        iWhichList = ShowWhat.LoansList
+
+        Dim Heading(10) As String, Widths(10) As Integer
+        Dim thisLoan As clsLoan
+        Dim newItem As ListViewItem
+
+        Heading(1) = cLang.GetTranslation("Borrower")
+        Heading(2) = cLang.GetTranslation("Title")
+        Heading(3) = cLang.GetTranslation("Date Lent")
+        Heading(4) = cLang.GetTranslation("Date Due")
+        Widths(1) = 200
+        Widths(2) = 330
+        Widths(3) = 100
+        Widths(4) = 100
+
+        ListLoans.BeginUpdate()
+        ListLoans.Items.Clear()
+        SetupList(ListLoans, Heading, Widths, 4)
+
+        For Each thisLoan In cLoans
+            If thisLoan.OnLoan And Not thisLoan.Deleted Then
+                With cBooks.BookByID(thisLoan.BookID)
+                    newItem = ListLoans.Items.Add(CStr(thisLoan.ID), cBorrowers.BorrowerByID(thisLoan.BorrowerID).LastFirst, "")
+                    newItem.SubItems.Add(Trim(.Title))
+                    newItem.SubItems.Add(CStr(thisLoan.DateLent.Date))
+                    newItem.SubItems.Add(CStr(thisLoan.DateLent.AddDays(.CopyByID(thisLoan.CopyID).LoanType).Date))
+                    newItem.Tag = CStr(thisLoan.ID)
+                End With
+            End If
+        Next
+        TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Loans") & " (" & ListLoans.Items.Count & ")"
+
+        ListLoans.EndUpdate()
+        Exit Sub
+
+ErrRoutine:
+        cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+        Resume Next
+    End Sub
+
 End Class

@@ -133,6 +133,8 @@ Partial Friend Class frmMain
                 FillCatGrid()
             Case ShowWhat.BorrowerList
                 FillBorrowerGrid()
+            Case ShowWhat.LoansList
+                FillLoansGrid()
         End Select
 
     End Sub
@@ -410,6 +412,8 @@ ErrHandler:
                 FillCatGrid()
             Case ShowWhat.BorrowerList
                 FillBorrowerGrid()
+            Case ShowWhat.LoansList
+                FillLoansGrid()
         End Select
     End Sub
 
@@ -442,6 +446,9 @@ ErrHandler:
             Case ShowWhat.BorrowerList
                 ThisType = "Borrower"
                 LType = "Borrowers"
+            Case ShowWhat.LoansList
+                ThisType = "Loan"
+                LType = "Loans"
         End Select
 
         cmdAddNew.Text = cLang.GetTranslation("Add " & ThisType)
