@@ -116,6 +116,7 @@ Public Class LendingTests
                                                 AnswerMessageBox("OK")
                                                 Key(l, Keys.F12)
                                                 Key(l, Keys.F12)
+                                                If l.Visible Then l.Hide() ' a fault fails the test rather than hanging it
                                             End Sub)
             f.mnuLoans.PerformClick()
             Assert.Equal(2, lentOut)
