@@ -11,12 +11,13 @@ Friend Class frmLoanReport
     End Sub
 
     Private Sub cmdPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrint.Click
-
+        PrintList(Me.Text, ListView1)
     End Sub
 
     Private Sub cmdReturnSlips_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReturnSlips.Click
-
-
+        ' The button shows only on the overdue report, so every row is an overdue loan and gets
+        ' a slip with its borrower, due date, days late and book.
+        PrintList(Me.Text, ListView1, True)
     End Sub
 
     Private Sub frmLoanReport_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

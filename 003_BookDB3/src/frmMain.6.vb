@@ -166,12 +166,15 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub PrintBookList()
+        PrintList(CurrentTitle, ListBooks)
     End Sub
 
     Private Sub PrintBorrowerList()
+        PrintList(TabControl1.TabPages(iWhichList).Text, ListBorr)
     End Sub
 
     Private Sub PrintAuthorList()
+        PrintList(TabControl1.TabPages(iWhichList).Text, ListAuthors)
     End Sub
 
     Public Sub FillCatAndLoc(ByVal CurrentFilter As String, ByVal ReadingLevel As String)
