@@ -17,11 +17,11 @@ Friend Class frmBookBarcodes
         System.Windows.Forms.Application.DoEvents()
         Me.Close()
     End Sub
-    Private Sub cmdPrint0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdPrint0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cmdPrint_0.Click
         PrintSimpleLabels()
     End Sub
 
-    Private Sub cmdPrint1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdPrint1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cmdPrint_1.Click
         PrintSpecificLabels()
     End Sub
     Private Function LoadLastNum() As Integer
@@ -75,7 +75,7 @@ Friend Class frmBookBarcodes
         End Try
 
     End Function
-    Private Sub cmdSetup0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdSetup0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cmdSetup_0.Click
         On Error GoTo ErrHandler
         Dim sFile As String
         sFile = IO.Path.Combine(DBFolder, "NormalBarcodeSettings.ini")
@@ -91,7 +91,7 @@ ErrHandler:
         Resume Next
     End Sub
 
-    Private Sub cmdSetup1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdSetup1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cmdSetup_1.Click
         On Error GoTo ErrHandler
         Dim sFile As String
         sFile = IO.Path.Combine(DBFolder, "SpecialBarcodeSettings.ini")
@@ -185,10 +185,6 @@ ErrHandler:
     End Sub
     Private Sub Label6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label6.Click
         cWWW.WebSiteVisit("http://www.barcodesinc.com/free-barcode-font/")
-    End Sub
-
-    Private Sub _cmdSetup_1_Click(sender As Object, e As EventArgs) Handles _cmdSetup_1.Click
-
     End Sub
 
     Private Sub cmdDefault_Click(sender As Object, e As EventArgs) Handles cmdDefault.Click
