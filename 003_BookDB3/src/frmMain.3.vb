@@ -193,6 +193,7 @@ L0:
             End If
 
             CurrentTitle = strings
+            UpdateWindowTitle()
 
 
         Catch ex As Exception

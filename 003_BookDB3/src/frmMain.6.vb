@@ -162,7 +162,10 @@ Partial Friend Class frmMain
         mnuSettings.Visible = False
         mnuPrint.Visible = False
 
-        TabControl1.TabPages("Borrowers").Hide()
+        ' A tab page can only be hidden by removing it. The Loans tab goes with it, because the
+        ' ShowWhat values double as tab indexes and the Loans tab would take the Borrowers index.
+        TabControl1.TabPages.Remove(tabBorr)
+        TabControl1.TabPages.Remove(tabLoans)
     End Sub
 
     Private Sub PrintBookList()

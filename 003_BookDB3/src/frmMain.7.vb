@@ -453,6 +453,8 @@ Partial Friend Class frmMain
 		colPubs.Clear()
 
 		ShowFullCounts()
+		CurrentTitle = ""
+		UpdateWindowTitle()
 
 		ListBooks.Refresh()
 		ListAuthors.Refresh()
