@@ -175,6 +175,12 @@ Namespace LibLorbetoWin
             Controls.Add(lblMessage)
         End Sub
 
+        ''' <summary>Closing it by hand only hides it, so the next check can show it again.</summary>
+        Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
+            If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True : Hide()
+            MyBase.OnFormClosing(e)
+        End Sub
+
         ''' <summary>True when a week has passed since the last check.</summary>
         Public Function DoCheckNow() As Boolean
             Dim last As String = Globals.modGlobals.cSettings.sGet("LastUpdateCheck", "")

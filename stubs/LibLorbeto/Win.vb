@@ -146,8 +146,9 @@ Namespace LibLorbetoWin
     End Class
 
     Public Class clsHelp
+        ''' <summary>The callers build the path with "\"; it is turned into this system's separator.</summary>
         Public Sub ShowHelpFile(path As String)
-            Globals.modGlobals.cFile.RunFile(path)
+            Globals.modGlobals.cFile.RunFile(path.Replace("\"c, IO.Path.DirectorySeparatorChar))
         End Sub
     End Class
 

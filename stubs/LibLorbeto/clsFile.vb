@@ -26,10 +26,14 @@ Namespace LibLorbeto.SJFile
             End Try
         End Function
 
-        ''' <summary>Opens the file or URL with the system's default handler.</summary>
+        ''' <summary>Opens the file or URL with the system's default handler (on Unix through xdg-open, which Mono's shell execute fails to start).</summary>
         Public Sub RunFile(path As String)
             Try
-                Process.Start(New ProcessStartInfo(path) With {.UseShellExecute = True})
+                If Environment.OSVersion.Platform = PlatformID.Unix Then
+                    Process.Start(New ProcessStartInfo("xdg-open", """" & path & """") With {.UseShellExecute = False})
+                Else
+                    Process.Start(New ProcessStartInfo(path) With {.UseShellExecute = True})
+                End If
             Catch ex As Exception
                 Global.LibLorbetoWin.Globals.modGlobals.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
             End Try
@@ -81,7 +85,7 @@ Namespace LibLorbeto.SJFile
 
         Public Function FolderIsEmpty(path As String) As Boolean
             If Not Directory.Exists(path) Then Return True
-            Return Not Directory.EnumerateFileSystemEntries(path).Any
+            Return Not Directory.EnumerateFiles(path).Any
         End Function
 
         ''' <summary>Adds the names of the files in folder whose extension is ext ("*.htm" or ".htm").</summary>
