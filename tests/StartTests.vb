@@ -4,11 +4,14 @@ Imports System.IO
 Public Class StartTests
     <Fact>
     Public Sub FirstStartWithNoSettingsOpensEmptyWindow()
-        FreshSettings()
-        Dim f As BookDB3.frmMain = StartMain()
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", NewTempDir())
+        Dim f As New BookDB3.frmMain
+        f.Show()
+        Pump(100)
         Try
             Assert.True(f.Visible)
             Assert.False(f.fraFilters.Enabled)
+            Assert.Equal("BookDB3 (Unregistered Version)", f.Text)
         Finally
             DisposeForm(f)
         End Try
