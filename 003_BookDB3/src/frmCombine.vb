@@ -60,12 +60,13 @@ Public Class frmCombine
 
     Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         Saved = False
-        ' Hide ends ShowDialog; Saved is read afterwards.
-        Me.Hide()
+        ' Setting DialogResult ends ShowDialog (under Mono, unlike Hide, it also enables the
+        ' main window again); Saved is read afterwards.
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub cmdCombine_Click(sender As Object, e As EventArgs) Handles cmdCombine.Click
         Saved = True
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 End Class

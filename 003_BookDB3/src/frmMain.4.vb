@@ -322,7 +322,7 @@ oops:
 
     End Sub
 
-    Private Sub ListView1_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles ListBooks.KeyUp
+    Private Sub ListView1_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles ListBooks.KeyUp, ListAuthors.KeyUp, ListPub.KeyUp, ListCat.KeyUp, ListBorr.KeyUp
 
         Dim KeyCode As Short = eventArgs.KeyCode
         ' The modifier keys sit in the high word of KeyData, so dividing by &H10000 moves them
@@ -334,12 +334,12 @@ oops:
 
         If KeyCode = System.Windows.Forms.Keys.Delete Then
 
-            If ListBooks.FocusedItem IsNot Nothing Then
+            If eventSender.FocusedItem IsNot Nothing Then
 
                 KeyCode = 0
 
                 'get the id from the list items tag property
-                Dim ThisID As Integer = CInt(ListBooks.FocusedItem.Tag)
+                Dim ThisID As Integer = CInt(eventSender.FocusedItem.Tag)
 
                 ' The ID comes from the item's Tag; items with no positive ID cannot be deleted.
                 If ThisID <= 0 Then Exit Sub
@@ -355,7 +355,8 @@ oops:
                         End If
                     Case ShowWhat.AuthorList
                         If MsgBox(cLang.GetTranslation("This will erase this author and all their books. Are you sure?"), MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                            For idx = 1 To cBooks.Count
+                            ' Backwards, as each removal moves the later books down one place.
+                            For idx = cBooks.Count To 1 Step -1
                                 BK = cBooks.BookByIndex(idx)
                                 If Not BK.Deleted And BK.ID > 0 Then
                                     ' A book is removed when the author is either its first or its
@@ -365,13 +366,14 @@ oops:
                                     End If
                                 End If
                             Next
+                            cAuthors.RemoveAuthorByID(ThisID)
                             FillAuthorGrid(-1)
                         End If
                     Case ShowWhat.PubList
                         If MsgBox(cLang.GetTranslation("This will erase this publisher and all books published by them. Are you sure?"), MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                             ' The publisher's books are removed before the publisher record
-                            ' itself.
-                            For idx = 1 To cBooks.Count
+                            ' itself, backwards, as each removal moves the later books down one place.
+                            For idx = cBooks.Count To 1 Step -1
                                 BK = cBooks.BookByIndex(idx)
                                 If Not BK.Deleted And BK.ID > 0 Then
                                     If BK.PubCode = ThisID Then
@@ -380,7 +382,8 @@ oops:
                                 End If
                             Next
                             cPubs.RemovePubByID(ThisID)
-                            ListPub.Items.RemoveByKey(ThisID)
+                            ' ListPub is a virtual list: it is rebuilt, not edited.
+                            FillPubGrid(-1)
                         End If
 
                     Case ShowWhat.CatList
@@ -401,8 +404,9 @@ oops:
                             End If
                         Next
                         If MsgBox(cLang.GetTranslation("This will erase this borrower and their entire loan history. Are you sure?"), MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                            'remove ALL their loans
-                            For Each loan In cLoans
+                            'remove ALL their loans (backwards, as each removal moves the later loans down)
+                            For idx = cLoans.Count To 1 Step -1
+                                loan = cLoans.LoanByIndex(idx)
                                 If loan.BorrowerID = ThisID Then
                                     cLoans.RemoveLoanByID(loan.ID)
                                 End If
@@ -518,8 +522,9 @@ oops:
             CatForm.AddCat()
             If Not CatForm.Cancelled Then
                 ' The new category is looked up by the ID the form reports and added to the list
-                ' without redrawing the whole list.
+                ' without redrawing the whole list; the tab count follows it.
                 AddCatToList(cCats.CatByID(CatForm.EnteredID))
+                TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Categories") & " (" & ListCat.Items.Count & ")"
             End If
         Loop
 
@@ -545,8 +550,8 @@ oops:
 
         If ListBooks.FocusedItem Is Nothing Then Exit Sub
 
-        ' The title is read from the second column of the focused row.
-        SeekArg = ListBooks.FocusedItem.SubItems(1).Text
+        ' The title is the focused row's item text.
+        SeekArg = ListBooks.FocusedItem.Text
         cAmazon.SeekOnAmazon(SeekArg, True, "YOUR_ASSOCIATE_TAG")
 
     End Sub
@@ -559,12 +564,12 @@ oops:
         If ListBooks.FocusedItem Is Nothing Then Exit Sub
         If iWhichList = ShowWhat.AuthorList Then
             ' In the author list, the search text is the second column followed by the first. In
-            ' the book list, it is the first column. For any other list the search text stays
+            ' the book list, it is the Author column. For any other list the search text stays
             ' empty.
             SeekArg = ListBooks.FocusedItem.SubItems(1).Text & " " & ListBooks.FocusedItem.Text
         Else
             If iWhichList = ShowWhat.BookList Then
-                SeekArg = ListBooks.FocusedItem.Text
+                SeekArg = ListBooks.FocusedItem.SubItems(1).Text
             End If
         End If
 
@@ -602,7 +607,7 @@ oops:
 
         If ListBooks.FocusedItem Is Nothing Then Exit Sub
 
-        SeekArg = ListBooks.FocusedItem.SubItems(1).Text
+        SeekArg = ListBooks.FocusedItem.Text
         ' Only spaces are encoded before the title goes into the query string; other characters
         ' are passed as they are.
         SeekArg = Replace(SeekArg, " ", "%20")

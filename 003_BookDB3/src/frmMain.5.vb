@@ -19,12 +19,12 @@ Partial Friend Class frmMain
         If ListBooks.FocusedItem IsNot Nothing Then
             sSearchString = ""
             ' In the author list the second column goes before the item text. In the book list the
-            ' item text is used as is. With any other list showing, the search runs with an empty
-            ' argument.
+            ' Author column is used as is. With any other list showing, the search runs with an
+            ' empty argument.
             If iWhichList = ShowWhat.AuthorList Then
                 sSearchString = ListBooks.FocusedItem.SubItems(1).Text & " " & ListBooks.FocusedItem.Text
             ElseIf iWhichList = ShowWhat.BookList Then
-                sSearchString = ListBooks.FocusedItem.Text
+                sSearchString = ListBooks.FocusedItem.SubItems(1).Text
             End If
             ' Only spaces are escaped, e.g. "Jane Smith" becomes "Jane%20Smith".
             sSearchString = Replace(sSearchString, " ", "%20")
@@ -187,8 +187,8 @@ Partial Friend Class frmMain
         Dim sSearchString As String
         If ListBooks.FocusedItem IsNot Nothing Then
             sSearchString = ""
-            ' The title is read from the second column of the focused row.
-            sSearchString = ListBooks.FocusedItem.SubItems(1).Text
+            ' The title is the focused row's item text.
+            sSearchString = ListBooks.FocusedItem.Text
             sSearchString = Replace(sSearchString, " ", "%20")
             cWWW.WebSiteVisit("http://catalogue.nla.gov.au/cgi-bin/Pwebrecon.cgi?Search_Arg=" &
                               sSearchString & "&Search_Code=TALL&PID=29394&CNT=25&HIST=1")
@@ -202,7 +202,7 @@ Partial Friend Class frmMain
             If iWhichList = ShowWhat.AuthorList Then
                 sSearchString = ListBooks.FocusedItem.SubItems(1).Text & " " & ListBooks.FocusedItem.Text
             ElseIf iWhichList = ShowWhat.BookList Then
-                sSearchString = ListBooks.FocusedItem.Text
+                sSearchString = ListBooks.FocusedItem.SubItems(1).Text
             End If
             sSearchString = Replace(sSearchString, " ", "%20")
             cWWW.WebSiteVisit("http://catalogue.nla.gov.au/cgi-bin/Pwebrecon.cgi?Search_Arg=" & sSearchString &
@@ -214,7 +214,7 @@ Partial Friend Class frmMain
         Dim sSearchString As String
         If ListBooks.FocusedItem IsNot Nothing Then
             sSearchString = ""
-            sSearchString = ListBooks.FocusedItem.SubItems(1).Text
+            sSearchString = ListBooks.FocusedItem.Text
             ' This site takes "+" for spaces, e.g. "Jane Smith" becomes "Jane+Smith".
             sSearchString = Replace(sSearchString, " ", "+")
             cWWW.WebSiteVisit("http://www.librarything.com/search_works.php?searchbox=" & sSearchString & "&Search=Search")
@@ -229,7 +229,7 @@ Partial Friend Class frmMain
             If iWhichList = ShowWhat.AuthorList Then
                 sSearchString = ListBooks.FocusedItem.SubItems(1).Text & " " & ListBooks.FocusedItem.Text
             ElseIf iWhichList = ShowWhat.BookList Then
-                sSearchString = ListBooks.FocusedItem.Text
+                sSearchString = ListBooks.FocusedItem.SubItems(1).Text
             End If
             sSearchString = Replace(sSearchString, " ", "+")
             cWWW.WebSiteVisit("http://www.librarything.com/search_works.php?searchbox=" & sSearchString & "&Search=Search")

@@ -266,6 +266,28 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub AddBooksToCategory()
+        Dim selIDs As New Collection
+        Dim selTitles As New Collection
+        Dim CatTitle As String
+        Dim CatID As Integer
+        Dim BookID As Object
+
+        FillSelected(colBooks, ListBooks, selIDs, selTitles)
+        If selIDs.Count = 0 Then Exit Sub
+
+        ' The category is asked for by its title; a blank answer (or Cancel) adds nothing.
+        CatTitle = Trim(InputBox(cLang.GetTranslation("Add the selected books to which category?")))
+        If CatTitle = "" Then Exit Sub
+        CatID = cCats.CatIDByTitle(CatTitle)
+        If CatID = -1 Then
+            MsgBox(cLang.GetTranslation("There is no category of that name."))
+            Exit Sub
+        End If
+
+        For Each BookID In selIDs
+            cBooks.BookByID(CInt(BookID)).AddCategory(CatID)
+        Next
+        FillBookGrid()
     End Sub
 
     Private Function BackupData(ByVal SourcePath As String) As Boolean
@@ -631,7 +653,6 @@ ErrHandler:
         Dim selIDS As Collection
         Dim selTitles As Collection
         Dim combinedID As Long
-        Dim element As Long
 
         selIDS = New Collection
         selTitles = New Collection
@@ -648,12 +669,7 @@ ErrHandler:
             selIDS.Remove(CStr(combinedID))
 
             cPubs.Combine(selIDS, combinedID)
-            ListPub.BeginUpdate()
-            For Each element In selIDS
-                ListPub.Items.RemoveByKey(CStr(element))
-            Next
-
-            ListPub.EndUpdate()
+            ' ListPub is a virtual list: it is rebuilt, not edited.
             FillPubGrid(combinedID)
 
         End If

@@ -1,0 +1,370 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports BookDB3
+Imports JALVEREN
+
+''' <summary>Cataloguing from the main window: add, edit, delete, combine, categorise, look up, filter.</summary>
+Public Class CatalogTests
+    ''' <summary>A database made through the SYRIRA collections, written to a folder the program opens at start.</summary>
+    Private Function Open(setup As Action) As frmMain
+        Dim dir As String = NewTempDir()
+        ViewOnly = False
+        cAuthors = New clsAuthors : cBooks = New clsBooks : cPubs = New clsPubs : cCats = New clsCats
+        cBorrowers = New clsBorrowers : cLoans = New clsLoans : cLocations = New clsLocations
+        cLocations.LoadFromXML(Path.Combine(dir, "none.xml"))
+        setup()
+        File.WriteAllText(Path.Combine(dir, "Test.BookDB3"), "")
+        cAuthors.WriteXML(Path.Combine(dir, "BDB3_Authors.xml")) : cBooks.WriteXML(Path.Combine(dir, "BDB3_Books.xml"))
+        cPubs.WriteXML(Path.Combine(dir, "BDB3_Publishers.xml")) : cCats.WriteXML(Path.Combine(dir, "BDB3_Categories.xml"))
+        cBorrowers.WriteXML(Path.Combine(dir, "BDB3_Borrowers.xml")) : cLoans.WriteXML(Path.Combine(dir, "BDB3_Loans.xml"))
+        cLocations.WriteXML(Path.Combine(dir, "BDB3_Locations.xml"))
+        SettingsOpening(dir)
+        Return StartMain()
+    End Function
+
+    Private Function Author(surname As String, first As String) As Integer
+        Dim a As New clsAuthor With {.Surname = surname, .FirstNames = first}
+        cAuthors.AddAuthor(a)
+        Return a.ID
+    End Function
+
+    Private Function Pub(title As String) As Integer
+        Dim p As New clsPub With {.Title = title}
+        cPubs.AddPub(p)
+        Return p.ID
+    End Function
+
+    Private Function Book(title As String, pubID As Integer, ParamArray authorIDs As Integer()) As clsBook
+        Dim b As New clsBook With {.Title = title, .PubCode = pubID}
+        For Each a As Integer In authorIDs : b.AddAuthorID(a) : Next
+        cBooks.AddBook(b)
+        Return b
+    End Function
+
+    ''' <summary>Answers the next shows of one dialog in turn, each answer registered after the one before.</summary>
+    Private Sub Answer(Of T As Form)(ParamArray steps As Action(Of T)())
+        Dim i As Integer = 0
+        Dim nextOne As Action = Nothing
+        nextOne = Sub() WhenShown(Of T)(Sub(d)
+                                            i += 1
+                                            steps(i - 1)(d)
+                                            If i < steps.Length Then nextOne()
+                                        End Sub)
+        nextOne()
+    End Sub
+
+    Private Sub Raise(c As Control, method As String, e As EventArgs)
+        c.GetType.GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
+        Pump(100)
+    End Sub
+
+    ''' <summary>Selects and focuses these rows, as clicks would.</summary>
+    Private Sub SelectRows(list As ListView, ParamArray rows As Integer())
+        list.SelectedIndices.Clear()
+        For Each r As Integer In rows : list.SelectedIndices.Add(r) : Next
+        list.FocusedItem = list.Items(rows(0))
+    End Sub
+
+    Private Sub Enter(box As TextBox, text As String, save As Button)
+        box.Text = text
+        save.PerformClick()
+    End Sub
+
+    Private Function Rows(list As ListView) As List(Of String)
+        Return Enumerable.Range(0, list.Items.Count).Select(Function(i) list.Items(i).Text).ToList
+    End Function
+
+    <Fact>
+    Public Sub AddAndEditAuthorPublisherCategoryFromTheirTabs()
+        Dim f As frmMain = Open(Sub() Exit Sub)
+        Try
+            f.TabControl1.SelectedTab = f.tabAuthors
+            Answer(Of frmAuthor)(Sub(d)
+                                     d.txtSurname.Text = "Austen" : d.txtFirstnames.Text = "Jane" : d.cmdSave.PerformClick()
+                                 End Sub, Sub(d) d.cmdAbort.PerformClick())
+            f.cmdAddNew.PerformClick()
+            Assert.Equal({"Austen, Jane"}, Rows(f.ListAuthors))
+            Assert.Equal("Authors (1)", f.tabAuthors.Text)
+            SelectRows(f.ListAuthors, 0)
+            Answer(Of frmAuthor)(Sub(d) Enter(d.txtFirstnames, "J.", d.cmdSave))
+            Raise(f.ListAuthors, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal({"Austen, J."}, Rows(f.ListAuthors))
+
+            f.TabControl1.SelectedTab = f.tabPub
+            Answer(Of frmPub)(Sub(d) Enter(d.txtPubTitle, "Penguin", d.cmdSave), Sub(d) d.cmdAbort.PerformClick())
+            f.cmdAddNew.PerformClick()
+            Assert.Equal("Publishers - (1)", f.tabPub.Text)
+            SelectRows(f.ListPub, 0)
+            Answer(Of frmPub)(Sub(d) Enter(d.txtPubTitle, "Penguin Books", d.cmdSave))
+            Raise(f.ListPub, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal({"Penguin Books"}, Rows(f.ListPub))
+
+            f.TabControl1.SelectedTab = f.tabCat
+            Answer(Of frmCat)(Sub(d) Enter(d.txtCatTitle, "SF", d.cmdSave), Sub(d) d.cmdAbort.PerformClick())
+            f.cmdAddNew.PerformClick()
+            Assert.Equal("Categories (1)", f.tabCat.Text)
+            SelectRows(f.ListCat, 0)
+            Answer(Of frmCat)(Sub(d) Enter(d.txtCatTitle, "Crime", d.cmdSave))
+            Raise(f.ListCat, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal({"Crime"}, Rows(f.ListCat))
+            Assert.True(f.Enabled)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DuplicateCategoryTitleIsRefused()
+        Dim f As frmMain = Open(Sub() cCats.AddCat("SF"))
+        Try
+            f.TabControl1.SelectedTab = f.tabCat
+            Dim seen As New List(Of String)
+            Answer(Of frmCat)(Sub(d)
+                                  AnswerMessageBox("OK", seen)
+                                  d.txtCatTitle.Text = "SF" : d.cmdSave.PerformClick()
+                                  d.cmdAbort.PerformClick()
+                              End Sub)
+            f.cmdAddNew.PerformClick()
+            Assert.StartsWith("That category already exists", seen.Single)
+            Assert.Equal({"SF"}, Rows(f.ListCat))
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeleteKeyErasesTheRecordOnEachTab()
+        Dim borrID As Integer
+        Dim f As frmMain = Open(Sub()
+                                    Dim austen As Integer = Author("Austen", "Jane"), penguin As Integer = Pub("Penguin")
+                                    Book("Emma", penguin, austen) : Book("Persuasion", penguin, austen)
+                                    Book("Dune", Pub("Ace"), Author("Herbert", "Frank"))
+                                    cCats.AddCat("SF")
+                                    Dim b As New clsBorrower With {.Surname = "Lee", .FirstName = "Ann"}
+                                    cBorrowers.AddBorrower(b) : borrID = b.ID
+                                    For i As Integer = 1 To 2
+                                        cLoans.AddLoan(New clsLoan With {.BorrowerID = b.ID, .DateLent = Today.AddDays(-9), .DateReturned = Today})
+                                    Next
+                                End Sub)
+        Try
+            Dim del As New KeyEventArgs(Keys.Delete)
+            f.TabControl1.SelectedTab = f.tabAuthors
+            SelectRows(f.ListAuthors, 0)
+            AnswerMessageBox("OK")
+            Raise(f.ListAuthors, "OnKeyUp", del)
+            Assert.Equal({"Herbert, Frank"}, Rows(f.ListAuthors))
+            Assert.Equal({"Dune"}, cBooks.Cast(Of clsBook).Select(Function(b) b.Title))
+
+            f.TabControl1.SelectedTab = f.tabPub
+            SelectRows(f.ListPub, Rows(f.ListPub).IndexOf("Ace"))
+            AnswerMessageBox("OK")
+            Raise(f.ListPub, "OnKeyUp", del)
+            Assert.Equal({"Penguin"}, Rows(f.ListPub))
+            Assert.Equal(0, cBooks.Count)
+
+            f.TabControl1.SelectedTab = f.tabCat
+            SelectRows(f.ListCat, 0)
+            AnswerMessageBox("OK")
+            Raise(f.ListCat, "OnKeyUp", del)
+            Assert.Empty(Rows(f.ListCat))
+
+            f.TabControl1.SelectedTab = f.tabBorr
+            SelectRows(f.ListBorr, 0)
+            AnswerMessageBox("OK")
+            Raise(f.ListBorr, "OnKeyUp", del)
+            Assert.Empty(Rows(f.ListBorr))
+            Assert.False(cLoans.Cast(Of clsLoan).Any(Function(l) l.BorrowerID = borrID))
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BorrowerWithALoanOutIsNotDeleted()
+        Dim f As frmMain = Open(Sub()
+                                    Dim b As New clsBorrower With {.Surname = "Lee", .FirstName = "Ann"}
+                                    cBorrowers.AddBorrower(b)
+                                    cLoans.AddLoan(New clsLoan With {.BorrowerID = b.ID, .DateLent = Today, .DateReturned = Date.FromOADate(0)})
+                                End Sub)
+        Try
+            f.TabControl1.SelectedTab = f.tabBorr
+            SelectRows(f.ListBorr, 0)
+            Dim seen As New List(Of String)
+            AnswerMessageBox("OK", seen)
+            Raise(f.ListBorr, "OnKeyUp", New KeyEventArgs(Keys.Delete))
+            Assert.StartsWith("You can't delete a borrower with active loans", seen.Single)
+            Assert.Equal(1, f.ListBorr.Items.Count)
+            Assert.Equal(1, cBorrowers.Count)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CombiningAuthorsLeavesEachBookWithTheKeptAuthorOnly()
+        Dim kept, gone As Integer
+        Dim f As frmMain = Open(Sub()
+                                    kept = Author("Austen", "Jane") : gone = Author("Austen", "J")
+                                    Book("Emma", 0, gone) : Book("Persuasion", 0, kept) : Book("Letters", 0, kept, gone)
+                                End Sub)
+        Try
+            f.TabControl1.SelectedTab = f.tabAuthors
+            SelectRows(f.ListAuthors, 0, 1)
+            Answer(Of frmCombine)(Sub(d)
+                                      AllControls(d).OfType(Of RadioButton).First(Function(r) r.Text = "Austen, Jane").PerformClick()
+                                      d.cmdCombine.PerformClick()
+                                  End Sub)
+            f.CombineAuthors.PerformClick()
+            Assert.True(f.Enabled)
+            Assert.Equal({"Austen, Jane"}, Rows(f.ListAuthors))
+            For Each b As clsBook In cBooks
+                Assert.Equal(1, b.AuthorCount)
+                Assert.Equal(kept, b.AuthorCode)
+            Next
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CombiningPublishersKeepsOne()
+        Dim f As frmMain = Open(Sub()
+                                    Book("Emma", Pub("Penguin")) : Book("Dune", Pub("Penguin Books"))
+                                End Sub)
+        Try
+            f.TabControl1.SelectedTab = f.tabPub
+            SelectRows(f.ListPub, 0, 1)
+            Answer(Of frmCombine)(Sub(d)
+                                      AllControls(d).OfType(Of RadioButton).First(Function(r) r.Text = "Penguin").PerformClick()
+                                      d.cmdCombine.PerformClick()
+                                  End Sub)
+            f.ctxCombinePub.PerformClick()
+            Assert.Equal({"Penguin"}, Rows(f.ListPub))
+            Assert.Equal("Publishers - (1)", f.tabPub.Text)
+            Assert.All(cBooks.Cast(Of clsBook), Sub(b) Assert.Equal("Penguin", cPubs.PubByID(b.PubCode).Title))
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AddSelectedBooksToCategory()
+        Dim f As frmMain = Open(Sub()
+                                    Book("Dune", 0) : Book("Emma", 0) : Book("Solaris", 0)
+                                    cCats.AddCat("SF")
+                                End Sub)
+        Try
+            SelectRows(f.ListBooks, 0, 2)
+            WhenShown(Function(d) TypeOf d IsNot frmMain,
+                      Sub(d)
+                          AllControls(d).OfType(Of TextBox).First.Text = "SF"
+                          ClickButton(d, "OK")
+                      End Sub)
+            f.ctxAddBooksToCat.PerformClick()
+            Dim sf As Integer = cCats.CatIDByTitle("SF")
+            Assert.Equal({"Dune", "Solaris"}, cBooks.Cast(Of clsBook).Where(Function(b) b.InCat(sf)).Select(Function(b) b.Title).OrderBy(Function(t) t))
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' This Mono runs a URL given to shell execute as a program looked up on PATH (its xdg-open
+    ''' fallback is never reached), so a script is put both at bin/xdg-open and at bin/URL.
+    ''' </summary>
+    <Fact>
+    Public Sub LookUpTitleAndAuthorSearchTheirOwnColumn()
+        Dim bin As String = NewTempDir(), log As String = Path.Combine(bin, "urls.txt")
+        Dim titleUrl As String = "https://www.amazon.com/s?k=Emma&tag=YOUR_ASSOCIATE_TAG"
+        Dim authorUrl As String = "http://www.librarything.com/search_works.php?searchbox=Austen,+Jane&Search=Search"
+        For Each script As String In {"xdg-open", titleUrl, authorUrl}
+            Dim file As String = bin & "/" & script
+            Directory.CreateDirectory(Path.GetDirectoryName(file))
+            IO.File.WriteAllText(file, "#!/bin/sh" & vbLf & "echo ""$0 $1"" >> '" & log & "'" & vbLf)
+            Process.Start("chmod", "+x '" & file & "'").WaitForExit()
+        Next
+        Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+        Dim f As frmMain = Open(Sub() Book("Emma", 0, Author("Austen", "Jane")))
+        Try
+            SelectRows(f.ListBooks, 0)
+            f.ctxTitleOnAmazon.PerformClick()
+            f.ctxAuthorOnLT.PerformClick()
+            Dim until As Date = Now.AddSeconds(10)
+            Do Until (File.Exists(log) AndAlso File.ReadAllLines(log).Length >= 2) OrElse Now > until
+                Pump(100)
+            Loop
+            Dim opened As String = File.ReadAllText(log)
+            Assert.Contains(titleUrl, opened)
+            Assert.Contains(authorUrl, opened)
+            Assert.False(f.ctxTitleLOC.Available Or f.ctxAuthorOnNLA.Available)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TextFilterShowsTheMatchingRowsOnEachTab()
+        Dim f As frmMain = Open(Sub()
+                                    Author("Austen", "Jane") : Author("Herbert", "Frank")
+                                    Pub("Penguin") : Pub("Ace")
+                                    cCats.AddCat("Crime") : cCats.AddCat("SF")
+                                    cBorrowers.AddBorrower(New clsBorrower With {.Surname = "Lee", .FirstName = "Ann"})
+                                    cBorrowers.AddBorrower(New clsBorrower With {.Surname = "Roe", .FirstName = "Jo"})
+                                End Sub)
+        Try
+            f.TabControl1.SelectedTab = f.tabAuthors
+            f.txtFilter.Text = "herb"
+            f.cmdApply.PerformClick()
+            Assert.Equal({"Herbert, Frank"}, Rows(f.ListAuthors))
+            f.txtFilter.Text = "ac"
+            f.cmdApply.PerformClick()
+            f.TabControl1.SelectedTab = f.tabPub
+            Assert.Equal({"Ace"}, Rows(f.ListPub))
+            f.txtFilter.Text = "sf"
+            f.cmdApply.PerformClick()
+            f.TabControl1.SelectedTab = f.tabCat
+            Assert.Equal({"SF"}, Rows(f.ListCat))
+            f.txtFilter.Text = "roe"
+            f.cmdApply.PerformClick()
+            f.TabControl1.SelectedTab = f.tabBorr
+            Assert.Equal(1, f.ListBorr.Items.Count)
+            f.cmdClear.PerformClick()
+            Assert.Equal(2, f.ListBorr.Items.Count)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BookFilterOnTextCategoryAndLocation()
+        Dim f As frmMain = Open(Sub()
+                                    cCats.AddCat("SF")
+                                    Dim sf As Integer = cCats.CatIDByTitle("SF"), shelf As Integer = cLocations.LocationByIndex(3).ID
+                                    Dim austen As Integer = Author("Austen", "Jane")
+                                    Book("Emma", 0, austen)
+                                    Book("Persuasion", 0, austen).AddCategory(sf)
+                                    Book("Dune", 0, Author("Herbert", "Frank")).AddCategory(sf)
+                                    cBooks.Cast(Of clsBook).First(Function(b) b.Title = "Dune").AddCopy(New clsCopy With {.LocationID = shelf})
+                                End Sub)
+        Try
+            f.txtFilter.Text = "aust"
+            f.cmdApply.PerformClick()
+            Assert.Equal({"Emma", "Persuasion"}, Rows(f.ListBooks).OrderBy(Function(t) t))
+            Assert.Equal("Books (2)", f.tabBooks.Text)
+            f.cmbCategory.SelectedIndex = f.cmbCategory.FindStringExact("SF")
+            f.cmdApply.PerformClick()
+            Assert.Equal({"Persuasion"}, Rows(f.ListBooks))
+            f.txtFilter.Text = ""
+            f.cmbLocation.SelectedIndex = f.cmbLocation.FindStringExact("Location 3")
+            f.cmdApply.PerformClick()
+            Assert.Equal({"Dune"}, Rows(f.ListBooks))
+            f.cmdClear.PerformClick()
+            Assert.Equal(3, f.ListBooks.Items.Count)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+End Class
