@@ -6,7 +6,7 @@ Imports JALVEREN
 
 ''' <summary>Cataloguing from the main window: add, edit, delete, combine, categorise, look up, filter.</summary>
 Public Class CatalogTests
-    ''' <summary>A database made through the SYRIRA collections, written to a folder the program opens at start.</summary>
+    ''' <summary>A database made through the SYRIRA collections, in the folder the program opens at start.</summary>
     Private Function Open(setup As Action) As frmMain
         Dim dir As String = NewTempDir()
         ViewOnly = False
@@ -15,10 +15,10 @@ Public Class CatalogTests
         cLocations.LoadFromXML(Path.Combine(dir, "none.xml"))
         setup()
         File.WriteAllText(Path.Combine(dir, "Test.BookDB3"), "")
-        cAuthors.WriteXML(Path.Combine(dir, "BDB3_Authors.xml")) : cBooks.WriteXML(Path.Combine(dir, "BDB3_Books.xml"))
-        cPubs.WriteXML(Path.Combine(dir, "BDB3_Publishers.xml")) : cCats.WriteXML(Path.Combine(dir, "BDB3_Categories.xml"))
-        cBorrowers.WriteXML(Path.Combine(dir, "BDB3_Borrowers.xml")) : cLoans.WriteXML(Path.Combine(dir, "BDB3_Loans.xml"))
-        cLocations.WriteXML(Path.Combine(dir, "BDB3_Locations.xml"))
+        Dim xml As Func(Of String, String) = Function(n) Path.Combine(dir, "BDB3_" & n & ".xml")
+        cAuthors.WriteXML(xml("Authors")) : cBooks.WriteXML(xml("Books")) : cPubs.WriteXML(xml("Publishers"))
+        cCats.WriteXML(xml("Categories")) : cBorrowers.WriteXML(xml("Borrowers")) : cLoans.WriteXML(xml("Loans"))
+        cLocations.WriteXML(xml("Locations"))
         SettingsOpening(dir)
         Return StartMain()
     End Function
@@ -35,6 +35,12 @@ Public Class CatalogTests
         Return p.ID
     End Function
 
+    Private Function Borrower(surname As String) As Integer
+        Dim b As New clsBorrower With {.Surname = surname, .FirstName = "Ann"}
+        cBorrowers.AddBorrower(b)
+        Return b.ID
+    End Function
+
     Private Function Book(title As String, pubID As Integer, ParamArray authorIDs As Integer()) As clsBook
         Dim b As New clsBook With {.Title = title, .PubCode = pubID}
         For Each a As Integer In authorIDs : b.AddAuthorID(a) : Next
@@ -42,7 +48,7 @@ Public Class CatalogTests
         Return b
     End Function
 
-    ''' <summary>Answers the next shows of one dialog in turn, each answer registered after the one before.</summary>
+    ''' <summary>Answers the next shows of a dialog in turn, each registered once the one before ran.</summary>
     Private Sub Answer(Of T As Form)(ParamArray steps As Action(Of T)())
         Dim i As Integer = 0
         Dim nextOne As Action = Nothing
@@ -69,6 +75,26 @@ Public Class CatalogTests
     Private Sub Enter(box As TextBox, text As String, save As Button)
         box.Text = text
         save.PerformClick()
+    End Sub
+
+    ''' <summary>Selects the row and presses Delete, answering the message box (its text goes to seen).</summary>
+    Private Sub PressDelete(list As ListView, row As Integer, Optional seen As List(Of String) = Nothing)
+        SelectRows(list, row)
+        AnswerMessageBox("OK", seen)
+        Raise(list, "OnKeyUp", New KeyEventArgs(Keys.Delete))
+    End Sub
+
+    Private Sub Filter(f As frmMain, text As String)
+        f.txtFilter.Text = text
+        f.cmdApply.PerformClick()
+    End Sub
+
+    ''' <summary>Answers frmCombine: keep the record of this title.</summary>
+    Private Sub Keep(title As String)
+        Answer(Of frmCombine)(Sub(d)
+                                  AllControls(d).OfType(Of RadioButton).First(Function(r) r.Text = title).PerformClick()
+                                  d.cmdCombine.PerformClick()
+                              End Sub)
     End Sub
 
     Private Function Rows(list As ListView) As List(Of String)
@@ -136,43 +162,34 @@ Public Class CatalogTests
     <Fact>
     Public Sub DeleteKeyErasesTheRecordOnEachTab()
         Dim borrID As Integer
-        Dim f As frmMain = Open(Sub()
-                                    Dim austen As Integer = Author("Austen", "Jane"), penguin As Integer = Pub("Penguin")
-                                    Book("Emma", penguin, austen) : Book("Persuasion", penguin, austen)
-                                    Book("Dune", Pub("Ace"), Author("Herbert", "Frank"))
-                                    cCats.AddCat("SF")
-                                    Dim b As New clsBorrower With {.Surname = "Lee", .FirstName = "Ann"}
-                                    cBorrowers.AddBorrower(b) : borrID = b.ID
-                                    For i As Integer = 1 To 2
-                                        cLoans.AddLoan(New clsLoan With {.BorrowerID = b.ID, .DateLent = Today.AddDays(-9), .DateReturned = Today})
-                                    Next
-                                End Sub)
+        Dim f As frmMain = Open(
+            Sub()
+                Dim austen As Integer = Author("Austen", "Jane"), penguin As Integer = Pub("Penguin")
+                Book("Emma", penguin, austen) : Book("Persuasion", penguin, austen)
+                Book("Dune", Pub("Ace"), Author("Herbert", "Frank"))
+                cCats.AddCat("SF")
+                borrID = Borrower("Lee")
+                For i As Integer = 1 To 2
+                cLoans.AddLoan(New clsLoan With {.BorrowerID = borrID, .DateLent = Today.AddDays(-9), .DateReturned = Today})
+                Next
+            End Sub)
         Try
-            Dim del As New KeyEventArgs(Keys.Delete)
             f.TabControl1.SelectedTab = f.tabAuthors
-            SelectRows(f.ListAuthors, 0)
-            AnswerMessageBox("OK")
-            Raise(f.ListAuthors, "OnKeyUp", del)
+            PressDelete(f.ListAuthors, 0)
             Assert.Equal({"Herbert, Frank"}, Rows(f.ListAuthors))
             Assert.Equal({"Dune"}, cBooks.Cast(Of clsBook).Select(Function(b) b.Title))
 
             f.TabControl1.SelectedTab = f.tabPub
-            SelectRows(f.ListPub, Rows(f.ListPub).IndexOf("Ace"))
-            AnswerMessageBox("OK")
-            Raise(f.ListPub, "OnKeyUp", del)
+            PressDelete(f.ListPub, Rows(f.ListPub).IndexOf("Ace"))
             Assert.Equal({"Penguin"}, Rows(f.ListPub))
             Assert.Equal(0, cBooks.Count)
 
             f.TabControl1.SelectedTab = f.tabCat
-            SelectRows(f.ListCat, 0)
-            AnswerMessageBox("OK")
-            Raise(f.ListCat, "OnKeyUp", del)
+            PressDelete(f.ListCat, 0)
             Assert.Empty(Rows(f.ListCat))
 
             f.TabControl1.SelectedTab = f.tabBorr
-            SelectRows(f.ListBorr, 0)
-            AnswerMessageBox("OK")
-            Raise(f.ListBorr, "OnKeyUp", del)
+            PressDelete(f.ListBorr, 0)
             Assert.Empty(Rows(f.ListBorr))
             Assert.False(cLoans.Cast(Of clsLoan).Any(Function(l) l.BorrowerID = borrID))
         Finally
@@ -182,17 +199,11 @@ Public Class CatalogTests
 
     <Fact>
     Public Sub BorrowerWithALoanOutIsNotDeleted()
-        Dim f As frmMain = Open(Sub()
-                                    Dim b As New clsBorrower With {.Surname = "Lee", .FirstName = "Ann"}
-                                    cBorrowers.AddBorrower(b)
-                                    cLoans.AddLoan(New clsLoan With {.BorrowerID = b.ID, .DateLent = Today, .DateReturned = Date.FromOADate(0)})
-                                End Sub)
+        Dim f As frmMain = Open(Sub() cLoans.AddLoan(New clsLoan With {.BorrowerID = Borrower("Lee"), .DateLent = Today, .DateReturned = Date.FromOADate(0)}))
         Try
             f.TabControl1.SelectedTab = f.tabBorr
-            SelectRows(f.ListBorr, 0)
             Dim seen As New List(Of String)
-            AnswerMessageBox("OK", seen)
-            Raise(f.ListBorr, "OnKeyUp", New KeyEventArgs(Keys.Delete))
+            PressDelete(f.ListBorr, 0, seen)
             Assert.StartsWith("You can't delete a borrower with active loans", seen.Single)
             Assert.Equal(1, f.ListBorr.Items.Count)
             Assert.Equal(1, cBorrowers.Count)
@@ -204,17 +215,15 @@ Public Class CatalogTests
     <Fact>
     Public Sub CombiningAuthorsLeavesEachBookWithTheKeptAuthorOnly()
         Dim kept, gone As Integer
-        Dim f As frmMain = Open(Sub()
-                                    kept = Author("Austen", "Jane") : gone = Author("Austen", "J")
-                                    Book("Emma", 0, gone) : Book("Persuasion", 0, kept) : Book("Letters", 0, kept, gone)
-                                End Sub)
+        Dim f As frmMain = Open(
+            Sub()
+                kept = Author("Austen", "Jane") : gone = Author("Austen", "J")
+                Book("Emma", 0, gone) : Book("Persuasion", 0, kept) : Book("Letters", 0, kept, gone)
+            End Sub)
         Try
             f.TabControl1.SelectedTab = f.tabAuthors
             SelectRows(f.ListAuthors, 0, 1)
-            Answer(Of frmCombine)(Sub(d)
-                                      AllControls(d).OfType(Of RadioButton).First(Function(r) r.Text = "Austen, Jane").PerformClick()
-                                      d.cmdCombine.PerformClick()
-                                  End Sub)
+            Keep("Austen, Jane")
             f.CombineAuthors.PerformClick()
             Assert.True(f.Enabled)
             Assert.Equal({"Austen, Jane"}, Rows(f.ListAuthors))
@@ -229,16 +238,14 @@ Public Class CatalogTests
 
     <Fact>
     Public Sub CombiningPublishersKeepsOne()
-        Dim f As frmMain = Open(Sub()
-                                    Book("Emma", Pub("Penguin")) : Book("Dune", Pub("Penguin Books"))
-                                End Sub)
+        Dim f As frmMain = Open(
+            Sub()
+                Book("Emma", Pub("Penguin")) : Book("Dune", Pub("Penguin Books"))
+            End Sub)
         Try
             f.TabControl1.SelectedTab = f.tabPub
             SelectRows(f.ListPub, 0, 1)
-            Answer(Of frmCombine)(Sub(d)
-                                      AllControls(d).OfType(Of RadioButton).First(Function(r) r.Text = "Penguin").PerformClick()
-                                      d.cmdCombine.PerformClick()
-                                  End Sub)
+            Keep("Penguin")
             f.ctxCombinePub.PerformClick()
             Assert.Equal({"Penguin"}, Rows(f.ListPub))
             Assert.Equal("Publishers - (1)", f.tabPub.Text)
@@ -250,10 +257,11 @@ Public Class CatalogTests
 
     <Fact>
     Public Sub AddSelectedBooksToCategory()
-        Dim f As frmMain = Open(Sub()
-                                    Book("Dune", 0) : Book("Emma", 0) : Book("Solaris", 0)
-                                    cCats.AddCat("SF")
-                                End Sub)
+        Dim f As frmMain = Open(
+            Sub()
+                Book("Dune", 0) : Book("Emma", 0) : Book("Solaris", 0)
+                cCats.AddCat("SF")
+            End Sub)
         Try
             SelectRows(f.ListBooks, 0, 2)
             WhenShown(Function(d) TypeOf d IsNot frmMain,
@@ -269,10 +277,8 @@ Public Class CatalogTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' This Mono runs a URL given to shell execute as a program looked up on PATH (its xdg-open
-    ''' fallback is never reached), so a script is put both at bin/xdg-open and at bin/URL.
-    ''' </summary>
+    ''' <summary>This Mono runs a URL it is to open as a program on PATH (and never reaches its
+    ''' xdg-open fallback), so a recording script sits at bin/xdg-open and at bin/URL.</summary>
     <Fact>
     Public Sub LookUpTitleAndAuthorSearchTheirOwnColumn()
         Dim bin As String = NewTempDir(), log As String = Path.Combine(bin, "urls.txt")
@@ -295,9 +301,8 @@ Public Class CatalogTests
             Do Until (File.Exists(log) AndAlso File.ReadAllLines(log).Length >= 2) OrElse Now > until
                 Pump(100)
             Loop
-            Dim opened As String = File.ReadAllText(log)
-            Assert.Contains(titleUrl, opened)
-            Assert.Contains(authorUrl, opened)
+            Assert.Contains(titleUrl, File.ReadAllText(log))
+            Assert.Contains(authorUrl, File.ReadAllText(log))
             Assert.False(f.ctxTitleLOC.Available Or f.ctxAuthorOnNLA.Available)
         Finally
             Environment.SetEnvironmentVariable("PATH", oldPath)
@@ -307,28 +312,24 @@ Public Class CatalogTests
 
     <Fact>
     Public Sub TextFilterShowsTheMatchingRowsOnEachTab()
-        Dim f As frmMain = Open(Sub()
-                                    Author("Austen", "Jane") : Author("Herbert", "Frank")
-                                    Pub("Penguin") : Pub("Ace")
-                                    cCats.AddCat("Crime") : cCats.AddCat("SF")
-                                    cBorrowers.AddBorrower(New clsBorrower With {.Surname = "Lee", .FirstName = "Ann"})
-                                    cBorrowers.AddBorrower(New clsBorrower With {.Surname = "Roe", .FirstName = "Jo"})
-                                End Sub)
+        Dim f As frmMain = Open(
+            Sub()
+                Author("Austen", "Jane") : Author("Herbert", "Frank")
+                Pub("Penguin") : Pub("Ace")
+                cCats.AddCat("Crime") : cCats.AddCat("SF")
+                Borrower("Lee") : Borrower("Roe")
+            End Sub)
         Try
             f.TabControl1.SelectedTab = f.tabAuthors
-            f.txtFilter.Text = "herb"
-            f.cmdApply.PerformClick()
+            Filter(f, "herb")
             Assert.Equal({"Herbert, Frank"}, Rows(f.ListAuthors))
-            f.txtFilter.Text = "ac"
-            f.cmdApply.PerformClick()
+            Filter(f, "ac")
             f.TabControl1.SelectedTab = f.tabPub
             Assert.Equal({"Ace"}, Rows(f.ListPub))
-            f.txtFilter.Text = "sf"
-            f.cmdApply.PerformClick()
+            Filter(f, "sf")
             f.TabControl1.SelectedTab = f.tabCat
             Assert.Equal({"SF"}, Rows(f.ListCat))
-            f.txtFilter.Text = "roe"
-            f.cmdApply.PerformClick()
+            Filter(f, "roe")
             f.TabControl1.SelectedTab = f.tabBorr
             Assert.Equal(1, f.ListBorr.Items.Count)
             f.cmdClear.PerformClick()
@@ -340,26 +341,26 @@ Public Class CatalogTests
 
     <Fact>
     Public Sub BookFilterOnTextCategoryAndLocation()
-        Dim f As frmMain = Open(Sub()
-                                    cCats.AddCat("SF")
-                                    Dim sf As Integer = cCats.CatIDByTitle("SF"), shelf As Integer = cLocations.LocationByIndex(3).ID
-                                    Dim austen As Integer = Author("Austen", "Jane")
-                                    Book("Emma", 0, austen)
-                                    Book("Persuasion", 0, austen).AddCategory(sf)
-                                    Book("Dune", 0, Author("Herbert", "Frank")).AddCategory(sf)
-                                    cBooks.Cast(Of clsBook).First(Function(b) b.Title = "Dune").AddCopy(New clsCopy With {.LocationID = shelf})
-                                End Sub)
+        Dim f As frmMain = Open(
+            Sub()
+                cCats.AddCat("SF")
+                Dim sf As Integer = cCats.CatIDByTitle("SF"), shelf As Integer = cLocations.LocationByIndex(3).ID
+                Dim austen As Integer = Author("Austen", "Jane")
+                Book("Emma", 0, austen)
+                Book("Persuasion", 0, austen).AddCategory(sf)
+                Dim dune As clsBook = Book("Dune", 0, Author("Herbert", "Frank"))
+                dune.AddCategory(sf)
+                dune.AddCopy(New clsCopy With {.LocationID = shelf})
+            End Sub)
         Try
-            f.txtFilter.Text = "aust"
-            f.cmdApply.PerformClick()
+            Filter(f, "aust")
             Assert.Equal({"Emma", "Persuasion"}, Rows(f.ListBooks).OrderBy(Function(t) t))
             Assert.Equal("Books (2)", f.tabBooks.Text)
             f.cmbCategory.SelectedIndex = f.cmbCategory.FindStringExact("SF")
-            f.cmdApply.PerformClick()
+            Filter(f, "aust")
             Assert.Equal({"Persuasion"}, Rows(f.ListBooks))
-            f.txtFilter.Text = ""
             f.cmbLocation.SelectedIndex = f.cmbLocation.FindStringExact("Location 3")
-            f.cmdApply.PerformClick()
+            Filter(f, "")
             Assert.Equal({"Dune"}, Rows(f.ListBooks))
             f.cmdClear.PerformClick()
             Assert.Equal(3, f.ListBooks.Items.Count)
