@@ -21,6 +21,7 @@ Partial Friend Class frmMain
         Dim FileName As String = ""
         Dim strmData As StreamWriter
         Dim i As Integer, idx As Integer
+        Dim sCats As String
         Dim CurDir As String
         CurDir = FileSystem.CurDir()
 
@@ -37,7 +38,7 @@ Partial Friend Class frmMain
                     ' the same way.
                     If auth.ID <= 0 Then Exit For
                     If Not auth.Deleted Then
-                        strmData.WriteLine(Trim(auth.Surname), auth.FirstNames)
+                        strmData.WriteLine(CsvField(auth.Surname) & "," & CsvField(auth.FirstNames))
                     End If
                 Next
                 strmData.Close()
@@ -45,51 +46,52 @@ Partial Friend Class frmMain
                 FileName = Path.Combine(CurDir, "BookList.txt")
                 strmData = cFile.OpenOutputUnicodeStream(FileName)
                 'order of these fields has to follow same as import function in ImportCSV module
-                strmData.Write("Title", "Surname", "FirstNames", "2ndSurname", "2ndFirstNames", "Publisher")
-                strmData.Write("Categories", "ISBN", "Description", "Published")
-                strmData.Write("Date Added", "Format")
-                strmData.WriteLine("Cost", "Readinglevel", "OriginalTitle", "Language", "CallNum", "Pages")
+                strmData.Write("Title,Surname,FirstNames,2ndSurname,2ndFirstNames,Publisher,")
+                strmData.Write("Categories,ISBN,Description,Published,")
+                strmData.Write("Date Added,Format,")
+                strmData.WriteLine("Cost,Readinglevel,OriginalTitle,Language,CallNum,Pages")
                 For i = 1 To cBooks.Count
                     bk = cBooks.BookByIndex(i)
                     ' Book export skips records whose ID is not positive and goes on to the next
                     ' one, unlike the other lists, which stop at the first such record.
                     If bk.ID > 0 Then
                         If Not bk.Deleted Then
-                            strmData.Write(cText.TrimcTrim(bk.Title))
+                            strmData.Write(CsvField(bk.Title) & ",")
                             auth = cAuthors.AuthorByID(bk.AuthorCode)
-                            strmData.Write(cText.TrimcTrim(auth.Surname))
-                            strmData.Write(cText.TrimcTrim(auth.FirstNames))
+                            strmData.Write(CsvField(auth.Surname) & ",")
+                            strmData.Write(CsvField(auth.FirstNames) & ",")
                             auth = cAuthors.AuthorByID(CInt(bk.SecondAuthorCode))
-                            ' An ID of -1 means the book has no second author. Two blank fields
-                            ' are then written so the publisher and later fields stay in the
-                            ' columns the import expects.
-                            If auth.ID <> -1 Then
-                                strmData.Write(cText.TrimcTrim(auth.Surname))
-                                strmData.Write(cText.TrimcTrim(auth.FirstNames))
+                            ' With no second author the lookup gives a blank author with ID 0. Two
+                            ' blank fields are then written so the publisher and later fields stay
+                            ' in the columns the import expects.
+                            If auth.ID > 0 Then
+                                strmData.Write(CsvField(auth.Surname) & ",")
+                                strmData.Write(CsvField(auth.FirstNames) & ",")
                             Else
-                                strmData.Write(" ")
-                                strmData.Write(" ")
+                                strmData.Write(",")
+                                strmData.Write(",")
                             End If
                             pub = cPubs.PubByID(bk.PubCode)
-                            strmData.Write(cText.TrimcTrim(pub.Title))
-                            ' Every category but the last is written with a trailing ";". When the
-                            ' loop ends, idx equals CatCount, so the next line writes the last
-                            ' category alone. Example: 3 categories gives "A;", "B;" and then "C".
+                            strmData.Write(CsvField(pub.Title) & ",")
+                            ' Every category but the last is followed by ";" and all go in one
+                            ' field. Example: 3 categories gives "A;B;C", none gives "".
+                            sCats = ""
                             For idx = 1 To bk.CatCount() - 1
-                                strmData.Write(cCats.CatByID(bk.CatByIndex(idx).ID).Title & ";")
+                                sCats = sCats & cCats.CatByID(bk.CatByIndex(idx).ID).Title & ";"
                             Next
-                            strmData.Write(cCats.CatByID(bk.CatByIndex(idx).ID).Title)
-                            strmData.Write(cText.TrimcTrim(bk.ISBN))
-                            strmData.Write(cText.TrimcTrim(bk.Desc))
-                            strmData.Write(cText.TrimcTrim(bk.PubYear))
-                            strmData.Write(cText.TrimcTrim(CStr(bk.DateAdded)))
-                            strmData.Write(cText.TrimcTrim(CStr(bk.BookFormat)))
-                            strmData.Write(cText.TrimcTrim(CStr(bk.Cost)))
-                            strmData.Write(cText.TrimcTrim(bk.ReadingLevel))
-                            strmData.Write(cText.TrimcTrim(bk.OriginalTitle))
-                            strmData.Write(cText.TrimcTrim(bk.Language))
-                            strmData.Write(cText.TrimcTrim(bk.CallNum))
-                            strmData.WriteLine(cText.TrimcTrim(bk.Pages))
+                            If bk.CatCount() > 0 Then sCats = sCats & cCats.CatByID(bk.CatByIndex(idx).ID).Title
+                            strmData.Write(CsvField(sCats) & ",")
+                            strmData.Write(CsvField(bk.ISBN) & ",")
+                            strmData.Write(CsvField(bk.Desc) & ",")
+                            strmData.Write(CsvField(bk.PubYear) & ",")
+                            strmData.Write(CsvField(CStr(bk.DateAdded)) & ",")
+                            strmData.Write(CsvField(CStr(bk.BookFormat)) & ",")
+                            strmData.Write(CsvField(CStr(bk.Cost)) & ",")
+                            strmData.Write(CsvField(bk.ReadingLevel) & ",")
+                            strmData.Write(CsvField(bk.OriginalTitle) & ",")
+                            strmData.Write(CsvField(bk.Language) & ",")
+                            strmData.Write(CsvField(bk.CallNum) & ",")
+                            strmData.WriteLine(CsvField(bk.Pages))
                         End If
                     End If
                 Next
@@ -112,9 +114,9 @@ Partial Friend Class frmMain
                     borr = cBorrowers.BorrowerByIndex(i)
                     If borr.ID <= 0 Then Exit For
                     If Not borr.Deleted Then
-                        strmData.Write(borr.ID)
-                        strmData.Write(Trim(borr.Surname))
-                        strmData.WriteLine(Trim(borr.FirstName))
+                        strmData.Write(borr.ID & ",")
+                        strmData.Write(CsvField(borr.Surname) & ",")
+                        strmData.WriteLine(CsvField(borr.FirstName))
                     End If
                 Next
                 strmData.Close()
@@ -142,6 +144,14 @@ oops:   'could be because file is open elsewhere and already locked - spreadshee
         MsgBox(Err.Description)
         Resume Next
     End Sub
+
+    ''' <summary>
+    ''' One trimmed field in double quotes with inner quotes doubled, as Import CSV reads it back. A
+    ''' line break inside the text becomes a space, since the import takes one record a line.
+    ''' </summary>
+    Private Function CsvField(ByVal Value As String) As String
+        Return Chr(34) & Replace(Replace(cText.TrimcTrim(Value), vbCrLf, " "), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+    End Function
 
     Private Sub Import()
 
@@ -208,7 +218,8 @@ oops:
             BusyMouse()
             ' The loop stops one short of the last element, which is the empty text after a final
             ' CRLF. A last line without a CRLF is therefore not imported. Copies start at element
-            ' 0 because the file has no header line.
+            ' 0 because the file need have no header line; the header Export Copies writes fails to
+            ' convert, and its copy goes to a throw-away blank book.
             For idx = 0 To UBound(lines, 1) - 1
 
                 lstLine = lines(idx)
@@ -278,8 +289,8 @@ oops:
                     If cBorrowers.BorrowerPresent(Trim(parts(0)) & "," & Trim(parts(1))) = -1 Then
                         Borr = New clsBorrower
                         Borr.ID = -1
-                        Borr.FirstName = parts(0)
-                        Borr.Surname = parts(1)
+                        Borr.FirstName = Trim(parts(0))
+                        Borr.Surname = Trim(parts(1))
                         cBorrowers.AddBorrower(Borr)
                     End If
                 End If

@@ -287,18 +287,19 @@ Partial Friend Class frmMain
         ' The file is always written to the database folder.
         sFile = Path.Combine(DBFolder, "Copies.txt")
         Dim oOut = cFile.OpenOutputUnicodeStream(sFile)
-        ' The header names seven columns in the order the fields are written below.
+        ' The header names seven columns in the order the fields are written below; the first six
+        ' are the ones Import Copies reads.
         oOut.WriteLine("ID, BookID, Date, Price, LoanType, Location, Barcode")
         For Each oBook In cBooks
             For Each oCopy In oBook
-                oOut.Write(oCopy.ID)
-                oOut.Write(oCopy.BookID)
-                ' Stored as an OLE Automation date: whole days plus the time of day as a fraction,
-                ' so noon adds .5.
-                oOut.Write(CDbl(oCopy.DateAcquired.ToOADate))
-                oOut.Write(oCopy.Price)
-                oOut.Write(CInt(oCopy.LoanType))
-                oOut.Write(oCopy.LocationID)
+                oOut.Write(oCopy.ID & ",")
+                oOut.Write(oCopy.BookID & ",")
+                ' The date as text in the current culture, which Import Copies converts back.
+                oOut.Write(CStr(oCopy.DateAcquired) & ",")
+                ' Str always writes a "." for the decimals, as Val reads them.
+                oOut.Write(Trim(Str(oCopy.Price)) & ",")
+                oOut.Write(CInt(oCopy.LoanType) & ",")
+                oOut.Write(oCopy.LocationID & ",")
                 oOut.WriteLine(oCopy.Barcode)
             Next
         Next oBook
@@ -432,8 +433,9 @@ ErrHandler:
                 sExportLine = Replace(sExportLine, "@@surname@@", Trim(oAuth.Surname), 1, -1, CompareMethod.Text)
                 sExportLine = Replace(sExportLine, "@@firstnames@@", Trim(oAuth.FirstNames), 1, -1, CompareMethod.Text)
 
-                ' An ID of -1 means no second author, so both second-author tokens become "-".
-                If oAuthor2.ID <> -1 Then
+                ' With no second author the lookup gives a blank author with ID 0, so both
+                ' second-author tokens become "-".
+                If oAuthor2.ID > 0 Then
                     sExportLine = Replace(sExportLine, "@@2ndsurname@@", Trim(oAuthor2.Surname), 1, -1, CompareMethod.Text)
                     sExportLine = Replace(sExportLine, "@@2ndfirstnames@@", Trim(oAuthor2.FirstNames), 1, -1, CompareMethod.Text)
                 Else

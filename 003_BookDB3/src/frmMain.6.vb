@@ -272,6 +272,7 @@ Partial Friend Class frmMain
         Dim bErrorCount As Boolean
         Dim cBackup As clsBackup
         Dim FileSpec As String
+        Dim ToFolder As String
 
         On Error GoTo ErrHandler
 
@@ -294,6 +295,13 @@ Partial Friend Class frmMain
         WriteDatabase()
 
         cBackup = New clsBackup
+        ' The files are copied to the folder the user picks; a cancel counts as a failure.
+        ToFolder = cFileSel.GetPath(cSpecialFolders.MyDocsFolder, True)
+        If ToFolder = "" Then
+            bErrorCount = True
+        ElseIf Not cBackup.CopyFiles(SourcePath, Split(FileSpec, " "), ToFolder) Then
+            bErrorCount = True
+        End If
 
         If Not (bErrorCount) Then
             BackupData = True

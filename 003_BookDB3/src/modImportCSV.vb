@@ -192,7 +192,6 @@ Module modImportCSV
                         End If
                         B.AuthorCode = Author.ID
 
-                        B.SecondAuthorCode = -1
                         ' A second author is attempted only if an other-authors or 2nd-name column
                         ' exists.
                         If OtherAuthorsCol >= 0 Then
@@ -225,9 +224,9 @@ Module modImportCSV
                                     Author.FirstNames = Trim(Left(Temp, InStr(Temp, " ") - 1))
                                 End If
                             End If
-                            ' A second author left as "Unknown" is not stored, and
+                            ' A second author left as "Unknown" or blank is not stored, and
                             ' SecondAuthorCode stays -1.
-                            If Author.Surname <> "Unknown" Then
+                            If Author.Surname <> "Unknown" And Author.Surname <> "" Then
                                 Author.ID = SYRIRA.modShared.cAuthors.AuthorPresent(Author.Surname, Author.FirstNames)
                                 If Author.ID = -1 Then
                                     SYRIRA.modShared.cAuthors.AddAuthor(Author)

@@ -29,7 +29,12 @@ Namespace LibLorbeto.SJFile
         ''' <summary>Opens the file or URL with the system's default handler.</summary>
         Public Sub RunFile(path As String)
             Try
-                Process.Start(New ProcessStartInfo(path) With {.UseShellExecute = True})
+                ' Mono's shell execute runs no handler on Linux, so the desktop's opener is called there.
+                If Environment.OSVersion.Platform = PlatformID.Unix Then
+                    Process.Start(New ProcessStartInfo("xdg-open", """" & path & """") With {.UseShellExecute = False})
+                Else
+                    Process.Start(New ProcessStartInfo(path) With {.UseShellExecute = True})
+                End If
             Catch ex As Exception
                 Global.LibLorbetoWin.Globals.modGlobals.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
             End Try
@@ -54,12 +59,13 @@ Namespace LibLorbeto.SJFile
             End Try
         End Function
 
+        ''' <summary>Lines end in CRLF, as the Windows library writes them and the program's imports split them.</summary>
         Public Function OpenOutputUnicodeStream(path As String) As StreamWriter
-            Return New StreamWriter(path, False, Encoding.UTF8)
+            Return New StreamWriter(path, False, Encoding.UTF8) With {.NewLine = vbCrLf}
         End Function
 
         Public Function OpenOutputAsciiStream(path As String) As StreamWriter
-            Return New StreamWriter(path, False, Encoding.ASCII)
+            Return New StreamWriter(path, False, Encoding.ASCII) With {.NewLine = vbCrLf}
         End Function
 
         ''' <summary>Nothing when the file can't be created.</summary>
