@@ -66,16 +66,16 @@ Namespace LibLorbeto.SJFile
         ''' <summary>Nothing when the file can't be created.</summary>
         Public Function OpenOutputAsciiStream(path As String) As StreamWriter
             Try
-                Return New StreamWriter(path, False, Encoding.ASCII)
+                Return New StreamWriter(path, False, Encoding.ASCII) With {.NewLine = vbCrLf}
             Catch ex As Exception
                 Return Nothing
             End Try
         End Function
 
-        ''' <summary>Nothing when the file can't be created.</summary>
+        ''' <summary>Nothing when the file can't be created. Lines end in CRLF, as the program's imports split them.</summary>
         Public Function CreateOutputUnicodeFile(path As String) As StreamWriter
             Try
-                Return New StreamWriter(path, False, Encoding.UTF8)
+                Return New StreamWriter(path, False, Encoding.UTF8) With {.NewLine = vbCrLf}
             Catch ex As Exception
                 Return Nothing
             End Try
