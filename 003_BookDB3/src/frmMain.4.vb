@@ -401,6 +401,7 @@ oops:
                         If MsgBox(cLang.GetTranslation("This will erase this category. Are you sure?"), MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                             cCats.RemoveCatByID(ThisID)
                             ListCat.Items.RemoveByKey(ThisID)
+                            TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Categories") & " (" & ListCat.Items.Count & ")"
                         End If
                     Case ShowWhat.BorrowerList
 
@@ -424,6 +425,7 @@ oops:
                             Next
                             cBorrowers.RemoveBorrowerByID(ThisID)
                             ListBorr.Items.RemoveByKey(ThisID)
+                            TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Borrowers") & " (" & ListBorr.Items.Count & ")"
                         End If
                         Exit Sub
                 End Select
@@ -538,6 +540,7 @@ oops:
                 TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Categories") & " (" & ListCat.Items.Count & ")"
             End If
         Loop
+        LoadCategoriesIntoList(True)
 
     End Sub
 
@@ -550,6 +553,7 @@ oops:
             BorrowerForm.AddBorrower()
             If Not BorrowerForm.Cancelled Then
                 AddBorrToList(cBorrowers.BorrowerByID(BorrowerForm.EnteredID))
+                TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Borrowers") & " (" & ListBorr.Items.Count & ")"
             End If
         Loop
 

@@ -181,6 +181,7 @@ Partial Friend Class frmMain
         fLoans = New frmLoans
         fLoans.ShowDialog()
         fLoans.Close()
+        ShowCurrentList()
     End Sub
 
     Public Sub mnuNLATitle_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ctxTitleNLA.Click

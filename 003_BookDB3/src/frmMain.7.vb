@@ -462,6 +462,7 @@ Partial Friend Class frmMain
 		ListPub.Items.Clear()
 		ListBorr.Items.Clear()
 		ListCat.Items.Clear()
+		ListLoans.Items.Clear()
 
 		' The combo boxes are cleared under SuppressChange, the same guard used when they are
 		' filled.
