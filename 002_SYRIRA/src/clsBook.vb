@@ -12,6 +12,10 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
     ''' its barcode.
     ''' </summary>
     Public Event RemovedCopy(ID As String, Barcode As String)
+    ''' <summary>
+    ''' Raised once the copy is in the collection, so clsBooks can index its ID and barcode.
+    ''' </summary>
+    Public Event AddedCopy(ID As String, Barcode As String)
 
     Private mvarOriginalTitle As String = "", mvarSubTitle As String = "", mvarISBN As String = "", mvarPubYear As String = "", mvarPubCode As Integer
     Private mvarChildrens As Boolean, mvarEditors As Boolean, mvarFiction As Boolean, mvarBookFormat As Short, mvarShortStories As Boolean
@@ -70,6 +74,7 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
         ID = NewCopy.ID
         If Copies.Contains(ID) Then Copies.Remove(ID)
         Copies.Add(NewCopy, ID, , )
+        RaiseEvent AddedCopy(ID, NewCopy.Barcode)
     End Sub
 
     Public ReadOnly Property CopyByIndex(ByVal Index As Integer) As clsCopy

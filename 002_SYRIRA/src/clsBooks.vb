@@ -36,9 +36,15 @@ Public Class clsBooks
     ''' logged and gives False.
     ''' </summary>
     Public Function AddBook(ByRef Book As clsBook) As Boolean
+        Dim c As clsCopy
         Try
             AddBook = MyBase.Added(Book)
             AddHandler Book.RemovedCopy, AddressOf Book_RemovedCopy
+            ' Copies the book holds already are indexed here, and later ones as they are added.
+            AddHandler Book.AddedCopy, AddressOf Book_AddedCopy
+            For Each c In Book
+                Book_AddedCopy(c.ID, c.Barcode)
+            Next
             mvarDirty = True
         Catch ex As Exception
             cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
@@ -53,7 +59,23 @@ Public Class clsBooks
         RemoveBarcode(Barcode)
     End Sub
 
+    ''' <summary>
+    ''' Both lookups are sets, each entry holding its own key. A blank barcode is not indexed, and
+    ''' one already indexed stays with its first holder.
+    ''' </summary>
+    Private Sub Book_AddedCopy(ByVal ID As Integer, ByVal Barcode As String)
+        If Not CopyIDs.Contains(CStr(ID)) Then CopyIDs.Add(CStr(ID), CStr(ID))
+        If Barcode <> "" And Not BarcodeUsed(Barcode) Then Barcodes.Add(Barcode, Barcode)
+    End Sub
+
+    ''' <summary>
+    ''' The book's copies leave the lookups with it.
+    ''' </summary>
     Public Sub RemoveBookByID(ByVal IDCode As Integer)
+        Dim c As clsCopy
+        For Each c In BookByID(IDCode)
+            Book_RemovedCopy(c.ID, c.Barcode)
+        Next
         RemoveByID(IDCode)
     End Sub
 
@@ -305,13 +327,43 @@ Public Class clsBooks
         Return tmp
     End Function
 
+    ''' <summary>
+    ''' Moves a barcode in the lookup from Oldone to Newone; the caller then stores Newone. Returns
+    ''' False, changing nothing, when Newone is already in use (an unchanged barcode included). A
+    ''' blank Newone is not indexed.
+    ''' </summary>
     Public Function ChangeBarcode(ByVal BookID As Integer, ByVal Oldone As String, ByVal Newone As String) As Boolean
-
+        If BarcodeUsed(Newone) Then Return False
+        RemoveBarcode(Oldone)
+        If Newone <> "" Then Barcodes.Add(Newone, Newone)
+        Return True
     End Function
 
+    Public Function CopyIDUsed(ByVal ID As Integer) As Boolean
+        Return CopyIDs.Contains(CStr(ID))
+    End Function
+
+    ''' <summary>
+    ''' Draws again until no copy of any book holds the value.
+    ''' </summary>
+    Public Function GenerateCopyID() As Integer
+        Dim i As Integer
+        Do
+            i = RandomIDCode(6)
+        Loop While CopyIDUsed(i)
+        Return i
+    End Function
+
+    ''' <summary>
+    ''' The copies of every book, deleted books included.
+    ''' </summary>
     Public ReadOnly Property CopyCount() As Short
         Get
-            Dim Total As Short = -1
+            Dim Total As Short = 0
+            Dim book As clsBook
+            For Each book In colObjects
+                Total = Total + book.CopyCount
+            Next
             Return Total
         End Get
     End Property
