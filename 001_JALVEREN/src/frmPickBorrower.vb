@@ -1,7 +1,10 @@
 Imports SYRIRA
 Friend Class frmPickBorrower
 
-    Public Selected As Integer
+    ''' <summary>
+    ''' Starts at -1, no borrower picked, so closing the dialog with its X reports no pick.
+    ''' </summary>
+    Public Selected As Integer = -1
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 
@@ -71,6 +74,15 @@ L0:
         LibLorbetoWin.Globals.modGlobals.cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
 
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono the end of the dialog once OK or Cancel has hidden it comes as a user close; it
+    ''' goes through with a result set, as only then does Mono enable again the forms the dialog
+    ''' disabled.
+    ''' </summary>
+    Private Sub frmPickBorrower_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing And Not Visible Then DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub frmPickBorrower_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -49,10 +49,15 @@ Public Class clsLoans
   End Property
 #End Region
   ''' <summary>
-  ''' The outstanding index isn't updated here. It catches up at the next load or write.
+  ''' A loan still out is indexed as outstanding at once, so it can be marked returned in the same
+  ''' run. It takes over the entry of any earlier loan of the same borrower and copy.
   ''' </summary>
   Public Function AddLoan(ByRef Loan As clsLoan) As Boolean
-    Return Added(Loan)
+    AddLoan = Added(Loan)
+    If AddLoan And Loan.OnLoan Then
+      RemoveFromOutstanding(Loan.ID)
+      AddToOutstanding(Loan.ID)
+    End If
   End Function
   Public Sub RemoveLoanByID(ByVal IDCode As Integer)
     RemoveByID(IDCode)
@@ -102,7 +107,7 @@ Public Class clsLoans
       End If
     Next
     Individuals = New String() {}
-    ' Needed because AddLoan doesn't maintain the outstanding index.
+    ' Rebuilt once every loan is in, as after a write.
     RecreateUnreturnedIndex()
     Exit Function
 LoadError:
