@@ -86,8 +86,10 @@ Public Class frmCat
 
         mvarCancelled = False
         mvarEnteredID = CurrentID
-        ' The list is re-sorted because a title may have just been set or changed.
+        ' The list is re-sorted and the title index rebuilt because a title may have just been set
+        ' or changed.
         cCats.SortCats()
+        cCats.Reindex()
         Me.Hide()
         Application.DoEvents()
     End Sub
@@ -110,7 +112,14 @@ Public Class frmCat
     Private Sub frmCat_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         ' A user close is handled as Cancel and the form is only hidden, so the caller can still
         ' read the cancelled flag after ShowDialog returns. Other close reasons are let through.
+        ' Under Mono the end of the dialog once Save or ExitForm has hidden it also comes as a user
+        ' close: it goes through with a result set, as only then does Mono enable again the forms
+        ' the dialog disabled.
         If e.CloseReason = CloseReason.UserClosing Then
+            If Not Visible Then
+                DialogResult = DialogResult.Cancel
+                Exit Sub
+            End If
             Call ExitForm()
             e.Cancel = True
         End If

@@ -69,8 +69,13 @@ Public Class frmCopy
 		Editing = False
 
         Dim NewCopy As New clsCopy
-		' Allow BookID as copy ID for first copy only
-        If cBooks.BookByID(CInt(BookID)).CopyCount = 0 Then NewCopy.ID = CInt(BookID)
+		' Allow BookID as copy ID for first copy only, unless another copy holds it; any other new
+		' copy takes a free ID.
+        If cBooks.BookByID(CInt(BookID)).CopyCount = 0 And Not cBooks.CopyIDUsed(CInt(BookID)) Then
+            NewCopy.ID = CInt(BookID)
+        Else
+            NewCopy.ID = cBooks.GenerateCopyID()
+        End If
 		' The new copy is attached to the book before the dialog opens, so CurrentID points at a
 		' stored copy. ExitForm removes it again if the user abandons the form.
 		cBooks.BookByID(CInt(BookID)).AddCopy(NewCopy)
@@ -128,6 +133,9 @@ Public Class frmCopy
 			End If
 			.DateAcquired = DateValue(lblDateAcquired.Text)
 			.Price = cMath.fCur(txtPrice.Text)
+			' cBooks moves the barcode lookup over first; it refuses an unchanged barcode, which
+			' then needs no storing.
+			If cBooks.ChangeBarcode(CurrentBookID, .Barcode, txtBarcode.Text) Then .SetBarcodeByCCopiesOnly(txtBarcode.Text)
 		End With
 		cBooks.BookByID(CStr(CurrentBookID)).AddCopy(iChild)
 		mvarEnteredID = iChild.ID
@@ -197,10 +205,16 @@ error_Renamed:
 	
 	Private Sub frmCopy_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 		' A user close is cancelled and routed through ExitForm. This removes an abandoned new
-		' copy and hides the form instead of closing it.
+		' copy and hides the form instead of closing it. Under Mono the end of the dialog once Save
+		' or ExitForm has hidden it also comes as a user close: it goes through with a result set,
+		' as only then does Mono enable again the forms the dialog disabled.
 		If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
-			e.Cancel = True
-			ExitForm()
+			If Me.Visible Then
+				e.Cancel = True
+				ExitForm()
+			Else
+				Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+			End If
 		End If
 	End Sub
 	
@@ -233,7 +247,8 @@ error_Renamed:
         Try
             cmbLocation.Items.Clear()
             cmbLocation.DisplayMember = "Title"
-            For i = 0 To cLocations.Count
+            ' Locations are indexed from 1; index 0 would give a blank "N/A" location.
+            For i = 1 To cLocations.Count
                 cmbLocation.Items.Add(cLocations.ByIndex(i))
             Next
             If cmbLocation.Items.Count > 0 Then cmbLocation.SelectedIndex = 0
