@@ -1,12 +1,4 @@
-' TEMPORARY scaffold so the build runs; replaced by the real members (frmBook.EditBook/AddBook/CheckItem, frmBorrower).
-Partial Public Class frmBook
-    Public Sub EditBook(ID As Integer)
-    End Sub
-    Public Sub AddBook()
-    End Sub
-    Private Sub CheckItem()
-    End Sub
-End Class
+' TEMPORARY scaffold so the build runs; replaced by the real members (frmBorrower).
 Public Class frmBorrower
     Inherits frmGenericRecord
     Public Sub EditBorrower(ID As Integer)

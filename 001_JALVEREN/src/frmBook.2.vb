@@ -158,7 +158,7 @@ Partial Public Class frmBook
         Me.colSelectedAuthors.Clear()
     End Sub
 
-    Private Sub cmdEdit_Click(sender As Object, e As EventArgs)
+    Private Sub cmdEdit_Click(sender As Object, e As EventArgs) Handles cmdEdit.Click
         Me.TabControl1.SelectedTab = Me.TabAuthors
     End Sub
 

@@ -131,7 +131,7 @@ ErrHandler:
         If ListCopies.FocusedItem Is Nothing Then Exit Sub
 
         ' Booking is blocked while the record is being edited.
-        If EditMode Then
+        If Editing Then
             MsgBox("Can't book items in or out whilst editing a book record")
             Exit Sub
         End If
@@ -146,7 +146,8 @@ ErrHandler:
 
         zBook = cBooks.BookById(CurrentID)
 
-        strCopyID = ListCopies.FocusedItem.SubItems(1).Text
+        ' Name holds the copy ID set as the item key in LoadCopiesIntoGrid.
+        strCopyID = ListCopies.FocusedItem.Name
 
 
         zCopy = zBook.CopyByID(strCopyID)
@@ -221,7 +222,7 @@ ErrHandler:
             Exit Sub
         End If
 
-        lngCopyID = CType(ListCopies.FocusedItem.SubItems(1).Text, Long)
+        lngCopyID = CType(ListCopies.FocusedItem.Name, Long)
 
         cBooks.BookById(CurrentID).RemoveCopy(lngCopyID)
 
@@ -234,6 +235,20 @@ ErrHandler:
 
     Private Sub cmdEditCopy_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdEditCopy.Click
         EditSelectedCopy()
+    End Sub
+
+    Private Sub ListCopies_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListCopies.DoubleClick
+        EditSelectedCopy()
+    End Sub
+
+    Private Sub cmdAddCopy_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAddCopy.Click
+        ' The new copy is offered at the book's cost.
+        With New frmCopy
+            .AddCopy(CStr(CurrentID), txtTitle.Text, cMath.fCur(txtCost.Text))
+            .Close()
+        End With
+
+        LoadCopiesIntoGrid(CurrentID)
     End Sub
 
     Private Sub EditSelectedCopy()
@@ -259,7 +274,7 @@ ErrHandler:
         If ListCopies.FocusedItem Is Nothing Then Exit Sub
 
         Dim strCopyID As String
-        strCopyID = ListCopies.FocusedItem.SubItems(1).Text
+        strCopyID = ListCopies.FocusedItem.Name
 
         With New frmCopy
             If Not ViewOnly Then .cmdSave.Enabled = False
@@ -294,6 +309,33 @@ ErrHandler:
         cmdBookInOut.Enabled = False
         cmdDeleteCopy.Enabled = False
         cmdEditCopy.Enabled = False
+        Exit Sub
+
+ErrHandler:
+        cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())
+        Resume Next
+    End Sub
+
+    Private Sub CheckItem()
+        On Error GoTo ErrHandler
+
+        Dim blnPicked As Boolean
+
+        ' The copy buttons work on the focused copy, so they are on only while there is one.
+        blnPicked = Not (ListCopies.FocusedItem Is Nothing)
+        cmdBookInOut.Enabled = blnPicked
+        cmdEditCopy.Enabled = blnPicked
+        cmdViewCopy.Enabled = blnPicked
+        cmdDeleteCopy.Enabled = blnPicked
+
+        If Not blnPicked Then Exit Sub
+
+        ' A copy on loan can only be booked in, and one on the shelf only booked out.
+        If cBooks.BookById(CurrentID).CopyByID(CInt(ListCopies.FocusedItem.Name)).OnLoan Then
+            cmdBookInOut.Text = cLang.GetTranslation(BookInCaption)
+        Else
+            cmdBookInOut.Text = cLang.GetTranslation(BookOutCaption)
+        End If
         Exit Sub
 
 ErrHandler:
@@ -432,6 +474,98 @@ ErrHandler:
         Resume Next
     End Sub
 
+    Public Sub EditBook(ByVal ID As Integer)
+        On Error GoTo ErrHandler
+
+        ClearForm()
+        CurrentID = ID
+        ' An existing book is kept when the form is abandoned.
+        Editing = True
+
+        With cBooks.BookById(ID)
+            txtTitle.Text = .Title
+            ' cmdSave stores this box in OriginalTitle, so it is read back from there.
+            txtSubtitle.Text = .OriginalTitle
+            txtISBN.Text = .ISBN
+            txtPubYear.Text = .PubYear
+            txtEdition.Text = .Edition
+            txtPages.Text = .Pages
+            txtCallNum.Text = .CallNum
+            txtLanguage.Text = .Language
+            txtDesc.Text = .Desc
+            txtReadingLevel.Text = .ReadingLevel
+            txtPoints.Text = .Points
+            txtCost.Text = cMath.fFormat(.Cost)
+            ' Tag keeps the stored barcode, which cmdSave compares with the box.
+            txtBarcode.Text = .Barcode
+            txtBarcode.Tag = .Barcode
+            If .Editors Then chkEditors.CheckState = CheckState.Checked
+            lblAcquired.Text = cDateSubs.ShortFormatDate(.DateAdded)
+
+            FillPublishers(.PubCode)
+        End With
+
+        FillAllAuthors()
+        FillAuthorList(CurrentID)
+        FillAllCategories()
+        LoadBookCategories()
+        LoadCopiesIntoGrid(CurrentID)
+
+        ShowDialog()
+        Exit Sub
+
+ErrHandler:
+        cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())
+        Resume Next
+    End Sub
+
+    Public Sub AddBook()
+        On Error GoTo ErrHandler
+
+        Dim zBook As clsBook
+
+        ClearForm()
+        ' The blank book joins cBooks before the dialog opens, so its authors, categories and
+        ' copies can be set on it. ExitForm removes it again if the add is abandoned.
+        zBook = New clsBook
+        cBooks.AddBook(zBook)
+        CurrentID = zBook.ID
+        Editing = False
+
+        FillPublishers(-1)
+        FillAllAuthors()
+        FillAuthorList(CurrentID)
+        FillAllCategories()
+        LoadBookCategories()
+        LoadCopiesIntoGrid(CurrentID)
+
+        ShowDialog()
+        Exit Sub
+
+ErrHandler:
+        cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())
+        Resume Next
+    End Sub
+
+    ''' <summary>
+    ''' The items are the publishers themselves, shown by title, so cmdSave reads SelectedItem.ID.
+    ''' With no publisher of PubID nothing is selected, and cmdSave then stores -1.
+    ''' </summary>
+    Private Sub FillPublishers(ByVal PubID As Integer)
+        Dim objPub As clsPub
+        Dim objSelected As clsPub = Nothing
+
+        cmbPublishers.Items.Clear()
+        cmbPublishers.DisplayMember = "Title"
+
+        For Each objPub In cPubs.colPubs
+            cmbPublishers.Items.Add(objPub)
+            If objPub.ID = PubID Then objSelected = objPub
+        Next
+
+        cmbPublishers.SelectedItem = objSelected
+    End Sub
+
     Private Sub ClearForm()
         On Error GoTo ErrHandler
 
@@ -447,6 +581,10 @@ ErrHandler:
         txtPoints.Text = "-"
         txtSubtitle.Text = ""
         txtEdition.Text = ""
+        txtPages.Text = ""
+        txtLanguage.Text = ""
+        txtBarcode.Text = ""
+        txtBarcode.Tag = ""
 
         cmbPublishers.DataSource = Nothing
 
@@ -461,7 +599,9 @@ ErrHandler:
 
     ''' <summary>
     ''' A user close is cancelled and sent through ExitForm, so the form is hidden rather than
-    ''' disposed. Window and column settings are stored on every close.
+    ''' disposed. Window and column settings are stored on every close. Under Mono the end of the
+    ''' dialog once Save or ExitForm has hidden it also comes as a user close: it goes through with a
+    ''' result set, as only then does Mono enable again the forms the dialog disabled.
     ''' </summary>
     Private Sub frmBook_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -469,13 +609,17 @@ ErrHandler:
         cSettingsW.StoreColumnSettings("Copies", ListCopies)
 
         If eventArgs.CloseReason = CloseReason.UserClosing Then
-            eventArgs.Cancel = True
-            ExitForm()
+            If Me.Visible Then
+                eventArgs.Cancel = True
+                ExitForm()
+            Else
+                Me.DialogResult = DialogResult.Cancel
+            End If
         End If
 
     End Sub
 
-    Private Sub lblAcquired_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub lblAcquired_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblAcquired.Click
 
         Dim lStagingDate As DateTime
 
@@ -532,7 +676,7 @@ ErrHandler:
 
         cmdAbort.Visible = False
         cmdSave.Text = "Close"
-        TabControl1.TabPages("CatSetup").Hide()
+        TabControl1.TabPages("TabCategories").Hide()
         cmdAddCopy.Visible = False
         cmdEditCopy.Visible = False
         cmdDeleteCopy.Visible = False
@@ -558,7 +702,7 @@ ErrHandler:
     ''' </summary>
     Private Sub ExitForm()
         If Not ViewOnly Then
-            If Not EditMode Then
+            If Not Editing Then
                 cBooks.RemoveBookByID(CurrentID)
             End If
         End If
@@ -566,6 +710,28 @@ ErrHandler:
         mvarCancelled = True
         Me.Hide()
         Application.DoEvents()
+    End Sub
+
+    Private Sub cmdAbort_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAbort.Click
+        ExitForm()
+    End Sub
+
+    Private Sub cmdAddPublisher_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAddPublisher.Click
+        Dim frmNewPub As New frmPub
+
+        frmNewPub.AddPub()
+        ' The list is refilled only after a save, and the new publisher is picked.
+        If frmNewPub.Cancelled = False Then FillPublishers(CInt(frmNewPub.EnteredID))
+    End Sub
+
+    Private Sub cmdAmazonTitle_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAmazonTitle.Click
+        cAmazon.SeekOnAmazon(txtTitle.Text, True, "YOUR_ASSOCIATE_TAG")
+    End Sub
+
+    Private Sub cmdAmazonAuthor_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAmazonAuthor.Click
+        ' The button sits under the book's own authors and searches for the one focused there.
+        If listAuthors.FocusedItem Is Nothing Then Exit Sub
+        cAmazon.SeekOnAmazon(listAuthors.FocusedItem.Text, True, "YOUR_ASSOCIATE_TAG")
     End Sub
 
     Private Sub cmdAddCat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddCat.Click
