@@ -224,10 +224,11 @@ Public Class ExportImportTests
         Try
             NewBook("Emma", "Penguin", "Austen", "Jane")
             NewBook("Emma", "Penguin", "Austen", "Jane")
+            NewBook("Emma", "Ace", "Austen", "Jane")
             Replies.Enqueue("Yes")
             f.mnuDeleteDupes.PerformClick()
-            Assert.Equal(1, cBooks.Count)
-            Assert.Equal("Books (1)", f.tabBooks.Text)
+            Assert.Equal(2, cBooks.Count)
+            Assert.Equal("Books (2)", f.tabBooks.Text)
         Finally
             Finish(f)
         End Try

@@ -599,9 +599,7 @@ ErrHandler:
 
     ''' <summary>
     ''' A user close is cancelled and sent through ExitForm, so the form is hidden rather than
-    ''' disposed. Window and column settings are stored on every close. Under Mono the end of the
-    ''' dialog once Save or ExitForm has hidden it also comes as a user close: it goes through with a
-    ''' result set, as only then does Mono enable again the forms the dialog disabled.
+    ''' disposed. Window and column settings are stored on every close.
     ''' </summary>
     Private Sub frmBook_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -609,12 +607,8 @@ ErrHandler:
         cSettingsW.StoreColumnSettings("Copies", ListCopies)
 
         If eventArgs.CloseReason = CloseReason.UserClosing Then
-            If Me.Visible Then
-                eventArgs.Cancel = True
-                ExitForm()
-            Else
-                Me.DialogResult = DialogResult.Cancel
-            End If
+            eventArgs.Cancel = True
+            ExitForm()
         End If
 
     End Sub

@@ -77,13 +77,12 @@ Partial Public Class frmBorrower
 
     ''' <summary>
     ''' A user close is cancelled and routed through ExitForm so an unsaved new record is removed
-    ''' and the form is only hidden. Mono raises this too, as a user close, when Save or Cancel
-    ''' has already hidden the form; that is not a cancel, so only a visible form goes to ExitForm.
+    ''' and the form is only hidden.
     ''' </summary>
     Private Sub frmBorrower_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
             e.Cancel = True
-            If Visible Then ExitForm()
+            ExitForm()
         End If
     End Sub
 

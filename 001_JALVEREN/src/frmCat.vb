@@ -112,14 +112,7 @@ Public Class frmCat
     Private Sub frmCat_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         ' A user close is handled as Cancel and the form is only hidden, so the caller can still
         ' read the cancelled flag after ShowDialog returns. Other close reasons are let through.
-        ' Under Mono the end of the dialog once Save or ExitForm has hidden it also comes as a user
-        ' close: it goes through with a result set, as only then does Mono enable again the forms
-        ' the dialog disabled.
         If e.CloseReason = CloseReason.UserClosing Then
-            If Not Visible Then
-                DialogResult = DialogResult.Cancel
-                Exit Sub
-            End If
             Call ExitForm()
             e.Cancel = True
         End If

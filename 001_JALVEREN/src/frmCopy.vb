@@ -205,16 +205,10 @@ error_Renamed:
 	
 	Private Sub frmCopy_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 		' A user close is cancelled and routed through ExitForm. This removes an abandoned new
-		' copy and hides the form instead of closing it. Under Mono the end of the dialog once Save
-		' or ExitForm has hidden it also comes as a user close: it goes through with a result set,
-		' as only then does Mono enable again the forms the dialog disabled.
+		' copy and hides the form instead of closing it.
 		If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
-			If Me.Visible Then
-				e.Cancel = True
-				ExitForm()
-			Else
-				Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
-			End If
+			e.Cancel = True
+			ExitForm()
 		End If
 	End Sub
 	

@@ -445,7 +445,12 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
             ' Cleared first so copies and categories from an earlier record do not merge into this
             ' one.
             Clear()
-            BaseCreateFromXML(XMLData)
+            ' Copies hold tags named as the book's own (Barcode, Notes ...), so the book's own fields
+            ' are read with the copies cut out.
+            Dim BookXML As String = XMLData
+            Dim p As Integer = InStr(1, XMLData, "<Copies>", CompareMethod.Text)
+            If p > 0 Then BookXML = Left(XMLData, p - 1) & Mid(XMLData, InStr(p, XMLData, "</Copies>", CompareMethod.Text) + 9)
+            BaseCreateFromXML(BookXML)
 
             Dim tmpVal As Integer
             cXML.ExtractXMLArray(XMLData, "<AuthorIDs>", "</AuthorIDs>", "</AuthorID>", ca)
@@ -479,7 +484,7 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
             mvarSubTitle = cXML.Extract(XMLData, "<Subtitle>", "</Subtitle>")
             mvarISBN = cXML.Extract(XMLData, "<ISBN>", "</ISBN>")
             mvarPubYear = cXML.Extract(XMLData, "<PubYear>", "</PubYear>")
-            mvarBarcode = cXML.Extract(XMLData, "<Barcode>", "</Barcode>")
+            mvarBarcode = cXML.Extract(BookXML, "<Barcode>", "</Barcode>")
             mvarReadingLevel = cXML.Extract(XMLData, "<ReadingLevel>", "</ReadingLevel>")
             mvarPoints = cXML.Extract(XMLData, "<Points>", "</Points>")
             mvarPages = cXML.Extract(XMLData, "<Pages>", "</Pages>")

@@ -236,7 +236,7 @@ Public Class clsBooks
                 p = colObjects.Item(i).PubCode
                 For c = i + 1 To Count
                     If Title = Trim(colObjects.Item(c).Title) And p = colObjects.Item(c).PubCode Then
-                        Call RemoveBookByID(colObjects.Item(c).ID)
+                        colObjects.Item(c).Deleted = True
                     End If
                 Next c
             End If
