@@ -18,6 +18,13 @@ Public Class BookTests
         main.cmdAddNew.PerformClick()
     End Sub
 
+    ''' <summary>Double-click the first book: fill answers the book dialog.</summary>
+    Private Shared Sub EditBook(main As BookDB3.frmMain, fill As Action(Of frmBook))
+        WhenShown(Of frmBook)(fill)
+        main.ListBooks.FocusedItem = main.ListBooks.Items(0)
+        Raise(main.ListBooks, "OnDoubleClick", EventArgs.Empty)
+    End Sub
+
     ''' <summary>Runs action once cond holds: for a dialog shown again, which WhenShown takes as seen.</summary>
     Private Shared Sub WhenTrue(cond As Func(Of Boolean), action As Action)
         Dim t As New Timer With {.Interval = 100}
@@ -65,6 +72,7 @@ Public Class BookTests
     End Sub
 
     Private Shared Sub FocusCopy(b As frmBook)
+        b.TabControl1.SelectedTab = b.Copies
         b.ListCopies.Items(0).Focused = True
         b.ListCopies.Items(0).Selected = True
     End Sub
@@ -225,15 +233,18 @@ Public Class BookTests
             AddBook(main, Sub(b)
                               b.txtTitle.Text = "Emma"
                               AddCopy(b, "")
-                              FocusCopy(b)
-                              WhenShown(Of frmPickBorrower)(Sub(p) p.cmdOk.PerformClick())
-                              b.cmdBookInOut.PerformClick()
-                              outID = cLoans.OutstandingLoanID(lee.ID, CInt(b.ListCopies.Items(0).Name))
-                              FocusCopy(b)
-                              caption = b.cmdBookInOut.Text
-                              b.cmdBookInOut.PerformClick()
                               SaveAndStop(b)
                           End Sub)
+            EditBook(main, Sub(b)
+                               FocusCopy(b)
+                               WhenShown(Of frmPickBorrower)(Sub(p) p.cmdOk.PerformClick())
+                               b.cmdBookInOut.PerformClick()
+                               outID = cLoans.OutstandingLoanID(lee.ID, CInt(b.ListCopies.Items(0).Name))
+                               FocusCopy(b)
+                               caption = b.cmdBookInOut.Text
+                               b.cmdBookInOut.PerformClick()
+                               b.cmdSave.PerformClick()
+                           End Sub)
             Dim cp As clsCopy = cBooks.BookByIndex(1).CopyByIndex(1)
             Assert.Equal("Book In", caption)
             Assert.Equal(cLoans.LoanByIndex(1).ID, outID)
@@ -262,12 +273,15 @@ Public Class BookTests
             AddBook(main, Sub(b)
                               b.txtTitle.Text = "Emma"
                               AddCopy(b, "")
-                              FocusCopy(b)
-                              t.Start()
-                              b.cmdBookInOut.PerformClick()
-                              t.Stop()
                               SaveAndStop(b)
                           End Sub)
+            EditBook(main, Sub(b)
+                               FocusCopy(b)
+                               t.Start()
+                               b.cmdBookInOut.PerformClick()
+                               t.Stop()
+                               b.cmdSave.PerformClick()
+                           End Sub)
             Assert.Equal(1, asked)
             Assert.Equal(0, cLoans.Count)
             Assert.False(cBooks.BookByIndex(1).CopyByIndex(1).OnLoan)

@@ -130,8 +130,8 @@ ErrHandler:
 
         If ListCopies.FocusedItem Is Nothing Then Exit Sub
 
-        ' Booking is blocked while the record is being edited.
-        If Editing Then
+        ' Booking is blocked while a new book is being entered: a cancel removes it with its copies.
+        If Not Editing Then
             MsgBox("Can't book items in or out whilst editing a book record")
             Exit Sub
         End If

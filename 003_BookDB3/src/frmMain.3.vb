@@ -339,7 +339,7 @@ L0:
         DisplayCurrentItem(ListBooks.FocusedItem)
     End Sub
 
-    Private Sub DisplayCurrentItem(ByRef ThisItem As ListViewItem)
+    Private Sub DisplayCurrentItem(ByVal ThisItem As ListViewItem)
         Dim iID As Integer
         ' CInt of a Tag that is Nothing gives 0. Rows without a positive ID tag are therefore
         ' ignored.

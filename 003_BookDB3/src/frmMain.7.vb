@@ -287,6 +287,7 @@ Partial Friend Class frmMain
 		TabControl1.Enabled = True
 		ShowFullCounts()
 		iWhichList = ShowWhat.BookList
+		SetupFor(iWhichList)
 		fraFilters.Enabled = True
 		ClearFilters()
 

@@ -194,7 +194,11 @@ Namespace LibLorbetoWin
 
     Public Class clsFormFont
         Public Sub SetFormFont(f As Form, fnt As Font, Optional flag As Boolean = False)
-            If f IsNot Nothing AndAlso fnt IsNot Nothing Then f.Font = fnt
+            If f Is Nothing OrElse fnt Is Nothing Then Exit Sub
+            ' The window keeps its size: only its contents follow the font.
+            Dim sz As Size = f.Size
+            f.Font = fnt
+            f.Size = sz
         End Sub
     End Class
 
