@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Windows.Forms
 Imports JALVEREN
 
 ''' <summary>The book dialog as the Books tab opens it: books, copies, categories and lending.</summary>

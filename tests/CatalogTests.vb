@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Windows.Forms
 Imports BookDB3
 Imports JALVEREN
 
@@ -277,19 +276,15 @@ Public Class CatalogTests
         End Try
     End Sub
 
-    ''' <summary>This Mono runs a URL it is to open as a program on PATH (and never reaches its
-    ''' xdg-open fallback), so a recording script sits at bin/xdg-open and at bin/URL.</summary>
+    ''' <summary>A recording xdg-open first on PATH.</summary>
     <Fact>
     Public Sub LookUpTitleAndAuthorSearchTheirOwnColumn()
         Dim bin As String = NewTempDir(), log As String = Path.Combine(bin, "urls.txt")
         Dim titleUrl As String = "https://www.amazon.com/s?k=Emma&tag=YOUR_ASSOCIATE_TAG"
         Dim authorUrl As String = "http://www.librarything.com/search_works.php?searchbox=Austen,+Jane&Search=Search"
-        For Each script As String In {"xdg-open", titleUrl, authorUrl}
-            Dim file As String = bin & "/" & script
-            Directory.CreateDirectory(Path.GetDirectoryName(file))
-            IO.File.WriteAllText(file, "#!/bin/sh" & vbLf & "echo ""$0 $1"" >> '" & log & "'" & vbLf)
-            Process.Start("chmod", "+x '" & file & "'").WaitForExit()
-        Next
+        Dim script As String = bin & "/xdg-open"
+        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & log & "'" & vbLf)
+        Process.Start("chmod", "+x '" & script & "'").WaitForExit()
         Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
         Dim f As frmMain = Open(Sub() Book("Emma", 0, Author("Austen", "Jane")))

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Windows.Forms
 
 ''' <summary>Imports, exports, backup and the utilities, run from the main window's menus.</summary>
 Public Class ExportImportTests

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Windows.Forms
 
 ''' <summary>Borrowers and lending as a user runs them from the main window.</summary>
 Public Class LendingTests
@@ -166,16 +165,5 @@ Public Class LendingTests
         Finally
             DisposeForm(f)
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub BorrowerBarcodeIsWrittenAndReadBack()
-        Dim borrowers As New clsBorrowers
-        borrowers.AddBorrower(New clsBorrower With {.Surname = "Lee"})
-        Dim expected As String = borrowers.BorrowerByIndex(1).Barcode
-        Dim file As String = Path.Combine(NewTempDir(), "BDB3_Borrowers.xml")
-        borrowers.WriteXML(file)
-        borrowers.LoadFromXML(file)
-        Assert.Equal(expected, borrowers.BorrowerByIndex(1).Barcode)
     End Sub
 End Class

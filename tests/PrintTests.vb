@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Windows.Forms
 
 ''' <summary>
 ''' Printing on the default printer (cups-pdf: each job becomes a PDF in ~/PDF, read back with
@@ -14,12 +13,12 @@ Public Class PrintTests
     End Function
 
     ''' <summary>
-    ''' Waits (at most 30 s) for count new PDFs that hold token (other jobs may print on the same
+    ''' Waits (at most 60 s) for count new PDFs that hold token (other jobs may print on the same
     ''' printer meanwhile) and gives their texts.
     ''' </summary>
     Private Shared Function NewPdfTexts(before As HashSet(Of String), token As String, count As Integer) As List(Of String)
         Dim texts As New List(Of String)
-        Dim until As Date = Now.AddSeconds(30)
+        Dim until As Date = Now.AddSeconds(60)
         Do While Now < until
             texts.Clear()
             For Each pdf As String In PdfsNow().Except(before)

@@ -113,9 +113,10 @@ Public Class ProgramTests
             f.cmdApply.PerformClick()
             Assert.Equal("BookDB3 - Books (Containing: 'Austen') 2 items (Unregistered Version)", f.Text)
             WhenShown(Of LibLorbetoWin.frmReg)(Sub(r)
-                                                   r.txtName.Text = "A Reader"
-                                                   r.txtSerial.Text = "1234-5678-9012"
-                                                   r.cmdOK.PerformClick()
+                                                   Dim boxes = AllControls(r).OfType(Of TextBox).ToList
+                                                   boxes(0).Text = "A Reader"
+                                                   boxes(1).Text = "1234-5678-9012"
+                                                   ClickButton(r, "OK")
                                                End Sub)
             ClickMenu(f.mnuMainHelp, f.RegisterToolStripMenuItem)
             Assert.EndsWith(" 2 items (Unregistered Version)", f.Text)

@@ -69,9 +69,8 @@ Public Class frmCopy
 		Editing = False
 
         Dim NewCopy As New clsCopy
-		' Allow BookID as copy ID for first copy only, unless another copy holds it; any other new
-		' copy takes a free ID.
-        If cBooks.BookByID(CInt(BookID)).CopyCount = 0 And Not cBooks.CopyIDUsed(CInt(BookID)) Then
+		' Allow BookID as copy ID for first copy only; any other new copy takes a free ID.
+        If cBooks.BookByID(CInt(BookID)).CopyCount = 0 Then
             NewCopy.ID = CInt(BookID)
         Else
             NewCopy.ID = cBooks.GenerateCopyID()

@@ -339,10 +339,6 @@ Public Class clsBooks
         Return True
     End Function
 
-    Public Function CopyIDUsed(ByVal ID As Integer) As Boolean
-        Return CopyIDs.Contains(CStr(ID))
-    End Function
-
     ''' <summary>
     ''' Draws again until no copy of any book holds the value.
     ''' </summary>
@@ -350,7 +346,7 @@ Public Class clsBooks
         Dim i As Integer
         Do
             i = RandomIDCode(6)
-        Loop While CopyIDUsed(i)
+        Loop While CopyIDs.Contains(CStr(i))
         Return i
     End Function
 

@@ -62,34 +62,6 @@ ErrHandler:
     Resume Next
   End Sub
 
-  ''' <summary>
-  ''' Max is the page's width and height, Current the width and height the labels take up from
-  ''' the page's corner, so a layout that runs off the page shows here.
-  ''' </summary>
-  Private Sub ShowSizes(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTopMargin.TextChanged, txtSideMargin.TextChanged, TxtNumberDown.TextChanged, txtNumberAcross.TextChanged, txtLabelHeight.TextChanged, txtLabelWidth.TextChanged, txtHorPitch.TextChanged, txtVertPitch.TextChanged, cmbOrientation.SelectedIndexChanged, cmbPaperSize.SelectedIndexChanged
-    Dim PageLong As Double
-    Dim PageShort As Double
-
-    If cmbPaperSize.SelectedIndex = 1 Then
-      PageLong = LetterLong
-      PageShort = LetterShort
-    Else
-      PageLong = A4Long
-      PageShort = A4Short
-    End If
-
-    If cmbOrientation.SelectedIndex = 1 Then
-      _lblWidth_0.Text = Format(PageLong, "0.##")
-      _lblHeight_0.Text = Format(PageShort, "0.##")
-    Else
-      _lblWidth_0.Text = Format(PageShort, "0.##")
-      _lblHeight_0.Text = Format(PageLong, "0.##")
-    End If
-
-    _lblWidth_1.Text = Format(Val(txtSideMargin.Text) + (Val(txtNumberAcross.Text) - 1) * Val(txtHorPitch.Text) + Val(txtLabelWidth.Text), "0.##")
-    _lblHeight_1.Text = Format(Val(txtTopMargin.Text) + (Val(TxtNumberDown.Text) - 1) * Val(txtVertPitch.Text) + Val(txtLabelHeight.Text), "0.##")
-  End Sub
-
   Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
     On Error GoTo ErrHandler
 

@@ -416,9 +416,8 @@ oops:
                             End If
                         Next
                         If MsgBox(cLang.GetTranslation("This will erase this borrower and their entire loan history. Are you sure?"), MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                            'remove ALL their loans (backwards, as each removal moves the later loans down)
-                            For idx = cLoans.Count To 1 Step -1
-                                loan = cLoans.LoanByIndex(idx)
+                            'remove ALL their loans
+                            For Each loan In cLoans
                                 If loan.BorrowerID = ThisID Then
                                     cLoans.RemoveLoanByID(loan.ID)
                                 End If
@@ -622,7 +621,7 @@ oops:
 
         If ListBooks.FocusedItem Is Nothing Then Exit Sub
 
-        SeekArg = ListBooks.FocusedItem.Text
+        SeekArg = ListBooks.FocusedItem.SubItems(1).Text
         ' Only spaces are encoded before the title goes into the query string; other characters
         ' are passed as they are.
         SeekArg = Replace(SeekArg, " ", "%20")

@@ -482,9 +482,6 @@ ErrHandler:
             Case ShowWhat.BorrowerList
                 ThisType = "Borrower"
                 LType = "Borrowers"
-            Case ShowWhat.LoansList
-                ThisType = "Loan"
-                LType = "Loans"
         End Select
 
         cmdAddNew.Text = cLang.GetTranslation("Add " & ThisType)

@@ -1,5 +1,3 @@
-Option Explicit On
-
 Imports LibLorbetoWin
 Imports LibLorbetoWin.Globals.modGlobals
 

@@ -97,9 +97,9 @@ Namespace LibLorbetoWin
     ''' <summary>Stores the name and serial the user types under RegName and RegSer.</summary>
     Public Class frmReg
         Inherits Form
-        Public ReadOnly txtName As New TextBox With {.Location = New Point(80, 10), .Width = 200}
-        Public ReadOnly txtSerial As New TextBox With {.Location = New Point(80, 40), .Width = 200}
-        Public ReadOnly cmdOK As New Button With {.Text = "OK", .Location = New Point(120, 75)}
+        Private ReadOnly txtName As New TextBox With {.Location = New Point(80, 10), .Width = 200}
+        Private ReadOnly txtSerial As New TextBox With {.Location = New Point(80, 40), .Width = 200}
+        Private ReadOnly cmdOK As New Button With {.Text = "OK", .Location = New Point(120, 75)}
 
         Public Sub New(productCode As String, productName As String)
             Text = "Register " & productName
@@ -122,9 +122,9 @@ Namespace LibLorbetoWin
     ''' <summary>Picks the UI font; after OK cUIFont.UIFont gives it.</summary>
     Public Class frmSetFontSize
         Inherits Form
-        Public ReadOnly cmbFont As New ComboBox With {.Location = New Point(10, 10), .Width = 180, .DropDownStyle = ComboBoxStyle.DropDownList}
-        Public ReadOnly numSize As New NumericUpDown With {.Location = New Point(200, 10), .Width = 60, .Minimum = 6, .Maximum = 24}
-        Public ReadOnly cmdOK As New Button With {.Text = "OK", .Location = New Point(100, 50)}
+        Private ReadOnly cmbFont As New ComboBox With {.Location = New Point(10, 10), .Width = 180, .DropDownStyle = ComboBoxStyle.DropDownList}
+        Private ReadOnly numSize As New NumericUpDown With {.Location = New Point(200, 10), .Width = 60, .Minimum = 6, .Maximum = 24}
+        Private ReadOnly cmdOK As New Button With {.Text = "OK", .Location = New Point(100, 50)}
 
         Public Sub New()
             Text = "Font"
@@ -185,7 +185,7 @@ Namespace LibLorbetoWin
         Public Function DoCheckNow() As Boolean
             Dim last As String = Globals.modGlobals.cSettings.sGet("LastUpdateCheck", "")
             Dim d As Date
-            Return Not Date.TryParse(last, Globals.CultureInvariant, Globalization.DateTimeStyles.None, d) OrElse (Now - d).TotalDays >= 7
+            Return Not Date.TryParse(last, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) OrElse (Now - d).TotalDays >= 7
         End Function
 
         Public Sub CheckForUpdate(suppressForm As Boolean, updateURL As String, detailsURL As String, updateFilename As String, settingsFolder As String, currentVersion As String, productName As String)
@@ -214,10 +214,4 @@ Namespace LibLorbetoWin
             RaiseEvent Finished()
         End Sub
     End Class
-End Namespace
-
-Namespace LibLorbetoWin.Globals
-    Friend Module modCulture
-        Friend ReadOnly CultureInvariant As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
-    End Module
 End Namespace
