@@ -12,6 +12,11 @@ Public Class PrintTests
         Return New HashSet(Of String)(Directory.GetFiles(PdfDir, "*.pdf"))
     End Function
 
+    ''' <summary>Digits only: letter pairs such as "ff" come back from a PDF as one ligature.</summary>
+    Private Shared Function NewToken() As String
+        Return CStr(New Random().Next(10000000, 99999999))
+    End Function
+
     ''' <summary>
     ''' Waits (at most 60 s) for count new PDFs that hold token (other jobs may print on the same
     ''' printer meanwhile) and gives their texts.
@@ -49,7 +54,7 @@ Public Class PrintTests
     <Fact>
     Public Sub PrintListedDataPrintsTheBookRowsWithHeadings()
         Dim f As BookDB3.frmMain = StartWithDatabase()
-        Dim token As String = Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim token As String = NewToken()
         Try
             cBooks.AddBook(New clsBook With {.Title = "Dune " & token})
             cBooks.AddBook(New clsBook With {.Title = "Solaris"})
@@ -70,7 +75,7 @@ Public Class PrintTests
     <Fact>
     Public Sub ListLongerThanAPageGoesOnToTheNextPage()
         Dim f As BookDB3.frmMain = StartWithDatabase()
-        Dim token As String = "Z" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim token As String = "Z" & NewToken()
         Try
             For i As Integer = 1 To 70
                 cBorrowers.AddBorrower(New clsBorrower With {.Surname = token & i, .FirstName = "Al"})
@@ -91,7 +96,7 @@ Public Class PrintTests
     <Fact>
     Public Sub OverdueReportPrintsListAndReturnSlips()
         Dim f As BookDB3.frmMain = StartWithDatabase()
-        Dim token As String = "Smith" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim token As String = "Smith" & NewToken()
         Try
             Dim b As New clsBook With {.Title = "The Hobbit"}
             cBooks.AddBook(b)
