@@ -356,17 +356,18 @@ CatchError:
 End Class
 
 ''' <summary>
-''' Reads fixed-length 46-byte publisher records: a 2-byte flag, 4-byte ID and 40-byte name
-''' (2 + 4 + 40 = 46). The BookDB2 layout is not known, so this is the plainest one for a name.
+''' Reads fixed-length 46-byte records of a title: a 2-byte flag, 4-byte ID and 40-byte title
+''' (2 + 4 + 40 = 46), as the publisher, category and location importers read them. The BookDB2
+''' layout is not known, so this is the plainest one for a title. Each record keeps its ID and is
+''' handed to Add.
 ''' </summary>
-Public Class clsImportV2Pubs
-  Public Function Import(ByVal PubDatFile As String) As Boolean
-    ' Imports a V2 database PUBLISHERS.DAT file.
-    Dim ThisPub As clsPub
+Friend Module modImportV2Titles
+  Friend Function ImportTitles(Of T As {clsBaseIface, New})(ByVal DatFile As String, ByVal Add As Action(Of T)) As Boolean
+    Dim ThisRecord As T
 
     Dim RecordFlag As Boolean
     Dim ID As Integer
-    Dim PubName(39) As Byte
+    Dim Title(39) As Byte
 
     Dim FileHandle As Short
     Dim TotalCount As Integer
@@ -376,39 +377,49 @@ Public Class clsImportV2Pubs
     On Error GoTo CatchError
 
     FileHandle = FreeFile()
-    FileOpen(FileHandle, PubDatFile, OpenMode.Binary, OpenAccess.Read)
+    FileOpen(FileHandle, DatFile, OpenMode.Binary, OpenAccess.Read)
 
     TotalCount = LOF(FileHandle) / 46
 
 
     For Count = 1 To TotalCount
-      ThisPub = New clsPub
+      ThisRecord = New T
 
       Seek(FileHandle, ((Count - 1) * 46) + 1)
 
       FileGet(FileHandle, RecordFlag)
       FileGet(FileHandle, ID)
-      FileGet(FileHandle, PubName)
+      FileGet(FileHandle, Title)
 
-      ' The ID is kept, so the books' PubCode still points at this publisher.
-      ThisPub.ID = ID
-      ThisPub.Title = cHtml.ByteArrayToString(PubName)
+      ThisRecord.ID = ID
+      ThisRecord.Title = cHtml.ByteArrayToString(Title)
 
-      cPubs.AddPub(ThisPub)
+      Add(ThisRecord)
 
     Next
 
     FileClose(FileHandle)
 
-    cPubs.SortPubs()
-
-    Import = True
+    ImportTitles = True
     Exit Function
 
 CatchError:
 
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
     Resume Next
+  End Function
+End Module
+
+''' <summary>
+''' Reads the publisher records through ImportTitles.
+''' </summary>
+Public Class clsImportV2Pubs
+  Public Function Import(ByVal PubDatFile As String) As Boolean
+    ' Imports a V2 database PUBLISHERS.DAT file. The ID is kept, so the books' PubCode still points
+    ' at this publisher.
+    Import = ImportTitles(Of clsPub)(PubDatFile, Sub(ThisPub) cPubs.AddPub(ThisPub))
+
+    cPubs.SortPubs()
   End Function
 End Class
 
@@ -481,114 +492,24 @@ CatchError:
 End Class
 
 ''' <summary>
-''' Reads fixed-length 46-byte category records: a 2-byte flag, 4-byte ID and 40-byte title
-''' (2 + 4 + 40 = 46). The BookDB2 layout is not known, so this is the plainest one for a title.
+''' Reads the category records through ImportTitles.
 ''' </summary>
 Public Class clsImportV2Cat
   Public Function Import(ByVal CatDatFile As String) As Boolean
-    ' Imports a V2 database CATEGORIES.DAT file.
-    Dim ThisCat As clsCat
-
-    Dim RecordFlag As Boolean
-    Dim ID As Integer
-    Dim Title(39) As Byte
-
-    Dim FileHandle As Short
-    Dim TotalCount As Integer
-
-    Dim Count As Integer
-
-    On Error GoTo CatchError
-
-    FileHandle = FreeFile()
-    FileOpen(FileHandle, CatDatFile, OpenMode.Binary, OpenAccess.Read)
-
-    TotalCount = LOF(FileHandle) / 46
-
-
-    For Count = 1 To TotalCount
-      ThisCat = New clsCat
-
-      Seek(FileHandle, ((Count - 1) * 46) + 1)
-
-      FileGet(FileHandle, RecordFlag)
-      FileGet(FileHandle, ID)
-      FileGet(FileHandle, Title)
-
-      ' The ID is kept, so the books' category slots still point at this category. A title
-      ' already in cCats is refused by AddCat.
-      ThisCat.ID = ID
-      ThisCat.Title = cHtml.ByteArrayToString(Title)
-
-      cCats.AddCat(ThisCat)
-
-    Next
-
-    FileClose(FileHandle)
-
-    Import = True
-    Exit Function
-
-CatchError:
-
-    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
-    Resume Next
+    ' Imports a V2 database CATEGORIES.DAT file. The ID is kept, so the books' category slots still
+    ' point at this category. A title already in cCats is refused by AddCat.
+    Return ImportTitles(Of clsCat)(CatDatFile, Sub(ThisCat) cCats.AddCat(ThisCat))
   End Function
 End Class
 
 ''' <summary>
-''' Reads fixed-length 46-byte location records: a 2-byte flag, 4-byte ID and 40-byte title
-''' (2 + 4 + 40 = 46). The BookDB2 layout is not known, so this is the plainest one for a title.
+''' Reads the location records through ImportTitles.
 ''' </summary>
 Public Class clsImportV2Locations
   Public Function Import(ByVal LocationDatFile As String) As Boolean
-    ' Imports a V2 database LOCATIONS.DAT file.
-    Dim ThisLocation As clsLocation
-
-    Dim RecordFlag As Boolean
-    Dim ID As Integer
-    Dim Title(39) As Byte
-
-    Dim FileHandle As Short
-    Dim TotalCount As Integer
-
-    Dim Count As Integer
-
-    On Error GoTo CatchError
-
-    FileHandle = FreeFile()
-    FileOpen(FileHandle, LocationDatFile, OpenMode.Binary, OpenAccess.Read)
-
-    TotalCount = LOF(FileHandle) / 46
-
-
-    For Count = 1 To TotalCount
-      ThisLocation = New clsLocation
-
-      Seek(FileHandle, ((Count - 1) * 46) + 1)
-
-      FileGet(FileHandle, RecordFlag)
-      FileGet(FileHandle, ID)
-      FileGet(FileHandle, Title)
-
-      ' The ID is kept, so the copies' LocationID still points here. A location with the same
-      ' ID, such as a padded "Location 3", is replaced.
-      ThisLocation.ID = ID
-      ThisLocation.Title = cHtml.ByteArrayToString(Title)
-
-      cLocations.Add(ThisLocation)
-
-    Next
-
-    FileClose(FileHandle)
-
-    Import = True
-    Exit Function
-
-CatchError:
-
-    cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
-    Resume Next
+    ' Imports a V2 database LOCATIONS.DAT file. The ID is kept, so the copies' LocationID still
+    ' points here. A location with the same ID, such as a padded "Location 3", is replaced.
+    Return ImportTitles(Of clsLocation)(LocationDatFile, Sub(ThisLocation) cLocations.Add(ThisLocation))
   End Function
 End Class
 
