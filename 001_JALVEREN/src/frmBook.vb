@@ -502,16 +502,8 @@ ErrHandler:
             If .Editors Then chkEditors.CheckState = CheckState.Checked
             lblAcquired.Text = cDateSubs.ShortFormatDate(.DateAdded)
 
-            FillPublishers(.PubCode)
+            ShowBook(.PubCode)
         End With
-
-        FillAllAuthors()
-        FillAuthorList(CurrentID)
-        FillAllCategories()
-        LoadBookCategories()
-        LoadCopiesIntoGrid(CurrentID)
-
-        ShowDialog()
         Exit Sub
 
 ErrHandler:
@@ -532,7 +524,20 @@ ErrHandler:
         CurrentID = zBook.ID
         Editing = False
 
-        FillPublishers(-1)
+        ShowBook(-1)
+        Exit Sub
+
+ErrHandler:
+        cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())
+        Resume Next
+    End Sub
+
+    ''' <summary>
+    ''' Fills the lists of the book CurrentID (publishers with PubID picked, authors, categories,
+    ''' copies) and shows the form modally.
+    ''' </summary>
+    Private Sub ShowBook(ByVal PubID As Integer)
+        FillPublishers(PubID)
         FillAllAuthors()
         FillAuthorList(CurrentID)
         FillAllCategories()
@@ -540,11 +545,6 @@ ErrHandler:
         LoadCopiesIntoGrid(CurrentID)
 
         ShowDialog()
-        Exit Sub
-
-ErrHandler:
-        cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())
-        Resume Next
     End Sub
 
     ''' <summary>
