@@ -400,8 +400,7 @@ oops:
                     Case ShowWhat.CatList
                         If MsgBox(cLang.GetTranslation("This will erase this category. Are you sure?"), MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                             cCats.RemoveCatByID(ThisID)
-                            ListCat.Items.RemoveByKey(ThisID)
-                            TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Categories") & " (" & ListCat.Items.Count & ")"
+                            FillCatGrid()
                         End If
                     Case ShowWhat.BorrowerList
 
@@ -423,8 +422,7 @@ oops:
                                 End If
                             Next
                             cBorrowers.RemoveBorrowerByID(ThisID)
-                            ListBorr.Items.RemoveByKey(ThisID)
-                            TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Borrowers") & " (" & ListBorr.Items.Count & ")"
+                            FillBorrowerGrid()
                         End If
                         Exit Sub
                 End Select
@@ -534,11 +532,12 @@ oops:
             CatForm.AddCat()
             If Not CatForm.Cancelled Then
                 ' The new category is looked up by the ID the form reports and added to the list
-                ' without redrawing the whole list; the tab count follows it.
+                ' without redrawing the whole list.
                 AddCatToList(cCats.CatByID(CatForm.EnteredID))
-                TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Categories") & " (" & ListCat.Items.Count & ")"
             End If
         Loop
+        ' The list is redrawn once at the end, for its tab count, and the Category filter follows.
+        FillCatGrid()
         LoadCategoriesIntoList(True)
 
     End Sub
@@ -552,9 +551,10 @@ oops:
             BorrowerForm.AddBorrower()
             If Not BorrowerForm.Cancelled Then
                 AddBorrToList(cBorrowers.BorrowerByID(BorrowerForm.EnteredID))
-                TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Borrowers") & " (" & ListBorr.Items.Count & ")"
             End If
         Loop
+        ' The list is redrawn once at the end, for its tab count.
+        FillBorrowerGrid()
 
     End Sub
 
