@@ -10,6 +10,7 @@ Module modPrint
     Private PrintTitle As String
     Private PrintHeadings() As String
     Private PrintWidths() As Single
+    Private PrintTotalWidth As Single
     Private PrintRows As List(Of String())
     Private PrintAsSlips As Boolean
     Private NextRow As Integer
@@ -18,7 +19,6 @@ Module modPrint
         Dim doc As System.Drawing.Printing.PrintDocument
         Dim li As ListViewItem
         Dim Cells() As String
-        Dim Total As Single
         Dim n As Integer
         Dim c As Integer
 
@@ -29,10 +29,11 @@ Module modPrint
         PrintAsSlips = AsSlips
         ReDim PrintHeadings(aList.Columns.Count - 1)
         ReDim PrintWidths(aList.Columns.Count - 1)
+        PrintTotalWidth = 0
         For c = 0 To aList.Columns.Count - 1
             PrintHeadings(c) = aList.Columns(c).Text
             PrintWidths(c) = aList.Columns(c).Width
-            Total = Total + PrintWidths(c)
+            PrintTotalWidth = PrintTotalWidth + PrintWidths(c)
         Next c
 
         ' Items.Count of a virtual list is its VirtualListSize, and each row read from it comes
@@ -54,7 +55,7 @@ Module modPrint
         ' between its margins (in hundredths of an inch; an inch is 72 points) is printed across
         ' a landscape page.
         With doc.DefaultPageSettings
-            .Landscape = (Not AsSlips) And (Total > (.Bounds.Width - .Margins.Left - .Margins.Right) * 0.72)
+            .Landscape = (Not AsSlips) And (PrintTotalWidth > (.Bounds.Width - .Margins.Left - .Margins.Right) * 0.72)
         End With
         AddHandler doc.PrintPage, AddressOf PrintPage
         doc.Print()
@@ -79,7 +80,6 @@ oops:
         Dim Margin As RectangleF
         Dim LineHeight As Single
         Dim Scale As Single
-        Dim Total As Single
         Dim y As Single
         Dim c As Integer
 
@@ -112,11 +112,8 @@ oops:
             e.Graphics.DrawString(PrintTitle, fBold, Brushes.Black, Margin.Left, y)
             y = y + LineHeight * 2
 
-            For c = 0 To PrintWidths.Length - 1
-                Total = Total + PrintWidths(c)
-            Next c
             Scale = 1
-            If Total > Margin.Width Then Scale = Margin.Width / Total
+            If PrintTotalWidth > Margin.Width Then Scale = Margin.Width / PrintTotalWidth
 
             DrawRow(e.Graphics, PrintHeadings, fBold, sf, Scale, Margin.Left, y, LineHeight)
             y = y + LineHeight * 1.5
