@@ -3,14 +3,6 @@ Imports JALVEREN
 
 ''' <summary>The book dialog as the Books tab opens it: books, copies, categories and lending.</summary>
 Public Class BookTests
-    ''' <summary>The main window on an empty database (a folder holding only its marker file).</summary>
-    Private Shared Function Start() As BookDB3.frmMain
-        Dim dir As String = NewTempDir()
-        IO.File.WriteAllText(IO.Path.Combine(dir, "Test.BookDB3"), "")
-        SettingsOpening(dir)
-        Return StartMain()
-    End Function
-
     ''' <summary>Books tab, Add: fill answers the book dialog.</summary>
     Private Shared Sub AddBook(main As BookDB3.frmMain, fill As Action(Of frmBook))
         WhenShown(Of frmBook)(fill)
@@ -39,10 +31,6 @@ Public Class BookTests
     Private Shared Sub SaveAndStop(b As frmBook)
         WhenTrue(Function() b.Visible AndAlso b.txtTitle.Text = "", Sub() b.cmdAbort.PerformClick())
         b.cmdSave.PerformClick()
-    End Sub
-
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     ''' <summary>
@@ -78,7 +66,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub AddBookWithPublisherAuthorAndCategory()
-        Dim main As BookDB3.frmMain = Start()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             Dim pub As New clsPub With {.Title = "Penguin"}
             cPubs.AddPub(pub)
@@ -107,7 +95,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub EditBookSavesAndExitKeepsIt()
-        Dim main As BookDB3.frmMain = Start()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             Dim pub As New clsPub With {.Title = "Penguin"}
             cPubs.AddPub(pub)
@@ -141,7 +129,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub CancelledAddLeavesNoBook()
-        Dim main As BookDB3.frmMain = Start()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             AddBook(main, Sub(b)
                               b.txtTitle.Text = "Emma"
@@ -155,7 +143,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub AddCopyStoresBarcodeAndLocation()
-        Dim main As BookDB3.frmMain = Start()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             Dim rows As Integer
             AddBook(main, Sub(b)
@@ -177,7 +165,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub SecondCopyWithBarcodeInUseIsRefused()
-        Dim main As BookDB3.frmMain = Start()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             Dim seen As New List(Of String)
             AddBook(main, Sub(b)
@@ -195,7 +183,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub TwoCategoriesInARowAndDragTheSecond()
-        Dim main As BookDB3.frmMain = Start()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             AddBook(main, Sub(b)
                               b.txtTitle.Text = "Emma"
@@ -224,7 +212,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub LendAndReturnCopyInOneRun()
-        Dim main As BookDB3.frmMain = Start()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             Dim lee As New clsBorrower With {.Surname = "Lee", .FirstName = "Ann"}
             cBorrowers.AddBorrower(lee)
@@ -257,7 +245,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub BorrowerPickerClosedWithXLendsNothing()
-        Dim main As BookDB3.frmMain = Start()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             cBorrowers.AddBorrower(New clsBorrower With {.Surname = "Lee", .FirstName = "Ann"})
             Dim asked As Integer
@@ -291,7 +279,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub DatabaseStatsCountsCopies()
-        Dim main As BookDB3.frmMain = Start()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             Dim bk As New clsBook With {.Title = "Emma"}
             cBooks.AddBook(bk)

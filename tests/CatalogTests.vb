@@ -13,7 +13,6 @@ Public Class CatalogTests
         cBorrowers = New clsBorrowers : cLoans = New clsLoans : cLocations = New clsLocations
         cLocations.LoadFromXML(Path.Combine(dir, "none.xml"))
         setup()
-        File.WriteAllText(Path.Combine(dir, "Test.BookDB3"), "")
         Dim xml As Func(Of String, String) = Function(n) Path.Combine(dir, "BDB3_" & n & ".xml")
         cAuthors.WriteXML(xml("Authors")) : cBooks.WriteXML(xml("Books")) : cPubs.WriteXML(xml("Publishers"))
         cCats.WriteXML(xml("Categories")) : cBorrowers.WriteXML(xml("Borrowers")) : cLoans.WriteXML(xml("Loans"))
@@ -57,11 +56,6 @@ Public Class CatalogTests
                                             If i < steps.Length Then nextOne()
                                         End Sub)
         nextOne()
-    End Sub
-
-    Private Sub Raise(c As Control, method As String, e As EventArgs)
-        c.GetType.GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
-        Pump(100)
     End Sub
 
     ''' <summary>Selects and focuses these rows, as clicks would.</summary>

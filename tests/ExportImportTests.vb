@@ -17,7 +17,6 @@ Public Class ExportImportTests
 
     ''' <summary>Starts the program on db. Each message box is answered from Replies (else with its first button) and its text kept in Seen.</summary>
     Private Function StartIn(db As String) As BookDB3.frmMain
-        File.WriteAllText(Path.Combine(db, "Test.BookDB3"), "")
         SettingsOpening(db)
         Answering = New Timer With {.Interval = 100}
         AddHandler Answering.Tick, Sub()

@@ -69,7 +69,6 @@ Public Class ImportV2Tests
 
     ''' <summary>The main window on the empty database in db (its marker file made), BookDB2Path set to src.</summary>
     Private Function StartOn(db As String, src As String) As BookDB3.frmMain
-        File.WriteAllText(Path.Combine(db, "Test.BookDB3"), "")
         SettingsOpening(db, "BookDB2Path=" & src)
         Return StartMain()
     End Function

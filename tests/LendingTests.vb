@@ -3,14 +3,6 @@ Imports System.Reflection
 
 ''' <summary>Borrowers and lending as a user runs them from the main window.</summary>
 Public Class LendingTests
-    ''' <summary>The main window started on a new, empty database.</summary>
-    Private Shared Function OpenDb() As BookDB3.frmMain
-        Dim dir As String = NewTempDir()
-        File.WriteAllText(Path.Combine(dir, "Test.BookDB3"), "")
-        SettingsOpening(dir)
-        Return StartMain()
-    End Function
-
     ''' <summary>Borrower Ann Lee and the book Emma with 14-day copies 501 and 502, through the collections.</summary>
     Private Shared Function MakeData() As clsBorrower
         Dim b As New clsBorrower With {.FirstName = "Ann", .Surname = "Lee"}
@@ -35,12 +27,8 @@ Public Class LendingTests
     End Function
 
     ''' <summary>Raises a control's event as Windows Forms does for user input.</summary>
-    Private Shared Sub Raise(c As Control, eventName As String, e As EventArgs)
-        GetType(Control).GetMethod("On" & eventName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     Private Shared Sub Key(f As Form, k As Keys)
-        Raise(f, "KeyUp", New KeyEventArgs(k))
+        Raise(f, "OnKeyUp", New KeyEventArgs(k))
     End Sub
 
     Private Shared Function Cells(item As ListViewItem) As String()
@@ -49,7 +37,7 @@ Public Class LendingTests
 
     <Fact>
     Public Sub AddAndEditBorrowerFromBorrowersTab()
-        Dim f As BookDB3.frmMain = OpenDb()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             f.TabControl1.SelectedTab = f.tabBorr
             ' Add Borrower opens the form again after each save; the second one is cancelled.
@@ -76,7 +64,7 @@ Public Class LendingTests
                                                    b.cmdSave.PerformClick()
                                                End Sub)
             f.ListBorr.FocusedItem = f.ListBorr.Items(0)
-            Raise(f.ListBorr, "DoubleClick", EventArgs.Empty)
+            Raise(f.ListBorr, "OnDoubleClick", EventArgs.Empty)
             Assert.Equal("Lee/1/1", shown)
             Assert.Equal({"Lee, Ann", "555-9999"}, Cells(f.ListBorr.Items.Cast(Of ListViewItem).Single))
         Finally
@@ -86,7 +74,7 @@ Public Class LendingTests
 
     <Fact>
     Public Sub LoansAndReturnsBooksTwoCopiesOutWithF12ThenIn()
-        Dim f As BookDB3.frmMain = OpenDb()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             Dim b As clsBorrower = MakeData()
             Dim lentOut As Integer = -1, offeredAgain As Integer = -1
@@ -107,7 +95,7 @@ Public Class LendingTests
                                                 l.cmdEnterBorrID.PerformClick()
                                                 l.cmdItems.PerformClick()
                                                 l.ListCurr.FocusedItem = l.ListCurr.Items(0)
-                                                Raise(l.ListCurr, "DoubleClick", EventArgs.Empty)
+                                                Raise(l.ListCurr, "OnDoubleClick", EventArgs.Empty)
                                                 ' The copy already scanned is not offered again.
                                                 l.cmdItems.PerformClick()
                                                 offeredAgain = l.ListCurr.Items.Count
@@ -130,7 +118,7 @@ Public Class LendingTests
 
     <Fact>
     Public Sub LoanReportsListLoansOutAndOverdueDaysLate()
-        Dim f As BookDB3.frmMain = OpenDb()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             Dim b As clsBorrower = MakeData()
             Lend(b, 501, 20)
@@ -153,7 +141,7 @@ Public Class LendingTests
 
     <Fact>
     Public Sub LoansTabListsLoanOut()
-        Dim f As BookDB3.frmMain = OpenDb()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             Dim b As clsBorrower = MakeData()
             Dim l As clsLoan = Lend(b, 501, 3)

@@ -43,17 +43,9 @@ Public Class PrintTests
         GetType(ToolStripDropDownItem).GetMethod("OnDropDownShow", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(menu, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>The main window with a new, empty database open (its marker file in an empty folder).</summary>
-    Private Shared Function StartWithDatabase() As BookDB3.frmMain
-        Dim db As String = NewTempDir()
-        File.WriteAllText(Path.Combine(db, "Test.BookDB3"), "")
-        SettingsOpening(db)
-        Return StartMain()
-    End Function
-
     <Fact>
     Public Sub PrintListedDataPrintsTheBookRowsWithHeadings()
-        Dim f As BookDB3.frmMain = StartWithDatabase()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Dim token As String = NewToken()
         Try
             cBooks.AddBook(New clsBook With {.Title = "Dune " & token})
@@ -74,7 +66,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub ListLongerThanAPageGoesOnToTheNextPage()
-        Dim f As BookDB3.frmMain = StartWithDatabase()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Dim token As String = "Z" & NewToken()
         Try
             For i As Integer = 1 To 70
@@ -95,7 +87,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub OverdueReportPrintsListAndReturnSlips()
-        Dim f As BookDB3.frmMain = StartWithDatabase()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Dim token As String = "Smith" & NewToken()
         Try
             Dim b As New clsBook With {.Title = "The Hobbit"}
@@ -128,7 +120,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub BookLabelsSetupStoresLayoutAndExitKeepsComment()
-        Dim f As BookDB3.frmMain = StartWithDatabase()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Dim shownAgain As String = ""
         Dim comment As String = ""
         Try

@@ -31,6 +31,12 @@ Friend Module TestHelpers
         Return FreshSettings({"PreviousFile=" & marker}.Concat(iniLines).ToArray)
     End Function
 
+    ''' <summary>The main window started on a new, empty database (a folder holding only its marker file).</summary>
+    Public Function StartOnEmptyDatabase(ParamArray iniLines As String()) As BookDB3.frmMain
+        SettingsOpening(NewTempDir(), iniLines)
+        Return StartMain()
+    End Function
+
     ''' <summary>The main window, shown as the program shows it at start.</summary>
     Public Function StartMain() As BookDB3.frmMain
         If Not File.Exists(Path.Combine(Environment.GetEnvironmentVariable("XDG_CONFIG_HOME") & "", "BookDB3", "BookDB3.ini")) Then FreshSettings()
@@ -131,6 +137,11 @@ Friend Module TestHelpers
         Next
         Return result
     End Function
+
+    ''' <summary>Raises an event on a control as a user's action does, through its On... method.</summary>
+    Public Sub Raise(c As Control, method As String, e As EventArgs)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
 
     Public Sub ClickButton(parent As Control, caption As String)
         Dim b As Button = AllControls(parent).OfType(Of Button).First(Function(x) x.Text.Replace("&", "") = caption)
