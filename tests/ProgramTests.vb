@@ -49,6 +49,22 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub NewDatabaseInAFolderNotYetMadeIsWrittenOnClose()
+        Dim d As String = Path.Combine(NewTempDir(), "newfolder"), fn As String = Path.Combine(d, "Mine.BookDB3")
+        FreshSettings()
+        Dim f As BookDB3.frmMain = StartMain()
+        Try
+            AnswerFileDialog(fn)
+            ClickMenu(f.mnuFile, f.NewDatabaseToolStripMenuItem)
+            ClickMenu(f.mnuFile, f.CloseDatabaseToolStripMenuItem)
+            Assert.Equal("BookDB3 by Lorbeto Software", File.ReadAllText(fn))
+            Assert.True(File.Exists(Path.Combine(d, "BDB3_Books.xml")))
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpenDatabaseShowsCountsInTabCaptions()
         Dim d As String = TwoBookDatabase()
         FreshSettings()

@@ -630,7 +630,8 @@ Partial Friend Class frmMain
 		If FN <> "" Then
 			Try
 				' The data files have fixed names, so a folder that is not empty could already
-				' hold another database's files.
+				' hold another database's files. A folder not yet made is made first.
+				cFile.MkMissingDir(cFile.PathOnly(FN))
 				If cFile.FolderIsEmpty(cFile.PathOnly(FN)) = False Then
 					MsgBox("You must create your database in an empty folder.")
 				ElseIf LoadDatabase(FN) = True Then
