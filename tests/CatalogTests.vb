@@ -191,6 +191,24 @@ Public Class CatalogTests
     End Sub
 
     <Fact>
+    Public Sub DeleteAfterEditingAnAuthorErasesThatAuthor()
+        Dim f As frmMain = Open(Sub()
+                                    Author("Austen", "Jane") : Author("Herbert", "Frank")
+                                End Sub)
+        Try
+            f.TabControl1.SelectedTab = f.tabAuthors
+            SelectRows(f.ListAuthors, 0)
+            Answer(Of frmAuthor)(Sub(d) Enter(d.txtFirstnames, "J.", d.cmdSave))
+            Raise(f.ListAuthors, "OnDoubleClick", EventArgs.Empty)
+            AnswerMessageBox("OK")
+            Raise(f.ListAuthors, "OnKeyUp", New KeyEventArgs(Keys.Delete))
+            Assert.Equal({"Herbert, Frank"}, Rows(f.ListAuthors))
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BorrowerWithALoanOutIsNotDeleted()
         Dim f As frmMain = Open(Sub() cLoans.AddLoan(New clsLoan With {.BorrowerID = Borrower("Lee"), .DateLent = Today, .DateReturned = Date.FromOADate(0)}))
         Try

@@ -45,7 +45,7 @@ Partial Class frmMain
 
         ' A DisplayID of zero or less, including the default of -1, leaves the focus where it is.
         If DisplayID > 0 Then
-            ListAuthors.FocusedItem = ListAuthors.Items(DisplayID)
+            ListAuthors.FocusedItem = ListAuthors.Items(ListAuthors.Items.IndexOf(colAuthors(CStr(DisplayID))))
             ListAuthors.FocusedItem.EnsureVisible()
         End If
         Exit Sub
