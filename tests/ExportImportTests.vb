@@ -142,6 +142,21 @@ Public Class ExportImportTests
     End Sub
 
     <Fact>
+    Public Sub CsvImportedCategoryJoinsTheCategoryFilter()
+        Dim csv = Path.Combine(NewTempDir(), "books.csv")
+        File.WriteAllText(csv, "Title,Categories" & vbCrLf & "Dune,SF" & vbCrLf)
+        Dim f = StartIn(NewTempDir())
+        Try
+            AnswerFileDialog(csv)
+            f.mnuImport.PerformClick()
+            Assert.NotEqual(-1, f.cmbCategory.FindStringExact("SF"))
+            Assert.Equal("Categories (1)", f.tabCat.Text)
+        Finally
+            Finish(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LibraryThingTabSeparatedFile()
         Dim xls = Path.Combine(NewTempDir(), "lt.xls")
         File.WriteAllText(xls, "Title" & vbTab & "Author (Last, First)" & vbTab & vbCrLf & "Emma" & vbTab & "Austen, Jane" & vbTab & vbCrLf)

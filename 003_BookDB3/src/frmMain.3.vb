@@ -359,6 +359,7 @@ L0:
 
                 BookForm = New frmBook
                 BookForm.EditBook(iID)
+                LoadCategoriesIntoList(True)
                 If BookForm.Cancelled Then Exit Sub
                 FillBookGrid()
                 ListBooks.Invalidate()

@@ -179,6 +179,8 @@ oops:   'could be because file is open elsewhere and already locked - spreadshee
             ' The database is written and the list redrawn only when ImportCSV reports success.
             If ImportCSV(sFileName) Then
                 WriteDatabase()
+                FillCatAndLoc(FilterString, FilterReadingLevel)
+                ShowFullCounts()
                 ShowCurrentList()
             End If
         Else
@@ -401,6 +403,7 @@ oops:
                         If MsgBox(cLang.GetTranslation("This will erase this category. Are you sure?"), MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                             cCats.RemoveCatByID(ThisID)
                             FillCatGrid()
+                            LoadCategoriesIntoList(True)
                         End If
                     Case ShowWhat.BorrowerList
 
@@ -493,6 +496,8 @@ oops:
                 FillBookGrid()
             End If
         Loop
+        ' A category made in the book dialog joins the Category filter.
+        LoadCategoriesIntoList(True)
 
     End Sub
 

@@ -114,6 +114,7 @@ Partial Friend Class frmMain
             End If
             ' Every failed step throws to the Catch, so the database is written only when all
             ' tables imported.
+            FillCatAndLoc(FilterString, FilterReadingLevel)
             DisplayData()
             If WriteDatabase() Then
                 MsgBox("Data has been imported")
@@ -150,6 +151,8 @@ Partial Friend Class frmMain
         sImportFile = cFileSel.GetFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "*.XLS")
         If sImportFile <> "" Then
             ImportLT(sImportFile)
+            FillCatAndLoc(FilterString, FilterReadingLevel)
+            ShowFullCounts()
             ShowCurrentList()
 
         End If
