@@ -232,6 +232,23 @@ Public Class ExportImportTests
     End Sub
 
     <Fact>
+    Public Sub HtmlExportFromAuthorsTabThenExportWritesAuthors()
+        Dim db = NewTempDir(), cwd = Directory.GetCurrentDirectory
+        Dim f = StartIn(db)
+        Try
+            NewBook("Emma", "Penguin", "Austen", "Jane")
+            f.TabControl1.SelectedTab = f.tabAuthors
+            f.mnuHtmlExport.PerformClick()
+            Directory.SetCurrentDirectory(db)
+            f.mnuExport.PerformClick()
+            Assert.Equal("""Austen"",""Jane""", File.ReadAllLines(Seen.Last.Substring("List exported to ".Length))(0))
+        Finally
+            Directory.SetCurrentDirectory(cwd)
+            Finish(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DeleteDuplicatesKeepsOneOfSameTitleAndPublisher()
         Dim f = StartIn(NewTempDir())
         Try

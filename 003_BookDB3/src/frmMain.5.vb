@@ -392,10 +392,10 @@ ErrHandler:
         Dim oAuth As clsAuthor
         Dim sHTMLHeaderText, sHTMLFooterText, sHTMLTemplateFile, sHTMLBookTemplateText As String
         On Error GoTo ErrHandler
-        ' Export walks the rows of the visible list, so the book list is filled first. That keeps
-        ' the file in the on-screen sort order.
+        ' Export walks the filtered books, so they are gathered first when another list is shown;
+        ' that list stays the current one.
         If iWhichList <> ShowWhat.BookList Then
-            FillBookGrid()
+            CreateFilteredBooks()
         End If
 
         sHTMLTemplateFile = My.Application.Info.DirectoryPath & "\Templates\HTMLHeaderTemplateV1.txt"
