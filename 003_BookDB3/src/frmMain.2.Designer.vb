@@ -781,7 +781,7 @@ Partial Friend Class frmMain
         Me.ListAuthors.Sorting = System.Windows.Forms.SortOrder.Ascending
         Me.ListAuthors.TabIndex = 7
         Me.ListAuthors.UseCompatibleStateImageBehavior = False
-        Me.ListAuthors.View = System.Windows.Forms.View.List
+        Me.ListAuthors.View = System.Windows.Forms.View.Details
         '
         'ctxAuthors
         '
@@ -821,7 +821,7 @@ Partial Friend Class frmMain
         Me.ListPub.Sorting = System.Windows.Forms.SortOrder.Ascending
         Me.ListPub.TabIndex = 7
         Me.ListPub.UseCompatibleStateImageBehavior = False
-        Me.ListPub.View = System.Windows.Forms.View.List
+        Me.ListPub.View = System.Windows.Forms.View.Details
         '
         'ctxPub
         '
