@@ -133,6 +133,7 @@ ErrHandler:
     End Sub
     Private Sub PrintSimpleLabels()
 
+        MsgBox("Not Implemented")
 
     End Sub
     Private Sub PrintSpecificLabels()
