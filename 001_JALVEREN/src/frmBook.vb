@@ -455,7 +455,7 @@ ErrHandler:
         cSettingsW.ReadColumnSettings("Copies", ListCopies)
 
         ' The Contents tab is hidden.
-        TabControl1.TabPages("Contents").Hide()
+        TabControl1.TabPages.Remove(Contents)
 
         ' Read-only setup runs before translation, so the relabelled Close button is translated
         ' too.
@@ -670,7 +670,7 @@ ErrHandler:
 
         cmdAbort.Visible = False
         cmdSave.Text = "Close"
-        TabControl1.TabPages("TabCategories").Hide()
+        TabControl1.TabPages.Remove(TabCategories)
         cmdAddCopy.Visible = False
         cmdEditCopy.Visible = False
         cmdDeleteCopy.Visible = False
