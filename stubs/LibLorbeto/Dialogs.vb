@@ -188,8 +188,9 @@ Namespace LibLorbetoWin
             Return Not Date.TryParse(last, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) OrElse (Now - d).TotalDays >= 7
         End Function
 
+        ''' <summary>A quiet check (suppressForm) shows itself only when a newer version is on offer.</summary>
         Public Sub CheckForUpdate(suppressForm As Boolean, updateURL As String, detailsURL As String, updateFilename As String, settingsFolder As String, currentVersion As String, productName As String)
-            Dim msg As String
+            Dim msg As String, newer As Boolean = False
             Try
                 RaiseEvent Status("Checking for update")
                 Dim latest As String
@@ -200,6 +201,7 @@ Namespace LibLorbetoWin
                 Dim vLatest As Version = Nothing, vCurrent As Version = Nothing
                 If Version.TryParse(latest, vLatest) AndAlso Version.TryParse(currentVersion, vCurrent) AndAlso vLatest > vCurrent Then
                     msg = "A new version of " & productName & " is available: " & latest
+                    newer = True
                 Else
                     msg = productName & " is up to date."
                 End If
@@ -207,7 +209,7 @@ Namespace LibLorbetoWin
                 msg = "Could not check for an update: " & ex.Message
             End Try
             RaiseEvent Status(msg)
-            If Not suppressForm Then
+            If Not suppressForm OrElse newer Then
                 lblMessage.Text = msg
                 Show()
             End If
