@@ -85,6 +85,7 @@ Partial Public Class frmBook
     Private Const OnShelfString As String = "On Shelf"
     Private Const BookInCaption As String = "Book In"
     Private Const BookOutCaption As String = "Book Out"
+    Private EditMode As Boolean
     Private colSelectedAuthors As New Collection
     Private eDraggingWhat As DraggingWhatEnum
 End Class

@@ -380,6 +380,30 @@ EH:
 
     End Sub
 
+    Private Function Extractcode(ByVal strLine As String) As String
+
+        Dim intCodePos As Short
+
+        ' Only the first " (" counts; the code must be the sole bracketed part and must come last.
+        ' For example, "Emma (1234)" gives " (1234)", then "1234" once the brackets are removed
+        ' and the result trimmed.
+        intCodePos = CShort(InStr(strLine, " ("))
+
+        If intCodePos > 0 Then
+            strLine = Mid$(strLine, intCodePos)
+            strLine = Replace(strLine, "(", "")
+            strLine = Replace(strLine, ")", "")
+            strLine = Trim$(strLine)
+
+            Return strLine
+        Else
+            ' "-1" means no code was found; CheckAndAdd skips it without showing lblErr.
+            Return CStr(-1)
+        End If
+
+
+    End Function
+
     Private Sub CheckAndAdd(ByVal CopyID As Integer)
         Dim Ok As Boolean
         Dim Copy As clsCopy

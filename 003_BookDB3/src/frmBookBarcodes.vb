@@ -187,6 +187,10 @@ ErrHandler:
         cWWW.WebSiteVisit("http://www.barcodesinc.com/free-barcode-font/")
     End Sub
 
+    Private Sub _cmdSetup_1_Click(sender As Object, e As EventArgs) Handles _cmdSetup_1.Click
+
+    End Sub
+
     Private Sub cmdDefault_Click(sender As Object, e As EventArgs) Handles cmdDefault.Click
         ' Puts back the font name the window starts with.
         Me.txtFontName.Text = "3 of 9 Barcode"
