@@ -211,7 +211,7 @@ Public Class CatalogTests
         Dim f As frmMain = Open(
             Sub()
                 kept = Author("Austen", "Jane") : gone = Author("Austen", "J")
-                Book("Emma", 0, gone) : Book("Persuasion", 0, kept) : Book("Letters", 0, kept, gone)
+                Book("Emma", 0, gone) : Book("Persuasion", 0, kept) : Book("Letters", 0, kept, gone) : Book("Sanditon", 0, gone, kept)
             End Sub)
         Try
             f.TabControl1.SelectedTab = f.tabAuthors

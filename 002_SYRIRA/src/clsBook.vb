@@ -245,14 +245,10 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
             End If
         End Get
         Set(ByVal Value As Integer)
-            ' The value replaces the current first author and leaves any later place it held, so
-            ' the book holds it once.
-            If colAuthors.Count > 0 Then colAuthors.Remove(1)
-            If colAuthors.Contains(Value) Then colAuthors.Remove(CStr(Value))
             If colAuthors.Count = 0 Then
                 colAuthors.Add(Value, Value)
             Else
-                ' Before:=1 inserts the value ahead of the remaining authors, so it becomes the
+                ' Before:=1 inserts the value ahead of the current first author, so it becomes the
                 ' main author.
                 colAuthors.Add(Value, Value, 1)
             End If
