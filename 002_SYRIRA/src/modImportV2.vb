@@ -359,11 +359,11 @@ End Class
 ''' Reads fixed-length 46-byte records of a title: a 2-byte flag, 4-byte ID and 40-byte title
 ''' (2 + 4 + 40 = 46), as the publisher, category and location importers read them. The BookDB2
 ''' layout is not known, so this is the plainest one for a title. Each record keeps its ID and is
-''' handed to Add.
+''' added to the list Kind names: "Pub", "Cat" or "Location".
 ''' </summary>
 Friend Module modImportV2Titles
-  Friend Function ImportTitles(Of T As {clsBaseIface, New})(ByVal DatFile As String, ByVal Add As Action(Of T)) As Boolean
-    Dim ThisRecord As T
+  Friend Function ImportTitles(ByVal DatFile As String, ByVal Kind As String) As Boolean
+    Dim ThisRecord As clsBaseIface
 
     Dim RecordFlag As Boolean
     Dim ID As Integer
@@ -383,7 +383,11 @@ Friend Module modImportV2Titles
 
 
     For Count = 1 To TotalCount
-      ThisRecord = New T
+      Select Case Kind
+        Case "Pub" : ThisRecord = New clsPub
+        Case "Cat" : ThisRecord = New clsCat
+        Case Else : ThisRecord = New clsLocation
+      End Select
 
       Seek(FileHandle, ((Count - 1) * 46) + 1)
 
@@ -394,7 +398,11 @@ Friend Module modImportV2Titles
       ThisRecord.ID = ID
       ThisRecord.Title = cHtml.ByteArrayToString(Title)
 
-      Add(ThisRecord)
+      Select Case Kind
+        Case "Pub" : cPubs.AddPub(ThisRecord)
+        Case "Cat" : cCats.AddCat(CType(ThisRecord, clsCat))
+        Case Else : cLocations.Add(ThisRecord)
+      End Select
 
     Next
 
@@ -417,7 +425,7 @@ Public Class clsImportV2Pubs
   Public Function Import(ByVal PubDatFile As String) As Boolean
     ' Imports a V2 database PUBLISHERS.DAT file. The ID is kept, so the books' PubCode still points
     ' at this publisher.
-    Import = ImportTitles(Of clsPub)(PubDatFile, Sub(ThisPub) cPubs.AddPub(ThisPub))
+    Import = ImportTitles(PubDatFile, "Pub")
 
     cPubs.SortPubs()
   End Function
@@ -498,7 +506,7 @@ Public Class clsImportV2Cat
   Public Function Import(ByVal CatDatFile As String) As Boolean
     ' Imports a V2 database CATEGORIES.DAT file. The ID is kept, so the books' category slots still
     ' point at this category. A title already in cCats is refused by AddCat.
-    Return ImportTitles(Of clsCat)(CatDatFile, Sub(ThisCat) cCats.AddCat(ThisCat))
+    Return ImportTitles(CatDatFile, "Cat")
   End Function
 End Class
 
@@ -509,7 +517,7 @@ Public Class clsImportV2Locations
   Public Function Import(ByVal LocationDatFile As String) As Boolean
     ' Imports a V2 database LOCATIONS.DAT file. The ID is kept, so the copies' LocationID still
     ' points here. A location with the same ID, such as a padded "Location 3", is replaced.
-    Return ImportTitles(Of clsLocation)(LocationDatFile, Sub(ThisLocation) cLocations.Add(ThisLocation))
+    Return ImportTitles(LocationDatFile, "Location")
   End Function
 End Class
 

@@ -11,7 +11,7 @@ Module modPrint
     Private PrintHeadings() As String
     Private PrintWidths() As Single
     Private PrintTotalWidth As Single
-    Private PrintRows As List(Of String())
+    Private PrintRows()() As String
     Private PrintAsSlips As Boolean
     Private NextRow As Integer
 
@@ -38,14 +38,14 @@ Module modPrint
 
         ' Items.Count of a virtual list is its VirtualListSize, and each row read from it comes
         ' through the list's RetrieveVirtualItem handler, so a virtual list prints what it shows.
-        PrintRows = New List(Of String())
+        ReDim PrintRows(aList.Items.Count - 1)
         For n = 0 To aList.Items.Count - 1
             li = aList.Items(n)
             ReDim Cells(aList.Columns.Count - 1)
             For c = 0 To aList.Columns.Count - 1
                 If c < li.SubItems.Count Then Cells(c) = li.SubItems(c).Text Else Cells(c) = ""
             Next c
-            PrintRows.Add(Cells)
+            PrintRows(n) = Cells
         Next n
         NextRow = 0
 
@@ -93,7 +93,7 @@ oops:
         y = Margin.Top
 
         If PrintAsSlips Then
-            Do While NextRow < PrintRows.Count
+            Do While NextRow < PrintRows.Length
                 ' A slip that does not fit goes to the next page, unless the page is still empty.
                 If y + LineHeight * (PrintHeadings.Length + 1) > Margin.Bottom And y > Margin.Top Then Exit Do
                 For c = 0 To PrintHeadings.Length - 1
@@ -101,10 +101,10 @@ oops:
                     e.Graphics.DrawString(PrintRows(NextRow)(c), fText, Brushes.Black, New RectangleF(Margin.Left + Margin.Width / 4, y, Margin.Width * 3 / 4, LineHeight), sf)
                     y = y + LineHeight
                 Next c
-                Using p As New Pen(Color.Black)
-                    p.DashStyle = Drawing2D.DashStyle.Dash
-                    e.Graphics.DrawLine(p, Margin.Left, y + LineHeight / 2, Margin.Right, y + LineHeight / 2)
-                End Using
+                Dim p As New Pen(Color.Black)
+                p.DashStyle = Drawing2D.DashStyle.Dash
+                e.Graphics.DrawLine(p, Margin.Left, y + LineHeight / 2, Margin.Right, y + LineHeight / 2)
+                p.Dispose()
                 y = y + LineHeight * 2
                 NextRow = NextRow + 1
             Loop
@@ -117,14 +117,14 @@ oops:
 
             DrawRow(e.Graphics, PrintHeadings, fBold, sf, Scale, Margin.Left, y, LineHeight)
             y = y + LineHeight * 1.5
-            Do While NextRow < PrintRows.Count And y + LineHeight <= Margin.Bottom
+            Do While NextRow < PrintRows.Length And y + LineHeight <= Margin.Bottom
                 DrawRow(e.Graphics, PrintRows(NextRow), fText, sf, Scale, Margin.Left, y, LineHeight)
                 y = y + LineHeight
                 NextRow = NextRow + 1
             Loop
         End If
 
-        e.HasMorePages = (NextRow < PrintRows.Count)
+        e.HasMorePages = (NextRow < PrintRows.Length)
         fText.Dispose()
         fBold.Dispose()
         sf.Dispose()
