@@ -164,6 +164,78 @@ Public Class BookTests
     End Sub
 
     <Fact>
+    Public Sub EditCopySavesItsNewBarcode()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            Dim shown As String = ""
+            AddBook(main, Sub(b)
+                              b.txtTitle.Text = "Emma"
+                              AddCopy(b, "B100")
+                              FocusCopy(b)
+                              WhenShown(Of frmCopy)(Sub(c)
+                                                        c.txtBarcode.Text = "B200"
+                                                        c.cmdSave.PerformClick()
+                                                    End Sub)
+                              b.cmdEditCopy.PerformClick()
+                              shown = b.ListCopies.Items(0).SubItems(1).Text
+                              SaveAndStop(b)
+                          End Sub)
+            Assert.Equal("B200", shown)
+            Assert.Equal("B200", cBooks.BookByIndex(1).CopyByIndex(1).Barcode)
+        Finally
+            DisposeForm(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ViewCopyShowsItWithSaveOff()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            Dim shown As String = "", canSave As Boolean = True
+            AddBook(main, Sub(b)
+                              b.txtTitle.Text = "Emma"
+                              AddCopy(b, "B100")
+                              FocusCopy(b)
+                              WhenShown(Of frmCopy)(Sub(c)
+                                                        shown = c.txtBarcode.Text
+                                                        canSave = c.cmdSave.Enabled
+                                                        c.cmdAbort.PerformClick()
+                                                    End Sub)
+                              b.cmdViewCopy.PerformClick()
+                              SaveAndStop(b)
+                          End Sub)
+            Assert.Equal("B100", shown)
+            Assert.False(canSave)
+        Finally
+            DisposeForm(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeleteCopyRemovesItButNotTheLastCopy()
+        Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            Dim seen As New List(Of String)
+            AddBook(main, Sub(b)
+                              b.txtTitle.Text = "Emma"
+                              AddCopy(b, "B100")
+                              AddCopy(b, "B200")
+                              FocusCopy(b)
+                              b.cmdDeleteCopy.PerformClick()
+                              FocusCopy(b)
+                              AnswerMessageBox("OK", seen)
+                              b.cmdDeleteCopy.PerformClick()
+                              SaveAndStop(b)
+                          End Sub)
+            Assert.Equal({"You can't remove the last copy."}, seen)
+            Assert.Equal(1, cBooks.BookByIndex(1).CopyCount)
+            Assert.Equal("B200", cBooks.BookByIndex(1).CopyByIndex(1).Barcode)
+        Finally
+            DisposeForm(main)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SecondCopyWithBarcodeInUseIsRefused()
         Dim main As BookDB3.frmMain = StartOnEmptyDatabase()
         Try

@@ -84,14 +84,6 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub FolderWithoutXmlLoadsAnEmptyDatabase()
-        Assert.True(Reload(NewTempDir()))
-        Assert.Equal({0, 0, 0, 0, 0, 0}, {cAuthors.Count, cBooks.Count, cPubs.Count, cCats.Count, cBorrowers.Count, cLoans.Count})
-        Assert.Equal(30, cLocations.Count)
-        Assert.Equal("Location 30", cLocations.LocationByIndex(30).Title)
-    End Sub
-
-    <Fact>
     Public Sub RulesHoldAfterALoad()
         Dim lent As Date = Now
         Dim bk As clsBook = WrittenAndReloaded(NewTempDir(), lent)

@@ -125,6 +125,43 @@ Public Class ProgramTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub HelpManualOpensTheHelpPage()
+        Dim bin As String = NewTempDir(), log As String = Path.Combine(bin, "opened.txt"), oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & log & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(bin, "xdg-open")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            ClickMenu(f.mnuMainHelp, f.mnuManual)
+            Dim until As Date = Now.AddSeconds(10)
+            Do Until (File.Exists(log) AndAlso File.ReadAllText(log).EndsWith(vbLf)) OrElse Now > until
+                Pump(100)
+            Loop
+            Assert.EndsWith("/Help/index.htm" & vbLf, File.ReadAllText(log))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingsFontSetsTheListsFont()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            WhenShown(Of LibLorbetoWin.frmSetFontSize)(Sub(d)
+                                                           AllControls(d).OfType(Of NumericUpDown).Single.Value = 16
+                                                           ClickButton(d, "OK")
+                                                       End Sub)
+            ClickMenu(f.mnuSettings, f.mnuFontmnu)
+            For Each l As ListView In {f.ListBooks, f.ListAuthors, f.ListPub, f.ListCat, f.ListBorr, f.ListLoans}
+                Assert.Equal(16.0F, l.Font.Size)
+            Next
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
     Private Declare Function XOpenDisplay Lib "libX11.so.6" (name As IntPtr) As IntPtr
     Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (d As IntPtr) As IntPtr
     Private Declare Function XQueryTree Lib "libX11.so.6" (d As IntPtr, w As IntPtr, ByRef root As IntPtr, ByRef parent As IntPtr, ByRef kids As IntPtr, ByRef n As Integer) As Integer
