@@ -167,6 +167,8 @@ Public Class frmLoans
     End Sub
 
     Private Sub frmLoans_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono closes the form Exit hid as a user close, and enables the main window again only with a result.
+        If eventArgs.CloseReason = CloseReason.UserClosing And Not Visible Then DialogResult = DialogResult.Cancel
         cSettingsW.StoreWindowSettings("Loans", Me)
         cSettingsW.StoreColumnSettings("Loans", ListView1)
     End Sub

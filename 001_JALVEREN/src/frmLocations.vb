@@ -88,6 +88,11 @@ Partial Public Class frmLocations
 
     End Sub
 
+    ' Mono closes the form OK or Cancel hid as a user close, and enables the caller again only with a result.
+    Private Sub frmLocations_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing And Not Visible Then DialogResult = DialogResult.Cancel
+    End Sub
+
     Private Sub frmLocations_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.BookDB3
         LibLorbetoWin.Globals.modGlobals.cLang.TranslateForm(Me)

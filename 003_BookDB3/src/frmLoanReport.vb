@@ -10,6 +10,11 @@ Friend Class frmLoanReport
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
+    ' Mono closes the form Exit hid as a user close, and enables the main window again only with a result.
+    Private Sub frmLoanReport_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing And Not Visible Then DialogResult = DialogResult.Cancel
+    End Sub
+
     Private Sub cmdPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrint.Click
         PrintList(Me.Text, ListView1)
     End Sub
