@@ -56,7 +56,7 @@ Partial Public Class frmLocations
                 t.Left = 25 + (x * (t.Width + l.Width)) + l.Width
                 ' Rows start at i = 1, so the first row sits one row height below the 25 margin.
                 t.Top = 25 + (i * t.Height)
-                l.Top = 25 + (i * l.Height)
+                l.Top = t.Top
                 l.Left = 25 + (x * (t.Width + l.Width))
 
                 lcnt = lcnt + 1
@@ -64,6 +64,11 @@ Partial Public Class frmLocations
             Next i
 
         Next x
+
+        ' The form was scaled to its font before the boxes were placed, so it is fitted to them here.
+        cmdOK.Top = t.Bottom + 10
+        cmdCancel.Top = cmdOK.Top
+        Me.ClientSize = New Size(t.Right + 25, cmdOK.Bottom + 10)
 
     End Sub
 
