@@ -212,7 +212,7 @@ error_Renamed:
 	End Sub
 	
 	Private Sub frmCopy_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		FillLoanCombo()
+		lblCopyNumber.Text = CurrentID
 		FillLocationCombo()
 		Me.Icon = My.Resources.BookDB3
 
@@ -305,6 +305,8 @@ error_Renamed:
 
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
+		' Filled here, as EditCopy picks the copy's loan type before the form loads.
+		FillLoanCombo()
 
 	End Sub
 
