@@ -663,7 +663,6 @@
         '
         'frmLoans
         '
-        Me.AcceptButton = Me.cmdEnterBorrID
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 17.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control

@@ -229,7 +229,8 @@ Public Class frmLoans
         End If
         B = cBorrowers.BorrowerByID(CInt(Val(S)))
 
-        If B.ID <> -1 Then
+        ' A borrower that is not found comes back blank, with ID 0.
+        If B.ID > 0 Then
             lblBorrowerID.Text = CStr(B.ID)
             lblBorrowerName.Text = Trim$(B.FirstName) & " " & Trim$(B.Surname)
             lblNameErr.Visible = False
