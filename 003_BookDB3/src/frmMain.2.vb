@@ -161,6 +161,8 @@ ErrRoutine:
                     newItem.SubItems.Add(Trim(.Title))
                     newItem.SubItems.Add(CStr(thisLoan.DateLent.Date))
                     newItem.SubItems.Add(CStr(thisLoan.DateLent.AddDays(.CopyByID(thisLoan.CopyID).LoanType).Date))
+                    ' An indefinite loan (a negative loan type) has no due date.
+                    If .CopyByID(thisLoan.CopyID).LoanType < 0 Then newItem.SubItems(3).Text = "N/A"
                     newItem.Tag = CStr(thisLoan.ID)
                 End With
             End If
