@@ -154,4 +154,87 @@ Public Class LendingTests
             DisposeForm(f)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub LocationNamesOKRenamesAndLeavesMainWindowEnabled()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            Dim fits As Boolean
+            WhenShown(Of JALVEREN.frmLocations)(Sub(d)
+                                                    Dim boxes = AllControls(d).OfType(Of TextBox).ToList
+                                                    fits = boxes.Count = 30 AndAlso boxes.All(Function(b) b.Bottom < d.cmdOK.Top AndAlso b.Right < d.ClientSize.Width) AndAlso d.cmdOK.Bottom < d.ClientSize.Height
+                                                    boxes(0).Text = "Shelf A"
+                                                    d.cmdOK.PerformClick()
+                                                End Sub)
+            f.mnuLocations.PerformClick()
+            Assert.True(fits)
+            Assert.Equal("Shelf A", cLocations.ByIndex(1).Title)
+            Assert.True(f.Enabled)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoanReportExitLeavesMainWindowEnabled()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            WhenShown(Of BookDB3.frmLoanReport)(Sub(r) r.cmdExit.PerformClick())
+            f.mnuListLoans.PerformClick()
+            Assert.True(f.Enabled)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditedSevenDayCopyShowsItsNumberAndStaysSevenDay()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            MakeBook()
+            cBooks.CopyByID(501).LoanType = 7
+            f.cmdApply.PerformClick()
+            Dim shown As String = ""
+            WhenShown(Of JALVEREN.frmBook)(Sub(b)
+                                               b.TabControl1.SelectedTab = b.Copies
+                                               b.ListCopies.Items("501").Focused = True
+                                               b.ListCopies.Items("501").Selected = True
+                                               WhenShown(Of JALVEREN.frmCopy)(Sub(c)
+                                                                                  shown = c.cmbLoanType.Text & "/" & c.lblCopyNumber.Text
+                                                                                  c.cmdSave.PerformClick()
+                                                                              End Sub)
+                                               b.cmdEditCopy.PerformClick()
+                                               b.cmdSave.PerformClick()
+                                           End Sub)
+            f.ListBooks.FocusedItem = f.ListBooks.Items(0)
+            Raise(f.ListBooks, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal("7-day Loan/501", shown)
+            Assert.Equal(7, cBooks.CopyByID(501).LoanType)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoansAndReturnsRefusesUnknownBorrowerAndF12LeavesMainWindowEnabled()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            MakeData()
+            Dim refused As Boolean
+            WhenShown(Of JALVEREN.frmLoans)(Sub(l)
+                                                Key(l, Keys.F4)
+                                                l.txtBorrowerID.Text = "99"
+                                                l.cmdEnterBorrID.PerformClick()
+                                                refused = l.lblNameErr.Visible AndAlso Not l.FrameLoans.Visible
+                                                Key(l, Keys.F9) ' leaves a loans frame shown in error, so F12 exits
+                                                Key(l, Keys.F12)
+                                                If l.Visible Then l.Hide() ' a fault fails the test rather than hanging it
+                                            End Sub)
+            f.mnuLoans.PerformClick()
+            Assert.True(refused)
+            Assert.True(f.Enabled)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
 End Class
