@@ -167,6 +167,8 @@ Public Class frmLoans
     End Sub
 
     Private Sub frmLoans_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono closes the form Exit hid as a user close, and enables the main window again only with a result.
+        If eventArgs.CloseReason = CloseReason.UserClosing And Not Visible Then DialogResult = DialogResult.Cancel
         cSettingsW.StoreWindowSettings("Loans", Me)
         cSettingsW.StoreColumnSettings("Loans", ListView1)
     End Sub
@@ -227,7 +229,8 @@ Public Class frmLoans
         End If
         B = cBorrowers.BorrowerByID(CInt(Val(S)))
 
-        If B.ID <> -1 Then
+        ' A borrower that is not found comes back blank, with ID 0.
+        If B.ID > 0 Then
             lblBorrowerID.Text = CStr(B.ID)
             lblBorrowerName.Text = Trim$(B.FirstName) & " " & Trim$(B.Surname)
             lblNameErr.Visible = False
