@@ -160,9 +160,12 @@ ErrRoutine:
                     newItem = ListLoans.Items.Add(CStr(thisLoan.ID), cBorrowers.BorrowerByID(thisLoan.BorrowerID).LastFirst, "")
                     newItem.SubItems.Add(Trim(.Title))
                     newItem.SubItems.Add(CStr(thisLoan.DateLent.Date))
-                    newItem.SubItems.Add(CStr(thisLoan.DateLent.AddDays(.CopyByID(thisLoan.CopyID).LoanType).Date))
                     ' An indefinite loan (a negative loan type) has no due date.
-                    If .CopyByID(thisLoan.CopyID).LoanType < 0 Then newItem.SubItems(3).Text = "N/A"
+                    If .CopyByID(thisLoan.CopyID).LoanType < 0 Then
+                        newItem.SubItems.Add("N/A")
+                    Else
+                        newItem.SubItems.Add(CStr(thisLoan.DateLent.AddDays(.CopyByID(thisLoan.CopyID).LoanType).Date))
+                    End If
                     newItem.Tag = CStr(thisLoan.ID)
                 End With
             End If
