@@ -375,4 +375,22 @@ Public Class CatalogTests
             DisposeForm(f)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CombineAskedAgainOnTheSameFormOffersOnlyTheNewRecords()
+        Dim d As New frmCombine
+        Dim offered As List(Of String) = Nothing
+        Try
+            Answer(Of frmCombine)(Sub(c) c.cmdCombine.PerformClick(),
+                                  Sub(c)
+                                      offered = AllControls(c).OfType(Of RadioButton).Select(Function(r) r.Text).ToList
+                                      c.cmdCombine.PerformClick()
+                                  End Sub)
+            Assert.Equal(1, d.Combine(New Collection From {1, 2}, New Collection From {"Austen, Jane", "Austen, J"}))
+            Assert.Equal(3, d.Combine(New Collection From {3, 4}, New Collection From {"Herbert, Frank", "Herbert, F"}))
+            Assert.Equal({"Herbert, Frank", "Herbert, F"}, offered)
+        Finally
+            DisposeForm(d)
+        End Try
+    End Sub
 End Class

@@ -19,7 +19,10 @@ Public Class frmCombine
         Dim rdo As RadioButton
         Dim colButtons As New Collection
         Dim I As Integer
-        'clear the form
+        'clear the form, including the buttons of an earlier call
+        For Each rdo In Me.Controls.OfType(Of RadioButton).ToList
+            rdo.Dispose()
+        Next
         Saved = False
         Combine = 0
         ' Needs 2 to 10 IDs and one title per ID.
