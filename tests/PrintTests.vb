@@ -158,4 +158,22 @@ Public Class PrintTests
             DisposeForm(f)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub BookLabelsOfferTheCategoriesByName()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
+        Dim offered As List(Of String) = Nothing
+        Try
+            cCats.AddCat("SF")
+            WhenShown(Of BookDB3.frmBookBarcodes)(Sub(bb)
+                                                      offered = bb.cmbCategory.Items.Cast(Of Object).Select(Function(i) bb.cmbCategory.GetItemText(i)).ToList
+                                                      ClickButton(bb, "Exit")
+                                                  End Sub)
+            OpenMenu(f.mnuLibrary)
+            f.mnuBookLabels.PerformClick()
+            Assert.Equal({"All", "SF"}, offered)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
 End Class

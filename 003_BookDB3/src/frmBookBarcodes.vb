@@ -97,7 +97,7 @@ ErrHandler:
         sFile = IO.Path.Combine(DBFolder, "SpecialBarcodeSettings.ini")
 
         Dim newFrm As New frmLabelSetup
-        newFrm.Prefix = "BBC_"
+        newFrm.Prefix = "SBC_"
 
         newFrm.ShowDialog()
 
@@ -159,7 +159,7 @@ ErrHandler:
         Dim l As System.Windows.Forms.ListViewItem
 
         cmbCategory.Items.Clear()
-        cmbCategory.DisplayMember = "Title"
+        cmbCategory.DisplayMember = "Text"
 
         l = New System.Windows.Forms.ListViewItem(cLang.GetTranslation("All"))
         ' Name -1 marks the "All" entry; every other entry carries its category ID in Name.
