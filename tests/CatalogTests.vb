@@ -293,7 +293,7 @@ Public Class CatalogTests
     Public Sub LookUpTitleAndAuthorSearchTheirOwnColumn()
         Dim bin As String = NewTempDir(), log As String = Path.Combine(bin, "urls.txt")
         Dim titleUrl As String = "https://www.amazon.com/s?k=Emma&tag=YOUR_ASSOCIATE_TAG"
-        Dim authorUrl As String = "http://www.librarything.com/search_works.php?searchbox=Austen,+Jane&Search=Search"
+        Dim authorUrl As String = "http://www.librarything.com/search_works.php?searchbox=Austen%2C+Jane&Search=Search"
         Dim script As String = bin & "/xdg-open"
         IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & log & "'" & vbLf)
         Process.Start("chmod", "+x '" & script & "'").WaitForExit()

@@ -626,10 +626,9 @@ oops:
 
         If ListBooks.FocusedItem Is Nothing Then Exit Sub
 
-        SeekArg = ListBooks.FocusedItem.SubItems(1).Text
-        ' Only spaces are encoded before the title goes into the query string; other characters
-        ' are passed as they are.
-        SeekArg = Replace(SeekArg, " ", "%20")
+        SeekArg = ListBooks.FocusedItem.Text
+        ' The title is URL-encoded before it goes into the query string, so a space becomes %20.
+        SeekArg = Uri.EscapeDataString(SeekArg)
         cWWW.WebSiteVisit("http://catalog.loc.gov/cgi-bin/Pwebrecon.cgi?Search_Arg=" & SeekArg & "&Search_Code=TALL&PID=29394&SEQ=20050915230207&CNT=25&HIST=1")
 
     End Sub

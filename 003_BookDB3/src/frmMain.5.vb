@@ -19,15 +19,15 @@ Partial Friend Class frmMain
         If ListBooks.FocusedItem IsNot Nothing Then
             sSearchString = ""
             ' In the author list the second column goes before the item text. In the book list the
-            ' item text is used as is. With any other list showing, the search runs with an empty
-            ' argument.
+            ' Author column (the second) is used. With any other list showing, the search runs with
+            ' an empty argument.
             If iWhichList = ShowWhat.AuthorList Then
                 sSearchString = ListBooks.FocusedItem.SubItems(1).Text & " " & ListBooks.FocusedItem.Text
             ElseIf iWhichList = ShowWhat.BookList Then
-                sSearchString = ListBooks.FocusedItem.Text
+                sSearchString = ListBooks.FocusedItem.SubItems(1).Text
             End If
-            ' Only spaces are escaped, e.g. "Jane Smith" becomes "Jane%20Smith".
-            sSearchString = Replace(sSearchString, " ", "%20")
+            ' URL-encoded, e.g. "Jane Smith" becomes "Jane%20Smith".
+            sSearchString = Uri.EscapeDataString(sSearchString)
             cWWW.WebSiteVisit("http://catalog.loc.gov/cgi-bin/Pwebrecon.cgi?Search_Arg=" &
                               sSearchString & "&Search_Code=NAME_&PID=29394&SEQ=20050915230207&CNT=25&HIST=1")
         End If
@@ -191,9 +191,9 @@ Partial Friend Class frmMain
         Dim sSearchString As String
         If ListBooks.FocusedItem IsNot Nothing Then
             sSearchString = ""
-            ' The title is read from the second column of the focused row.
-            sSearchString = ListBooks.FocusedItem.SubItems(1).Text
-            sSearchString = Replace(sSearchString, " ", "%20")
+            ' The title is the focused row's item text.
+            sSearchString = ListBooks.FocusedItem.Text
+            sSearchString = Uri.EscapeDataString(sSearchString)
             cWWW.WebSiteVisit("http://catalogue.nla.gov.au/cgi-bin/Pwebrecon.cgi?Search_Arg=" &
                               sSearchString & "&Search_Code=TALL&PID=29394&CNT=25&HIST=1")
         End If
@@ -206,9 +206,9 @@ Partial Friend Class frmMain
             If iWhichList = ShowWhat.AuthorList Then
                 sSearchString = ListBooks.FocusedItem.SubItems(1).Text & " " & ListBooks.FocusedItem.Text
             ElseIf iWhichList = ShowWhat.BookList Then
-                sSearchString = ListBooks.FocusedItem.Text
+                sSearchString = ListBooks.FocusedItem.SubItems(1).Text
             End If
-            sSearchString = Replace(sSearchString, " ", "%20")
+            sSearchString = Uri.EscapeDataString(sSearchString)
             cWWW.WebSiteVisit("http://catalogue.nla.gov.au/cgi-bin/Pwebrecon.cgi?Search_Arg=" & sSearchString &
                               "&Search_Code=PNAM&SL=None&PID=12945&CNT=25&HIST=1")
         End If
@@ -220,7 +220,7 @@ Partial Friend Class frmMain
             sSearchString = ""
             sSearchString = ListBooks.FocusedItem.Text
             ' This site takes "+" for spaces, e.g. "Jane Smith" becomes "Jane+Smith".
-            sSearchString = Replace(sSearchString, " ", "+")
+            sSearchString = Net.WebUtility.UrlEncode(sSearchString)
             cWWW.WebSiteVisit("http://www.librarything.com/search_works.php?searchbox=" & sSearchString & "&Search=Search")
         End If
     End Sub
@@ -235,7 +235,7 @@ Partial Friend Class frmMain
             ElseIf iWhichList = ShowWhat.BookList Then
                 sSearchString = ListBooks.FocusedItem.SubItems(1).Text
             End If
-            sSearchString = Replace(sSearchString, " ", "+")
+            sSearchString = Net.WebUtility.UrlEncode(sSearchString)
             cWWW.WebSiteVisit("http://www.librarything.com/search_works.php?searchbox=" & sSearchString & "&Search=Search")
         End If
     End Sub
