@@ -178,6 +178,37 @@ Public Class ProgramTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DatabaseThatFailsToLoadIsNotWrittenOverOnClose()
+        Dim d As String = TwoBookDatabase(), books As String = Path.Combine(d, "BDB3_Books.xml")
+        FreshSettings()
+        Dim f As BookDB3.frmMain = StartMain()
+        Try
+            ' The books file is unreadable while another program holds it locked.
+            Using New FileStream(books, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                AnswerFileDialog(Path.Combine(d, "Test.BookDB3"))
+                ClickMenu(f.mnuFile, f.OpenDatabaseToolStripMenuItem)
+            End Using
+            ClickMenu(f.mnuFile, f.CloseDatabaseToolStripMenuItem)
+            Assert.Contains("Persuasion", File.ReadAllText(books))
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WaitUntilNotBusyReturnsWhenTheLockedFileIsDeleted()
+        Dim fn As String = Path.Combine(NewTempDir(), "BDB3_Books.xml")
+        File.WriteAllText(fn, "x")
+        Dim holder As New FileStream(fn, FileMode.Open, FileAccess.ReadWrite, FileShare.Delete)
+        Dim waiter As New Threading.Thread(Sub() BookDB3.modSubs.WaitUntilNotBusy(fn)) With {.IsBackground = True}
+        waiter.Start()
+        Threading.Thread.Sleep(1500)
+        File.Delete(fn)
+        holder.Dispose()
+        Assert.True(waiter.Join(5000), "still waiting for a deleted file")
+    End Sub
+
     Private Declare Function XOpenDisplay Lib "libX11.so.6" (name As IntPtr) As IntPtr
     Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (d As IntPtr) As IntPtr
     Private Declare Function XQueryTree Lib "libX11.so.6" (d As IntPtr, w As IntPtr, ByRef root As IntPtr, ByRef parent As IntPtr, ByRef kids As IntPtr, ByRef n As Integer) As Integer

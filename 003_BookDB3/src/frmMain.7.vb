@@ -260,14 +260,15 @@ Partial Friend Class frmMain
 			FillCatAndLoc(FilterString, FilterReadingLevel)
 			SuppressChange = False
 
-			' DatabaseLoaded and CurrentDatabaseFile are set even when a file reported a failed
-			' load. Callers use the return value to decide whether to display.
-			DatabaseLoaded = True
+			' A file that failed to load leaves DatabaseLoaded False, so closing does not write
+			' the empty list over it. Callers use the return value to decide whether to display.
+			DatabaseLoaded = R
 			CurrentDatabaseFile = DatabaseFile
 
 		Catch ex As Exception
 			cLog.AddAction(ex, MethodBase.GetCurrentMethod)
 			MsgBox(ex.Message)
+			R = False
 
 		End Try
 
