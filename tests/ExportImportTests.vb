@@ -263,4 +263,71 @@ Public Class ExportImportTests
             Finish(f)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub LastLineWithoutLineBreakIsImported()
+        Dim dir = NewTempDir(), csv = Path.Combine(dir, "books.csv"), borr = Path.Combine(dir, "borr.csv")
+        File.WriteAllText(csv, "Title,Surname" & vbCrLf & "Emma,Austen" & vbCrLf & "Dune,Herbert")
+        File.WriteAllText(borr, "First,Last" & vbCrLf & "Ann,Lee" & vbCrLf & "Bob,Ray")
+        Dim f = StartIn(NewTempDir())
+        Try
+            AnswerFileDialog(csv)
+            f.mnuImport.PerformClick()
+            Assert.Equal("Books (2)", f.tabBooks.Text)
+            f.TabControl1.SelectedTab = f.tabBorr
+            Replies.Enqueue("Yes")
+            AnswerFileDialog(borr)
+            f.mnuImportBorr.PerformClick()
+            Assert.Equal(2, cBorrowers.Count)
+        Finally
+            Finish(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LibraryThingTitleWithAQuoteMark()
+        Dim xls = Path.Combine(NewTempDir(), "lt.xls")
+        File.WriteAllText(xls, "Title" & vbTab & "Author (Last, First)" & vbTab & vbCrLf & "12"" Singles" & vbTab & "Austen, Jane" & vbTab & vbCrLf)
+        Dim f = StartIn(NewTempDir())
+        Try
+            AnswerFileDialog(xls)
+            f.mnuImportLT.PerformClick()
+            Dim b = cBooks.BookByIndex(1)
+            Assert.Equal({"12"" Singles", "Austen, Jane"}, {b.Title, cAuthors(b.AuthorCode).LastFirst})
+        Finally
+            Finish(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CopyLineWithNoBookGoesToNoBook()
+        Dim db = NewTempDir(), copies = Path.Combine(db, "copies.txt")
+        Dim f = StartIn(db)
+        Try
+            Dim b = NewBook("Emma", "Penguin", "Austen", "Jane")
+            File.WriteAllText(copies, "501," & b.ID & ",2020-01-02,9.95,14,3," & vbCrLf & "502,,2020-01-02,5,14,3," & vbCrLf)
+            AnswerFileDialog(copies)
+            f.mnuImportCopies.PerformClick()
+            Assert.Equal(1, b.CopyCount)
+        Finally
+            Finish(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BorrowerListExportsOneCommaSeparatedLineEach()
+        Dim db = NewTempDir(), cwd = Directory.GetCurrentDirectory
+        Dim f = StartIn(db)
+        Try
+            Dim bo As New clsBorrower With {.ID = -1, .Surname = "Lee", .FirstName = "Ann"}
+            cBorrowers.AddBorrower(bo)
+            f.TabControl1.SelectedTab = f.tabBorr
+            Directory.SetCurrentDirectory(db)
+            f.mnuExport.PerformClick()
+            Assert.Equal({bo.ID & ",""Lee"",""Ann"""}, File.ReadAllLines(Path.Combine(db, "Borrowers.txt")))
+        Finally
+            Directory.SetCurrentDirectory(cwd)
+            Finish(f)
+        End Try
+    End Sub
 End Class

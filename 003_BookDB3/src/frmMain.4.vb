@@ -213,15 +213,17 @@ oops:
         If fname = "" Then Exit Sub
 
         cFile.LoadTextFile(fname, lstData, False)
+        ' A last line without a CRLF is given one, so it is imported too.
+        If lstData <> "" And Not lstData.EndsWith(vbCrLf) Then lstData = lstData & vbCrLf
         Dim lines() As String = Split(lstData, vbCrLf)
 
         'cool heh - stick your copies into the database;-)
         If UBound(lines) > 0 Then
             BusyMouse()
-            ' The loop stops one short of the last element, which is the empty text after a final
-            ' CRLF. A last line without a CRLF is therefore not imported. Copies start at element
-            ' 0 because the file need have no header line; the header Export Copies writes fails to
-            ' convert, and its copy goes to a throw-away blank book.
+            ' The loop stops one short of the last element, which is the empty text after the
+            ' final CRLF. Copies start at element 0 because the file need have no header line; the
+            ' header Export Copies writes fails to convert, and its copy goes to a throw-away blank
+            ' book.
             For idx = 0 To UBound(lines, 1) - 1
 
                 lstLine = lines(idx)
@@ -230,6 +232,9 @@ oops:
                 parts = Split(lstLine, ",")
                 Copy = New clsCopy
                 Copy.ID = parts(0)
+                ' Reset first, so a book field that is missing or not a number sends the copy to
+                ' the throw-away blank book rather than to the previous line's book.
+                BookID = 0
                 BookID = parts(1)
                 Copy.BookID = BookID
                 Copy.DateAcquired = parts(2)
@@ -280,7 +285,9 @@ oops:
         If UBound(lines) > 0 Then
             BusyMouse()
             ' Borrowers start at element 1, so the first line is treated as a header and skipped.
-            For idx = 1 To UBound(lines, 1) - 1
+            ' The last element is the last line when the file does not end with a CRLF, else it
+            ' is empty and ignored below.
+            For idx = 1 To UBound(lines, 1)
                 lstLine = lines(idx)
                 parts = Split(lstLine, ",")
                 ' Lines with fewer than two fields are ignored.

@@ -56,9 +56,9 @@ Module modImportCSV
 
         If UBound(A) > 0 Then
             BusyMouse()
-            ' The last element is left out. It holds whatever follows the final CRLF, which is
-            ' empty when the file ends with a line break.
-            For X As Integer = 0 To UBound(A) - 1
+            ' The last element holds whatever follows the final CRLF: the last row when the file
+            ' does not end with a line break, else empty and skipped as a blank line.
+            For X As Integer = 0 To UBound(A)
                 Dim BookData As String = A(X)
                 Dim I As Integer
                 ' Blank lines and lines without a comma are skipped, including the header.
@@ -262,10 +262,11 @@ Module modImportCSV
                             If InStr(Temp, ":") > 0 Then Temp = Mid(Temp, InStr(Temp, ":") + 1)
                             If InStr(Temp, ",") > 0 Then Temp = Left(Temp, InStr(Temp, ",") - 1)
                             If InStr(Temp, ";") > 0 Then Temp = Left(Temp, InStr(Temp, ";") - 1)
-                            ' Cutting at the first 1 or 2 removes a year such as 1995 or 2003 when
-                            ' no comma or semicolon came before it.
-                            If InStr(Temp, "1") > 0 Then Temp = Left(Temp, InStr(Temp, "1") - 1)
-                            If InStr(Temp, "2") > 0 Then Temp = Left(Temp, InStr(Temp, "2") - 1)
+                            ' Cutting at a four-digit year starting with 1 or 2 removes a year such
+                            ' as 1995 or 2003 when no comma or semicolon came before it. Other
+                            ' digits in the name, as in "Studio 21", stay.
+                            Dim YearFound As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(Temp, "[12]\d{3}")
+                            If YearFound.Success Then Temp = Left(Temp, YearFound.Index)
 
                             Pub.Title = Trim(Temp)
                         End If

@@ -18,7 +18,9 @@ Module modImportLT
                 Dim sep As String = Chr(34) & "," & Chr(34)
 
                 ' Each row must end with a tab: T1<tab>A1<tab><CRLF> becomes "T1","A1"<CRLF> once
-                ' the last stray quote is dropped and a leading one is added.
+                ' the last stray quote is dropped and a leading one is added. Quotes inside a field
+                ' are doubled first, as Import CSV reads them back.
+                LTFile = Replace(LTFile, Chr(34), Chr(34) & Chr(34))
                 LTFile = Replace(LTFile, vbTab + vbCrLf, Chr(34) & vbCrLf & Chr(34))
                 LTFile = Replace(LTFile, vbTab, sep)
                 LTFile = Left(LTFile, Len(LTFile) - 1)
