@@ -122,8 +122,9 @@ Partial Friend Class frmMain
                 Throw New Exception("There was an error importing your data")
             End If
         Catch ex As Exception
-            ' Failures here are logged rather than shown in a message box from this method.
+            ' Failures are logged and their message shown.
             cLog.AddAction(ex, MethodBase.GetCurrentMethod)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -312,6 +313,7 @@ Partial Friend Class frmMain
         Exit Sub
 ErrHandler:
         FileClose() ' Close files if error occurred.
+        If oOut IsNot Nothing Then oOut.Close()
         MsgBox(cLang.GetTranslation("Error during export"))
         Exit Sub
     End Sub
@@ -430,49 +432,50 @@ ErrHandler:
                 oAuth = cAuthors.AuthorByID(oBook.AuthorCode)
                 Dim oAuthor2 = cAuthors.AuthorByID(oBook.SecondAuthorCode)
                 ' Count -1 replaces every occurrence. CompareMethod.Text matches tokens
-                ' case-insensitively, so "@@Title@@" is filled too.
-                sExportLine = Replace(sExportLine, "@@title@@", Trim((oBook.Title)), 1, -1, CompareMethod.Text)
-                sExportLine = Replace(sExportLine, "@@OriginalTitle@@", Trim((oBook.OriginalTitle)), 1, -1, CompareMethod.Text)
+                ' case-insensitively, so "@@Title@@" is filled too. Text fields are HTML-encoded,
+                ' so markup characters in them show as text.
+                sExportLine = Replace(sExportLine, "@@title@@", System.Net.WebUtility.HtmlEncode(Trim((oBook.Title))), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@OriginalTitle@@", System.Net.WebUtility.HtmlEncode(Trim((oBook.OriginalTitle))), 1, -1, CompareMethod.Text)
 
-                sExportLine = Replace(sExportLine, "@@surname@@", Trim(oAuth.Surname), 1, -1, CompareMethod.Text)
-                sExportLine = Replace(sExportLine, "@@firstnames@@", Trim(oAuth.FirstNames), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@surname@@", System.Net.WebUtility.HtmlEncode(Trim(oAuth.Surname)), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@firstnames@@", System.Net.WebUtility.HtmlEncode(Trim(oAuth.FirstNames)), 1, -1, CompareMethod.Text)
 
                 ' With no second author the lookup gives a blank author with ID 0, so both
                 ' second-author tokens become "-".
                 If oAuthor2.ID > 0 Then
-                    sExportLine = Replace(sExportLine, "@@2ndsurname@@", Trim(oAuthor2.Surname), 1, -1, CompareMethod.Text)
-                    sExportLine = Replace(sExportLine, "@@2ndfirstnames@@", Trim(oAuthor2.FirstNames), 1, -1, CompareMethod.Text)
+                    sExportLine = Replace(sExportLine, "@@2ndsurname@@", System.Net.WebUtility.HtmlEncode(Trim(oAuthor2.Surname)), 1, -1, CompareMethod.Text)
+                    sExportLine = Replace(sExportLine, "@@2ndfirstnames@@", System.Net.WebUtility.HtmlEncode(Trim(oAuthor2.FirstNames)), 1, -1, CompareMethod.Text)
                 Else
                     sExportLine = Replace(sExportLine, "@@2ndsurname@@", "-", 1, -1, CompareMethod.Text)
                     sExportLine = Replace(sExportLine, "@@2ndfirstnames@@", "-", 1, -1, CompareMethod.Text)
                 End If
 
-                sExportLine = Replace(sExportLine, "@@publisher@@", Trim(oPub.Title), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@publisher@@", System.Net.WebUtility.HtmlEncode(Trim(oPub.Title)), 1, -1, CompareMethod.Text)
                 ' "-" marks an unset year, which is shown as "N/A". The ISBN below works the same
                 ' way.
                 If Trim(oBook.PubYear) <> "-" Then
-                    sExportLine = Replace(sExportLine, "@@date@@", Trim(oBook.PubYear), 1, -1, CompareMethod.Text)
+                    sExportLine = Replace(sExportLine, "@@date@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.PubYear)), 1, -1, CompareMethod.Text)
                 Else
                     sExportLine = Replace(sExportLine, "@@date@@", "N/A", 1, -1, CompareMethod.Text)
                 End If
                 If Trim(oBook.ISBN) = "-" Then
                     sExportLine = Replace(sExportLine, "@@isbn@@", "N/A", 1, -1, CompareMethod.Text)
                 Else
-                    sExportLine = Replace(sExportLine, "@@isbn@@", Trim(oBook.ISBN), 1, -1, CompareMethod.Text)
+                    sExportLine = Replace(sExportLine, "@@isbn@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.ISBN)), 1, -1, CompareMethod.Text)
                 End If
                 If Trim(oBook.Cost) = "0" Then
                     sExportLine = Replace(sExportLine, "@@cost@@", "0", 1, -1, CompareMethod.Text)
                 Else
                     sExportLine = Replace(sExportLine, "@@cost@@", CStr(oBook.Cost), 1, -1, CompareMethod.Text)
                 End If
-                sExportLine = Replace(sExportLine, "@@readinglevel@@", Trim(oBook.ReadingLevel), 1, -1, CompareMethod.Text)
-                sExportLine = Replace(sExportLine, "@@points@@", Trim(oBook.Points), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@readinglevel@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.ReadingLevel)), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@points@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.Points)), 1, -1, CompareMethod.Text)
                 Dim iEndLoop As Short = oBook.CatCount
                 ' Categories fill @@cat1@@ upward in the book's own order. "@@cat1@@" cannot match
                 ' inside "@@cat10@@" because of the closing "@@".
                 For iCatLoop = 1 To iEndLoop
                     iCat = oBook.CatByIndex(iCatLoop).ID
-                    sExportLine = Replace(sExportLine, "@@cat" & CStr(iCatLoop) & "@@", Trim(cCats.CatByID(iCat).Title), 1, -1, CompareMethod.Text)
+                    sExportLine = Replace(sExportLine, "@@cat" & CStr(iCatLoop) & "@@", System.Net.WebUtility.HtmlEncode(Trim(cCats.CatByID(iCat).Title)), 1, -1, CompareMethod.Text)
                 Next
                 'now blank out extra cats
                 For iCatLoop = 0 To 100
@@ -484,10 +487,10 @@ ErrHandler:
                 sExportLine = Replace(sExportLine, "@@added@@", Trim(CStr(oBook.DateAdded)), 1, -1, CompareMethod.Text)
 
                 sExportLine = Replace(sExportLine, "@@format@@", Trim(FormatName(oBook.BookFormat)), 1, -1, CompareMethod.Text)
-                sExportLine = Replace(sExportLine, "@@language@@", Trim(CStr(oBook.Language)), 1, -1, CompareMethod.Text)
-                sExportLine = Replace(sExportLine, "@@callnum@@", Trim(oBook.CallNum), 1, -1, CompareMethod.Text)
-                sExportLine = Replace(sExportLine, "@@pages@@", Trim(oBook.Pages), 1, -1, CompareMethod.Text)
-                sExportLine = Replace(sExportLine, "@@Desc@@", Trim(oBook.Desc), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@language@@", System.Net.WebUtility.HtmlEncode(Trim(CStr(oBook.Language))), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@callnum@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.CallNum)), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@pages@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.Pages)), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@Desc@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.Desc)), 1, -1, CompareMethod.Text)
 
                 oOut.WriteLine(sExportLine)
             End If
@@ -501,6 +504,7 @@ ErrHandler:
         Exit Sub
 ErrHandler:
         FileClose() ' Close files if error occurred.
+        If oOut IsNot Nothing Then oOut.Close()
         cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod)
         MsgBox(cLang.GetTranslation("Error during export"))
         Exit Sub
