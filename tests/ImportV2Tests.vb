@@ -11,8 +11,7 @@ Public Class ImportV2Tests
         Dat(src, "categories.dat", True, 3, Txt("SF", 40))
         Dat(src, "locations.dat", True, 2, Txt("Shelf A", 40))
         Dim cats(10) As Integer : cats(0) = 3
-        Dat(src, "books.dat", True, 10, Txt("Dune", 120), 5, Txt("", 120), Txt("0441013597", 15), Txt("1965", 5), 1, Txt("", 120), 0,
-            False, False, True, CShort(0), False, cats, 9.5D, Txt("", 12), Txt("", 6), lent, Txt("", 10), Txt("", 10), CShort(0), Txt("", 28), Txt("", 15), New Byte(134) {})
+        Dat(src, "books.dat", BookRec(10, "Dune", False, True, cats, lent).Concat(BookRec(11, "Bugs", True, False, New Integer(10) {}, lent)).ToArray)
         Directory.CreateDirectory(Path.Combine(src, "Desc"))
         File.WriteAllText(Path.Combine(src, "Desc", "Desc_10.txt"), "A desert planet.")
         Dat(src, "copies.dat", True, 20, 10, lent, True, 0, lent, 12L, CShort(14), CShort(2), Txt("C20", 30), New Byte(19) {})
@@ -30,6 +29,10 @@ Public Class ImportV2Tests
             Dim book As clsBook = cBooks(10)
             Assert.Equal("Dune", book.Title)
             Assert.Equal(lent, book.DateAdded)
+            Assert.Equal(New Object() {9.5, "Y7", "English"}, New Object() {book.Cost, book.ReadingLevel, book.Language})
+            ' Dune is fiction; Bugs is a children's non-fiction book.
+            Dim nonFiction As Integer = cCats.CatIDByTitle("Non Fiction")
+            Assert.Equal({False, True, True}, {book.InCat(nonFiction), cBooks(11).InCat(nonFiction), cBooks(11).InCat(cCats.CatIDByTitle("Childrens"))})
             Assert.Equal("A desert planet.", book.Desc)
             Assert.Equal("Herbert", cAuthors(CInt(book.AuthorIDByIndex(1))).Surname)
             Assert.Equal("Ace", cPubs(book.PubCode).Title)
@@ -87,7 +90,7 @@ Public Class ImportV2Tests
                   Sub(d) ClickButton(d, "OK"))
     End Sub
 
-    ''' <summary>Writes one fixed-length record of these fields with FilePut.</summary>
+    ''' <summary>Writes fixed-length records of these fields with FilePut.</summary>
     Private Sub Dat(folder As String, name As String, ParamArray fields As Object())
         Dim h As Integer = FreeFile()
         FileOpen(h, Path.Combine(folder, name), OpenMode.Binary, OpenAccess.Write)
@@ -105,6 +108,12 @@ Public Class ImportV2Tests
         Next
         FileClose(h)
     End Sub
+
+    ''' <summary>The fields of one 686-byte books.dat record (FilePut writes the Decimal cost as an 8-byte currency).</summary>
+    Private Function BookRec(id As Integer, title As String, childrens As Boolean, fiction As Boolean, cats As Integer(), added As Date) As Object()
+        Return New Object() {True, id, Txt(title, 120), 5, Txt("", 120), Txt("0441013597", 15), Txt("1965", 5), 1, Txt("", 120), 0,
+                childrens, False, fiction, CShort(0), False, cats, 9.5D, Txt("Y7", 12), Txt("", 6), added, Txt("", 10), Txt("", 10), CShort(0), Txt("", 28), Txt("English", 15), New Byte(134) {}}
+    End Function
 
     Private Function Txt(s As String, size As Integer) As Byte()
         Dim b(size - 1) As Byte

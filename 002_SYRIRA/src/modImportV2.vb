@@ -94,7 +94,7 @@ Public Class clsImportV2Books
     Dim BookFormat As Short  ' 2 bytes
     Dim ShortStories As Boolean  ' 2 bytes
     Dim Categories(10) As Integer  ' 44 bytes
-    Dim Cost As Decimal
+    Dim Cost As Decimal  ' 8 bytes: FileGet reads a Decimal as a currency
     Dim ReadingLevel(11) As Byte  ' 12 bytes
     Dim Points(5) As Byte  ' 6 bytes
     Dim DateAdded As Date  ' 8 bytes
@@ -203,8 +203,8 @@ Public Class clsImportV2Books
       If Childrens = True Then
         ThisBook.AddCategory(ChildrensCat)
       End If
-      If Childrens = True Then
-        ThisBook.AddCategory(ChildrensCat)
+      If Fiction = False Then
+        ThisBook.AddCategory(NonFictionCat)
       End If
       ThisBook.Cost = Cost
       ThisBook.DateAdded = DateAdded
