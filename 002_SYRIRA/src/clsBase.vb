@@ -312,8 +312,7 @@ Public MustInherit Class clsBase
     Public Function BaseCreateFromXML(XMLData As String) As Boolean Implements clsBaseIface.BaseCreateFromXML
         Dim bResult As Boolean = False
 
-        ' Clearing first means fields not read below keep their reset values. SortOrder is one of
-        ' them, so it always comes back as 0 after loading.
+        ' Clearing first means fields not read below keep their reset values.
         BaseClear()
 
         'OK, this is for all.
@@ -338,6 +337,7 @@ Public MustInherit Class clsBase
             mvarImageFile = cFile.FileOnly(cXML.Extract(XMLData, "<ImageFile>", "</ImageFile>"))
 
             mvarNotes = cXML.Extract(XMLData, "<Notes>", "</Notes>")
+            mvarSortOrder = cXML.ExtractInt(XMLData, "<SortOrder>", "</SortOrder>")
 
             bResult = True
 
