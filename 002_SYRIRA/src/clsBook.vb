@@ -228,6 +228,7 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
 
     Public Sub Clear()
         Copies.Clear()
+        colAuthors.Clear()
         colCats.Clear()
 
         BaseClear()
@@ -245,6 +246,8 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
             End If
         End Get
         Set(ByVal Value As Integer)
+            ' An ID already held leaves its place first, so the book holds it once.
+            If colAuthors.Contains(Value) Then colAuthors.Remove(CStr(Value))
             If colAuthors.Count = 0 Then
                 colAuthors.Add(Value, Value)
             Else
@@ -438,8 +441,8 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
 
         Try
             Dim ca(1) As String
-            ' Cleared first so copies and categories from an earlier record do not merge into this
-            ' one.
+            ' Cleared first so copies, authors and categories from an earlier record do not merge
+            ' into this one.
             Clear()
             ' Copies hold tags named as the book's own (Barcode, Notes ...), so the book's own fields
             ' are read with the copies cut out.
