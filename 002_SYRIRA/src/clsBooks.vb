@@ -12,7 +12,7 @@ Public Class clsBooks
     Inherits clsGenericBase(Of clsBook)
   
     ''' <summary>
-    ''' Only WriteXML sets this path; Save and SaveIfNeeded reuse it.
+    ''' LoadFromXML and WriteXML set this path; Save and SaveIfNeeded reuse it.
     ''' </summary>
     Private mvarCurrentFile As String = ""
     Private mvarDirty As Boolean
@@ -109,6 +109,7 @@ Public Class clsBooks
         Else
 
             LoadFromXML = True
+            mvarCurrentFile = XMLFile
             ' Clearing first makes the file replace the catalogue rather than merge into it.
             Call Clear()
 

@@ -26,7 +26,7 @@ Public Class clsBorrowers
     Public ReadOnly Property BorrowerByBarcode(ByVal Barcode As String) As clsBorrower
         Get
             If BarcodeUsed(Barcode) Then
-                Return colObjects.Item(Barcodes.Item(Barcode))
+                Return colObjects.Item(CStr(Barcodes.Item(Barcode)))
             Else
                 Return BlankBorrower()
             End If
@@ -65,11 +65,16 @@ Public Class clsBorrowers
         End If
     End Function
 
+    ''' <summary>
+    ''' The borrower's barcode leaves the lookup with it.
+    ''' </summary>
     Public Sub RemoveBorrowerByID(ByVal IDCode As Integer)
+        If BorrowerIDUsed(IDCode) Then RemoveBarcode(BorrowerByID(IDCode).Barcode)
         RemoveByID(IDCode)
     End Sub
 
     Public Sub RemoveBorrowerByIndex(ByVal Index As Integer)
+        RemoveBarcode(BorrowerByIndex(Index).Barcode)
         RemoveByIndex(Index)
     End Sub
 
@@ -91,6 +96,7 @@ Public Class clsBorrowers
             Return False
         Else
             LoadFromXML = True
+            mvarCurrentFile = XMLFile
             ' Clearing first makes the file replace the borrower list rather than merge into it.
             Call Clear()
 
@@ -118,7 +124,7 @@ ErrH:
     End Function
 
     ''' <summary>
-    ''' Writes to the path last given to WriteXML whether or not anything changed.
+    ''' Writes to the path last given to LoadFromXML or WriteXML whether or not anything changed.
     ''' </summary>
     Public Function Save() As Boolean
         Save = WriteXML(mvarCurrentFile)

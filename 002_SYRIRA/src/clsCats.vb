@@ -104,6 +104,7 @@ Public Class clsCats
       Exit Function
     End If
     LoadFromXML = True
+    mvarCurrentFile = XMLFile
     Me.Clear()
     Dim Individuals() As String = New String() {}
     cXML.ExtractXMLArray(TempString, "<Cats>", "</Cats>", "</Cat>", Individuals)

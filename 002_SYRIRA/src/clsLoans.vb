@@ -60,6 +60,8 @@ Public Class clsLoans
     End If
   End Function
   Public Sub RemoveLoanByID(ByVal IDCode As Integer)
+    ' A loan still out leaves the outstanding index with it.
+    If LoanByID(IDCode).OnLoan Then RemoveFromOutstanding(IDCode)
     RemoveByID(IDCode)
   End Sub
 
@@ -77,6 +79,7 @@ Public Class clsLoans
   End Sub
 
   Public Sub RemoveLoanByIndex(ByVal Index As Integer)
+    If LoanByIndex(Index).OnLoan Then RemoveFromOutstanding(LoanByIndex(Index).ID)
     RemoveByIndex(Index)
   End Sub
 
@@ -93,6 +96,7 @@ Public Class clsLoans
       Exit Function
     End If
     LoadFromXML = True
+    mvarCurrentFile = XMLFile
     Me.Clear()
     Dim Individuals() As String = New String() {}
     cXML.ExtractXMLArray(TempString, "<Loans>", "</Loans>", "</Loan>", Individuals)
@@ -208,14 +212,16 @@ LoadError:
   End Function
 
   ''' <summary>
-  ''' The loan is re-keyed: its entry is removed under the old borrower before the change and added
-  ''' under the new one. CInt raises if NewID isn't a whole number.
+  ''' A loan still out is re-keyed: its entry is removed under the old borrower before the change
+  ''' and added under the new one. A returned loan is not indexed. CInt raises if NewID isn't a
+  ''' whole number.
   ''' </summary>
   Public Function ChangeBorrowerIDInLoan(ByVal LoanID As Integer, ByVal NewID As String) As Boolean
     If cLoans.LoanIDUsed(LoanID) Then
-      RemoveFromOutstanding(LoanID)
+      Dim OnLoan As Boolean = LoanByID(LoanID).OnLoan
+      If OnLoan Then RemoveFromOutstanding(LoanID)
       LoanByID(LoanID).BorrowerID = CInt(NewID)
-      AddToOutstanding(LoanID)
+      If OnLoan Then AddToOutstanding(LoanID)
       Return True
     End If
   End Function

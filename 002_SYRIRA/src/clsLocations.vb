@@ -105,6 +105,7 @@ Public Class clsLocations
     End If
 
     LoadFromXML = True
+    mvarCurrentFile = XMLFile
 
     Clear()
 

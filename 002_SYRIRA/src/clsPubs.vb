@@ -124,6 +124,7 @@ Public Class clsPubs
     End If
 
     LoadFromXML = True
+    mvarCurrentFile = XMLFile
 
     ' Clear only runs after the file was read, so an unreadable file leaves the list as it was.
     Clear()
