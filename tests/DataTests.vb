@@ -34,7 +34,7 @@ Public Class DataTests
         cCats.AddCat("Fiction") : cCats.AddCat("History")
         Dim pub As New clsPub With {.Title = "Black & White"}, loc As New clsLocation With {.Title = "Shelf A"}
         cPubs.AddPub(pub) : cLocations.Add(loc)
-        Dim bk As New clsBook With {.Title = "Dune", .PubCode = pub.ID, .Cost = 10, .Barcode = "BK1", .Notes = "Signed <first> edition"}
+        Dim bk As New clsBook With {.Title = "Dune", .PubCode = pub.ID, .Cost = 10, .Barcode = "BK1", .Notes = "Signed <first> edition", .SortOrder = 3}
         bk.AddAuthorID(a1.ID) : bk.AddAuthorID(a2.ID)
         bk.AddCategory(cCats.CatIDByTitle("Fiction")) : bk.AddCategory(cCats.CatIDByTitle("History"))
         For Each c As clsCopy In {New clsCopy With {.ID = 11, .Price = 12.5D, .LoanType = 14, .LocationID = loc.ID, .DateAcquired = New Date(2021, 3, 4, 10, 11, 12)},
@@ -65,7 +65,7 @@ Public Class DataTests
         Assert.Equal({"Smith, John", "Jones, Ann"}, {cAuthors(bk.AuthorCode).LastFirst, cAuthors(CInt(bk.SecondAuthorCode)).LastFirst})
         Assert.Equal("Black & White", cPubs(bk.PubCode).Title)
         Assert.Equal({"Fiction", "History"}, {bk.CatByIndex(1).Title, bk.CatByIndex(2).Title})
-        Assert.Equal(New Object() {"Dune", "BK1", "Signed <first> edition", 10.0}, New Object() {bk.Title, bk.Barcode, bk.Notes, bk.Cost})
+        Assert.Equal(New Object() {"Dune", "BK1", "Signed <first> edition", 10.0, 3}, New Object() {bk.Title, bk.Barcode, bk.Notes, bk.Cost, bk.SortOrder})
         Assert.Equal(2, cBooks.Count)
         Dim c1 As clsCopy = bk.CopyByID(11), c2 As clsCopy = bk.CopyByID(12)
         Assert.Equal(New Object() {"C11", 12.5D, 14S, "Shelf A", New Date(2021, 3, 4, 10, 11, 12)}, New Object() {c1.Barcode, c1.Price, c1.LoanType, cLocations(c1.LocationID).Title, c1.DateAcquired})
@@ -85,8 +85,8 @@ Public Class DataTests
 
     <Fact>
     Public Sub RulesHoldAfterALoad()
-        Dim lent As Date = Now
-        Dim bk As clsBook = WrittenAndReloaded(NewTempDir(), lent)
+        Dim lent As Date = Now, dir As String = NewTempDir()
+        Dim bk As clsBook = WrittenAndReloaded(dir, lent)
         Dim brID As Integer = cBorrowers.BorrowerByIndex(1).ID
 
         ' Only the loan still out is indexed; returning it takes it out of the index.
@@ -97,12 +97,25 @@ Public Class DataTests
         Assert.Equal(lent.Date, cLoans(outID).DateReturned)
         Assert.Equal(-1, cLoans.OutstandingLoanID(brID, 11))
         Assert.False(cLoans.MarkLoanAsReturned(brID, 11, lent.Date))
+        ' A returned loan given another borrower stays returned.
+        Dim backID As Integer = If(cLoans.LoanByIndex(1).CopyID = 12, cLoans.LoanByIndex(1).ID, cLoans.LoanByIndex(2).ID)
+        Assert.True(cLoans.ChangeBorrowerIDInLoan(backID, "900"))
+        Assert.Equal(-1, cLoans.OutstandingLoanID(900, 12))
 
         ' Copy prices 12.5 and 0 (counted at the book's cost of 10), and 5 for the book without copies.
         Assert.Equal(27.5, cBooks.CalcTotalValue)
 
         Assert.Equal(bk.AuthorCode, cAuthors.AuthorPresent(" smith ", "JOHN"))
-        cAuthors(bk.AuthorCode).Deleted = True
+        ' A held author set as AuthorCode becomes the main one; a book object loaded again takes only
+        ' the new record's authors.
+        Dim first As Integer = bk.AuthorCode, second As Integer = CInt(bk.SecondAuthorCode)
+        bk.AuthorCode = second
+        Assert.Equal({2, second, first}, {bk.AuthorCount, bk.AuthorCode, CInt(bk.SecondAuthorCode)})
+        Dim again As New clsBook
+        again.CreateFromXML(bk.DataAsXML) : again.CreateFromXML(cBooks.BookByIndex(2).DataAsXML)
+        Assert.Equal("Emma", again.Title)
+        Assert.Equal(0, again.AuthorCount)
+        cAuthors(first).Deleted = True
         Assert.Equal(-1, cAuthors.AuthorPresent("Smith", "John"))
 
         ' A borrower without a barcode gets "B" and the ID, with zeros added while that is taken.
@@ -110,8 +123,17 @@ Public Class DataTests
         Dim nb As New clsBorrower With {.ID = 900, .Surname = "New"}
         cBorrowers.AddBorrower(nb)
         Assert.Equal("B9000", nb.Barcode)
+        ' The lookup finds a borrower by barcode; a removed borrower's barcode is free again.
+        Assert.Equal("New", cBorrowers.BorrowerByBarcode("B9000").Surname)
+        cBorrowers.RemoveBorrowerByID(900)
+        Assert.Equal(-1, cBorrowers.BorrowerByBarcode("B9000").ID)
 
         Assert.False(cCats.AddCat("fiction"))
         Assert.Equal(2, cCats.Count)
+        ' A save after a load writes to the file loaded.
+        cCats.AddCat("Poetry")
+        Assert.True(cCats.SaveIfNeeded())
+        Assert.True(Reload(dir))
+        Assert.Equal(3, cCats.Count)
     End Sub
 End Class
