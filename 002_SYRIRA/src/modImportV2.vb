@@ -21,7 +21,8 @@ Public Class clsImportV2Authors
     Dim Count As Integer
 
     ' Any failing statement is logged and execution resumes at the next one, so one bad record
-    ' does not stop the import and the function still reaches Import = True.
+    ' does not stop the import and the function still reaches Import = True. A file that can't be
+    ' opened (no record count yet) returns False, in every importer here.
     On Error GoTo CatchError
 
     FileHandle = FreeFile()
@@ -65,6 +66,7 @@ Public Class clsImportV2Authors
 CatchError:
 
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    If BookCount = 0 Then Exit Function
     Resume Next
   End Function
 End Class
@@ -262,6 +264,7 @@ Public Class clsImportV2Books
 CatchError:
 
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    If BookCount = 0 Then Exit Function
     Resume Next
   End Function
 End Class
@@ -350,6 +353,7 @@ Public Class clsImportV2Copies
 CatchError:
 
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    If TotalCount = 0 Then Exit Function
     Resume Next
 
   End Function
@@ -414,6 +418,7 @@ Friend Module modImportV2Titles
 CatchError:
 
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    If TotalCount = 0 Then Exit Function
     Resume Next
   End Function
 End Module
@@ -495,6 +500,7 @@ Public Class clsImportV2Borrowers
 CatchError:
 
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    If TotalCount = 0 Then Exit Function
     Resume Next
   End Function
 End Class
@@ -589,6 +595,7 @@ Public Class clsImportV2Loans
 CatchError:
 
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+    If TotalCount = 0 Then Exit Function
     Resume Next
   End Function
 End Class
