@@ -75,6 +75,7 @@ Public Class clsAuthors
 
         ' Set before parsing. The error handler turns it False but lets the load carry on.
         LoadFromXML = True
+        mvarCurrentFile = XMLFile
         Clear()
 
         Dim sData(1) As String
