@@ -220,18 +220,21 @@ Public Class LendingTests
         Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Try
             MakeData()
-            Dim refused As Boolean
+            Dim refused As New List(Of Boolean)
             WhenShown(Of JALVEREN.frmLoans)(Sub(l)
                                                 Key(l, Keys.F4)
-                                                l.txtBorrowerID.Text = "99"
-                                                l.cmdEnterBorrID.PerformClick()
-                                                refused = l.lblNameErr.Visible AndAlso Not l.FrameLoans.Visible
+                                                ' The second number is too large for a borrower ID.
+                                                For Each typed As String In {"99", "99999999999"}
+                                                    l.txtBorrowerID.Text = typed
+                                                    l.cmdEnterBorrID.PerformClick()
+                                                    refused.Add(l.lblNameErr.Visible AndAlso Not l.FrameLoans.Visible)
+                                                Next
                                                 Key(l, Keys.F9) ' leaves a loans frame shown in error, so F12 exits
                                                 Key(l, Keys.F12)
                                                 If l.Visible Then l.Hide() ' a fault fails the test rather than hanging it
                                             End Sub)
             f.mnuLoans.PerformClick()
-            Assert.True(refused)
+            Assert.Equal({True, True}, refused)
             Assert.True(f.Enabled)
         Finally
             DisposeForm(f)

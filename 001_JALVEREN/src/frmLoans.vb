@@ -216,10 +216,11 @@ Public Class frmLoans
 
     Private Function BorrOK() As Boolean
         ' An error is logged and execution resumes at the next statement. The result stays False
-        ' unless the found branch sets it.
+        ' unless the found branch sets it; B starts blank (ID -1), so a number too large for an
+        ' Integer or a failed lookup takes the not-found branch.
         On Error GoTo EH
         Dim S As String
-        Dim B As clsBorrower
+        Dim B As New clsBorrower
 
         S = Trim$(txtBorrowerID.Text)
         ' A pick-list style entry is reduced to its last word, so "Jane Smith 42" becomes "42".
