@@ -117,6 +117,39 @@ Public Class LendingTests
     End Sub
 
     <Fact>
+    Public Sub LoansAndReturnsItemsHidesOnlyCopiesScanned()
+        Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
+        Try
+            Dim b As New clsBorrower With {.FirstName = "Ann", .Surname = "Lee"}
+            cBorrowers.AddBorrower(b)
+            ' Each book's first copy takes the book's ID, so Emma's copy 1 has borrower 1's number.
+            For Each title As String In {"Emma", "Persuasion"}
+                Dim bk As New clsBook With {.Title = title}
+                cBooks.AddBook(bk)
+                bk.AddCopy(New clsCopy With {.ID = bk.ID, .BookID = bk.ID, .LoanType = 14})
+                bk.BookCopyOut(bk.ID, b.ID, Lend(b, bk.ID, 1).DateLent)
+            Next
+            Dim offered As String() = {}
+            WhenShown(Of JALVEREN.frmLoans)(Sub(l)
+                                                Key(l, Keys.F8)
+                                                l.txtBorrowerID.Text = CStr(b.ID)
+                                                l.cmdEnterBorrID.PerformClick()
+                                                l.txtCopyID.Text = "2"
+                                                l.cmdEnter.PerformClick()
+                                                l.cmdItems.PerformClick()
+                                                offered = l.ListCurr.Items.Cast(Of ListViewItem).Select(Function(x) x.Name).ToArray
+                                                Key(l, Keys.F9)
+                                                Key(l, Keys.F12)
+                                                If l.Visible Then l.Hide() ' a fault fails the test rather than hanging it
+                                            End Sub)
+            f.mnuLoans.PerformClick()
+            Assert.Equal({"1"}, offered)
+        Finally
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoanReportsListLoansOutAndOverdueDaysLate()
         Dim f As BookDB3.frmMain = StartOnEmptyDatabase()
         Try

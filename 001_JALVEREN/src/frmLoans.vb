@@ -89,9 +89,8 @@ Public Class frmLoans
 
         'remove items alraedy displayed on the loan frame
         For iCount = CShort(ListCurr.Items.Count - 1) To 0 Step -1
-            ' Exact match, with sub-items included, so a code equal to any column of a scanned row
-            ' hides the item. FindItemWithText raises on an empty list, so that is tested first.
-            If ListView1.Items.Count > 0 AndAlso ListView1.FindItemWithText(ListCurr.Items(iCount).Name, True, 0, False) IsNot Nothing Then
+            ' A scanned row is keyed by its copy ID, so only a copy already scanned hides the item.
+            If ListView1.Items.ContainsKey(ListCurr.Items(iCount).Name) Then
                 ListCurr.Items.RemoveAt(iCount)
             End If
 
@@ -306,7 +305,8 @@ EH:
 
     Private Sub AddBookToList(ByRef Book As clsBook, ByRef Copy As clsCopy)
         Dim LVItem As ListViewItem
-        LVItem = ListView1.Items.Add(Book.Title)
+        ' The key is the copy ID, which cmdItems looks up.
+        LVItem = ListView1.Items.Add(Trim$(CStr(Copy.ID)), Book.Title, "")
         LVItem.SubItems.Add(Trim$(CStr(Book.ID)))
         ' Column order must match the headers: Title, ID, CopyID, On Loan, Lent To.
         LVItem.SubItems.Add(Trim$(CStr(Copy.ID)))
