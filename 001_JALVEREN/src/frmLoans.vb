@@ -377,8 +377,9 @@ EH:
                 SYRIRA.modShared.cBooks.BookByID(L.BookID).BookCopyIn(CInt(LVItem.SubItems.Item(2).Text))
             Else
                 ' With no open loan for this borrower, the copy's loans are still closed by copy
-                ' alone, but BookCopyIn is not called.
+                ' alone, and the copy is booked in even when no loan of it is open.
                 SYRIRA.modShared.cLoans.BookLoansInByCopy(CInt(LVItem.SubItems.Item(2).Text), DateAndTime.Now)
+                SYRIRA.modShared.cBooks.BookByID(CInt(LVItem.SubItems.Item(1).Text)).BookCopyIn(CInt(LVItem.SubItems.Item(2).Text))
             End If
         Next LVItem
 
