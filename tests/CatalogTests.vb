@@ -153,6 +153,28 @@ Public Class CatalogTests
     End Sub
 
     <Fact>
+    Public Sub PublisherFormUsedToEditThenAddsABlankRecord()
+        Dim f As frmMain = Open(Sub() Book("Emma", Pub("Penguin")))
+        Dim d As New frmPub
+        Try
+            Dim shown As String = "", listed As Boolean
+            Answer(Of frmPub)(Sub(x) x.cmdSave.PerformClick(),
+                              Sub(x)
+                                  shown = x.txtPubTitle.Text : listed = x.cmbBooks.Visible
+                                  Enter(x.txtPubTitle, "Virago", x.cmdSave)
+                              End Sub)
+            d.EditPub(cPubs.PubByIndex(1).ID)
+            d.AddPub()
+            Assert.Equal("", shown)
+            Assert.False(listed)
+            Assert.Equal({"Penguin", "Virago"}, cPubs.colPubs.Cast(Of clsPub).Select(Function(x) x.Title))
+        Finally
+            DisposeForm(d)
+            DisposeForm(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DeleteKeyErasesTheRecordOnEachTab()
         Dim borrID As Integer
         Dim f As frmMain = Open(

@@ -29,14 +29,15 @@ Partial Public Class frmPub
 
     Public Sub AddPub()
         ' SetupForm must run before CurrentID is set, because in add mode it resets CurrentID to
-        ' -1 and Save would then look up -1.
+        ' -1 and Save would then look up -1. Editing is cleared first, as a form that edited a
+        ' publisher before would otherwise take the edit branch.
+        Editing = False
         Call SetupForm()
         Dim createdPub As New SYRIRA.clsPub
         ' The new record joins cPubs at once; ExitForm removes it again if the dialog is
         ' cancelled.
         cPubs.AddPub(createdPub)
         CurrentID = createdPub.ID
-        Editing = False
         Me.ShowDialog()
     End Sub
 
