@@ -68,7 +68,6 @@ Public Class frmCat
         End If
 
         If Editing = False Then
-            ' The duplicate-title check runs only when adding a category.
             If cCats.CatIDByTitle(txtCatTitle.Text) <> -1 Then
                 MsgBox("That category already exists in the database. " _
                     & "Please change the title or cancel your entry.")
@@ -78,8 +77,13 @@ Public Class frmCat
             End If
 
         Else
-            ' An unchanged title is not written back.
+            ' An unchanged title is not written back, and a new one must not be another category's.
             If OriginalTitle <> txtCatTitle.Text Then
+                If cCats.CatIDByTitle(txtCatTitle.Text) <> -1 And cCats.CatIDByTitle(txtCatTitle.Text) <> CurrentID Then
+                    MsgBox("That category already exists in the database. " _
+                        & "Please change the title or cancel your entry.")
+                    Exit Sub
+                End If
                 cCats.CatByID(CurrentID).Title = txtCatTitle.Text
             End If
         End If
