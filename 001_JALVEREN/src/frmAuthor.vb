@@ -82,8 +82,9 @@ Public Class frmAuthor
         End If
         thisForm = New frmBook
         thisForm.EditBook(VID)
-        ' Show the book's title as it stands after editing.
-        thisItem.Text = thisForm.txtTitle.Text
+        ' Show the book's title as it stands after editing; setting the item again redraws it.
+        thisItem.Text = cBooks.BookByID(VID).Title
+        cmbBooks.Items(cmbBooks.SelectedIndex) = thisItem
 CantDoThat:
     End Sub
 
