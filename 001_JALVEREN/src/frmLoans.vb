@@ -89,9 +89,8 @@ Public Class frmLoans
 
         'remove items alraedy displayed on the loan frame
         For iCount = CShort(ListCurr.Items.Count - 1) To 0 Step -1
-            ' Exact match, with sub-items included, so a code equal to any column of a scanned row
-            ' hides the item. FindItemWithText raises on an empty list, so that is tested first.
-            If ListView1.Items.Count > 0 AndAlso ListView1.FindItemWithText(ListCurr.Items(iCount).Name, True, 0, False) IsNot Nothing Then
+            ' A scanned row is keyed by its copy ID, so only a copy already scanned hides the item.
+            If ListView1.Items.ContainsKey(ListCurr.Items(iCount).Name) Then
                 ListCurr.Items.RemoveAt(iCount)
             End If
 
@@ -216,10 +215,11 @@ Public Class frmLoans
 
     Private Function BorrOK() As Boolean
         ' An error is logged and execution resumes at the next statement. The result stays False
-        ' unless the found branch sets it.
+        ' unless the found branch sets it; B starts blank (ID -1), so a number too large for an
+        ' Integer or a failed lookup takes the not-found branch.
         On Error GoTo EH
         Dim S As String
-        Dim B As clsBorrower
+        Dim B As New clsBorrower
 
         S = Trim$(txtBorrowerID.Text)
         ' A pick-list style entry is reduced to its last word, so "Jane Smith 42" becomes "42".
@@ -305,7 +305,8 @@ EH:
 
     Private Sub AddBookToList(ByRef Book As clsBook, ByRef Copy As clsCopy)
         Dim LVItem As ListViewItem
-        LVItem = ListView1.Items.Add(Book.Title)
+        ' The key is the copy ID, which cmdItems looks up.
+        LVItem = ListView1.Items.Add(Trim$(CStr(Copy.ID)), Book.Title, "")
         LVItem.SubItems.Add(Trim$(CStr(Book.ID)))
         ' Column order must match the headers: Title, ID, CopyID, On Loan, Lent To.
         LVItem.SubItems.Add(Trim$(CStr(Copy.ID)))
@@ -376,8 +377,9 @@ EH:
                 SYRIRA.modShared.cBooks.BookByID(L.BookID).BookCopyIn(CInt(LVItem.SubItems.Item(2).Text))
             Else
                 ' With no open loan for this borrower, the copy's loans are still closed by copy
-                ' alone, but BookCopyIn is not called.
+                ' alone, and the copy is booked in even when no loan of it is open.
                 SYRIRA.modShared.cLoans.BookLoansInByCopy(CInt(LVItem.SubItems.Item(2).Text), DateAndTime.Now)
+                SYRIRA.modShared.cBooks.BookByID(CInt(LVItem.SubItems.Item(1).Text)).BookCopyIn(CInt(LVItem.SubItems.Item(2).Text))
             End If
         Next LVItem
 
