@@ -204,6 +204,7 @@ Public Class ProgramTests
         Dim waiter As New Threading.Thread(Sub() BookDB3.modSubs.WaitUntilNotBusy(fn)) With {.IsBackground = True}
         waiter.Start()
         Threading.Thread.Sleep(1500)
+        Assert.True(waiter.IsAlive, "returned while the file was locked")
         File.Delete(fn)
         holder.Dispose()
         Assert.True(waiter.Join(5000), "still waiting for a deleted file")
