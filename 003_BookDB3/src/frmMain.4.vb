@@ -633,7 +633,7 @@ oops:
 
         If ListBooks.FocusedItem Is Nothing Then Exit Sub
 
-        SeekArg = ListBooks.FocusedItem.Text
+        SeekArg = ListBooks.FocusedItem.SubItems(1).Text
         ' The title is URL-encoded before it goes into the query string, so a space becomes %20.
         SeekArg = Uri.EscapeDataString(SeekArg)
         cWWW.WebSiteVisit("http://catalog.loc.gov/cgi-bin/Pwebrecon.cgi?Search_Arg=" & SeekArg & "&Search_Code=TALL&PID=29394&SEQ=20050915230207&CNT=25&HIST=1")

@@ -19,12 +19,12 @@ Partial Friend Class frmMain
         If ListBooks.FocusedItem IsNot Nothing Then
             sSearchString = ""
             ' In the author list the second column goes before the item text. In the book list the
-            ' Author column (the second) is used. With any other list showing, the search runs with
-            ' an empty argument.
+            ' item text is used as is. With any other list showing, the search runs with an empty
+            ' argument.
             If iWhichList = ShowWhat.AuthorList Then
                 sSearchString = ListBooks.FocusedItem.SubItems(1).Text & " " & ListBooks.FocusedItem.Text
             ElseIf iWhichList = ShowWhat.BookList Then
-                sSearchString = ListBooks.FocusedItem.SubItems(1).Text
+                sSearchString = ListBooks.FocusedItem.Text
             End If
             ' URL-encoded, e.g. "Jane Smith" becomes "Jane%20Smith".
             sSearchString = Uri.EscapeDataString(sSearchString)
@@ -192,8 +192,8 @@ Partial Friend Class frmMain
         Dim sSearchString As String
         If ListBooks.FocusedItem IsNot Nothing Then
             sSearchString = ""
-            ' The title is the focused row's item text.
-            sSearchString = ListBooks.FocusedItem.Text
+            ' The title is read from the second column of the focused row.
+            sSearchString = ListBooks.FocusedItem.SubItems(1).Text
             sSearchString = Uri.EscapeDataString(sSearchString)
             cWWW.WebSiteVisit("http://catalogue.nla.gov.au/cgi-bin/Pwebrecon.cgi?Search_Arg=" &
                               sSearchString & "&Search_Code=TALL&PID=29394&CNT=25&HIST=1")
@@ -207,7 +207,7 @@ Partial Friend Class frmMain
             If iWhichList = ShowWhat.AuthorList Then
                 sSearchString = ListBooks.FocusedItem.SubItems(1).Text & " " & ListBooks.FocusedItem.Text
             ElseIf iWhichList = ShowWhat.BookList Then
-                sSearchString = ListBooks.FocusedItem.SubItems(1).Text
+                sSearchString = ListBooks.FocusedItem.Text
             End If
             sSearchString = Uri.EscapeDataString(sSearchString)
             cWWW.WebSiteVisit("http://catalogue.nla.gov.au/cgi-bin/Pwebrecon.cgi?Search_Arg=" & sSearchString &
