@@ -325,6 +325,12 @@ Public Class ExportImportTests
             Directory.SetCurrentDirectory(db)
             f.mnuExport.PerformClick()
             Assert.Equal({bo.ID & ",""Lee"",""Ann"""}, File.ReadAllLines(Path.Combine(db, "Borrowers.txt")))
+            ' The file locked by another program: one error, and no success message.
+            Seen.Clear()
+            Using File.Open(Path.Combine(db, "Borrowers.txt"), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                f.mnuExport.PerformClick()
+            End Using
+            Assert.DoesNotContain("List exported to", Seen.Single)
         Finally
             Directory.SetCurrentDirectory(cwd)
             Finish(f)

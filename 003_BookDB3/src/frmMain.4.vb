@@ -136,12 +136,14 @@ Partial Friend Class frmMain
         MsgBox(cLang.GetTranslation("List exported to") & " " & FileName, , Nothing)
         cFile.RunFile(CurDir)
         Exit Sub
-' Resume Next carries on at the statement after the one that failed, so the rest of the export
-' still runs after the error is logged and shown.
+' The first error is logged and shown once, and the export stops there: no success message and
+' no folder opening follow.
 oops:   'could be because file is open elsewhere and already locked - spreadsheet etc.
         FileClose()
+        If strmData IsNot Nothing Then strmData.Close()
         cLog.AddAction(Err.Description, System.Reflection.MethodInfo.GetCurrentMethod())
         MsgBox(Err.Description)
+        Exit Sub
         Resume Next
     End Sub
 
