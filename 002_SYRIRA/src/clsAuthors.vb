@@ -229,7 +229,7 @@ errh:
 
             'repoint all books from this author
             For Each cBk In cBooks
-                If cBk.AuthorCode = lngID Then cBk.RemoveAuthorID(lngID) : cBk.RemoveAuthorID(IntoID) : cBk.AuthorCode = IntoID
+                If cBk.AuthorCode = lngID Then cBk.RemoveAuthorID(lngID) : cBk.AuthorCode = IntoID
                 If cBk.SecondAuthorCode = lngID Then cBk.RemoveAuthorID(lngID) : cBk.SecondAuthorCode = IntoID
             Next cBk
 
