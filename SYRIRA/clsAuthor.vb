@@ -99,11 +99,11 @@ Public Class clsAuthor
     ''' compare as "-" and are equal.
     ''' </summary>
     Public Function CompareTo(ByVal obj As Object) As Integer Implements System.IComparable.CompareTo
-        Dim cComp1 As clsAuthor = CType(obj, clsAuthor)
+        Dim OtherAuthor As clsAuthor = CType(obj, clsAuthor)
 
-        If LastFirst > cComp1.LastFirst = True Then
+        If LastFirst > OtherAuthor.LastFirst = True Then
             CompareTo = 1
-        ElseIf LastFirst < cComp1.LastFirst = True Then
+        ElseIf LastFirst < OtherAuthor.LastFirst = True Then
             CompareTo = -1
         Else
             CompareTo = 0
@@ -142,12 +142,12 @@ Public Class clsAuthor
 
         vRet = ""
         Try
-            sRet.AppendLine("" & vbTab & "<Author>")
+            sRet.AppendLine(vbTab & "<Author>")
             sRet.Append(BaseDataAsXML)
-            sRet.AppendLine("" & vbTab & vbTab & "" & cXML.Enclose(mvarSurname, "<Surname>", "</Surname>"))
-            sRet.AppendLine("" & vbTab & vbTab & "" & cXML.Enclose(mvarFirstNames, "<FirstNames>", "</FirstNames>"))
+            sRet.AppendLine(vbTab & vbTab & cXML.Enclose(mvarSurname, "<Surname>", "</Surname>"))
+            sRet.AppendLine(vbTab & vbTab & cXML.Enclose(mvarFirstNames, "<FirstNames>", "</FirstNames>"))
 
-            sRet.AppendLine("" & vbTab & "</Author>")
+            sRet.AppendLine(vbTab & "</Author>")
             vRet = sRet.ToString
         Catch ex As System.Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)

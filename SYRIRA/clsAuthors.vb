@@ -88,7 +88,7 @@ Public Class clsAuthors
                 cAuth = New clsAuthor
                 cAuth.CreateFromXML(sData(lngCnt))
                 ' When IDs repeat, the first author read is kept and later ones are dropped.
-                If IDUsed((cAuth.ID)) = False Then
+                If IDUsed(cAuth.ID) = False Then
                     AddAuthor(cAuth)
                 End If
             End If
@@ -151,14 +151,14 @@ errh:
 
                 sRet.AppendLine(cXML.XMLHeaderUTF)
                 sRet.AppendLine("<BOOKDB3>")
-                sRet.AppendLine("" & vbTab & "<Authors>")
+                sRet.AppendLine(vbTab & "<Authors>")
 
                 ' Indexes run from 1 to Count.
                 For intCnt = 1 To Count
                     sRet.AppendLine(ByIndex(intCnt).DataAsXML)
                 Next
 
-                sRet.AppendLine("" & vbTab & "</Authors>")
+                sRet.AppendLine(vbTab & "</Authors>")
                 sRet.AppendLine("</BOOKDB3>")
 
                 cFile.WriteUnicodeForced(Filename, sRet.ToString)
@@ -234,7 +234,7 @@ errh:
             Next cBk
 
             'remove this author
-            RemoveAuthorByID((lngID))
+            RemoveAuthorByID(lngID)
         Next lngCnt
 
     End Function
@@ -244,7 +244,7 @@ errh:
         Dim nCnt As Integer
         Dim sortArray() As clsAuthor
         Dim cAuth As clsAuthor
-        Dim lngVnt As Integer
+        Dim ArrayIndex As Integer
 
         ' Zero or one author is already in order.
         If colObjects.Count <= 1 Then
@@ -267,8 +267,8 @@ errh:
         colObjects.Clear()
 
         'refill it in sort order
-        For lngVnt = 0 To sortArray.Length - 1
-            cAuth = CType(sortArray(lngVnt), clsAuthor)
+        For ArrayIndex = 0 To sortArray.Length - 1
+            cAuth = sortArray(ArrayIndex)
             ' Re-added keyed by the ID as text.
             colObjects.Add(cAuth, CStr(cAuth.ID))
         Next

@@ -200,7 +200,6 @@ Public MustInherit Class clsBase
     Public Function BaseDataAsXML() As String Implements clsBaseIface.BaseDataAsXML
         Dim sLine As String = ""
         Dim sb As New System.Text.StringBuilder
-        Dim sXML As String = ""
 
         Try
             ' The ID is always written, even when it is still -1.

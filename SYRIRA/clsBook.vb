@@ -513,7 +513,7 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
     Public Function DataAsXML() As String
         ' Each failing step is logged and then skipped, so a partial XML string can still be
         ' returned.
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         Dim Book As New StringBuilder("")
 
@@ -565,7 +565,7 @@ Public Class clsBook : Inherits clsBase : Implements IComparable, IEnumerable
 
         DataAsXML = Book.ToString
         Exit Function
-L0:
+ErrorHandler:
         cLog.AddAction(Err.Description, System.Reflection.MethodInfo.GetCurrentMethod())
         Resume Next
 
@@ -581,7 +581,6 @@ L0:
     Public Function BookToTemplate(ByVal strText As String) As String
         ' Author placeholders always come from the first author only.
         Dim a As clsAuthor = cAuthors(AuthorCode)
-        Dim tmp As String
 
         ' Placeholders match case-insensitively, so "@title@" is filled as well.
         strText = Replace(strText, "@ID@", ID, , , CompareMethod.Text)
@@ -590,13 +589,11 @@ L0:
 
         strText = Replace(strText, "@FirstLast@", a.FirstLast, , , CompareMethod.Text)
 
-        tmp = ISBN
-        strText = Replace(strText, "@ISBN@", tmp, , , CompareMethod.Text)
+        strText = Replace(strText, "@ISBN@", ISBN, , , CompareMethod.Text)
 
         strText = Replace(strText, "@AuthorID@", a.ID, , , CompareMethod.Text)
 
-        tmp = PubYear
-        strText = Replace(strText, "@PubYear@", tmp, , , CompareMethod.Text)
+        strText = Replace(strText, "@PubYear@", PubYear, , , CompareMethod.Text)
 
         strText = Replace(strText, "@CopyCount@", CopyCount(), , , CompareMethod.Text)
 

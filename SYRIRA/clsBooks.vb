@@ -226,7 +226,7 @@ Public Class clsBooks
     ''' Matches on trimmed title and PubCode; the earlier book in index order is kept.
     ''' </summary>
     Public Sub DeleteDupes()
-        'Deletes any books in the collection with the same title and category
+        'Deletes any books in the collection with the same title and publisher
 
         Dim c, i, p As Integer
         Dim Title As String
@@ -320,8 +320,7 @@ Public Class clsBooks
         For Each book In colObjects
             For Each c In book
                 If c.ID = ID Then
-                    tmp = c
-                    Return tmp
+                    Return c
                 End If
             Next
         Next

@@ -18,12 +18,12 @@ Public Class clsCat
     ''' conversion.
     ''' </summary>
     Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
-        Dim tmp As clsCat
+        Dim OtherCat As clsCat
 
-        tmp = obj
-        If Me.mvarTITLE > tmp.Title Then
+        OtherCat = obj
+        If Me.mvarTITLE > OtherCat.Title Then
             Return 1
-        ElseIf Me.mvarTITLE < tmp.Title Then
+        ElseIf Me.mvarTITLE < OtherCat.Title Then
             Return -1
         Else
             Return 0

@@ -76,8 +76,8 @@ Public Class clsCats
 
   Public Sub RemoveCatByIndex(ByVal Index As Integer)
     ' Fetched before removal because its title is needed to update the index.
-    Dim ThisTitle As clsCat = CatByIndex(Index)
-    RemoveTitle(ThisTitle)
+    Dim ThisCat As clsCat = CatByIndex(Index)
+    RemoveTitle(ThisCat)
     RemoveByIndex(Index)
     mvarDirty = True
   End Sub
@@ -159,12 +159,12 @@ LoadError:
         Dim XMLBuilder As New System.Text.StringBuilder(24000)
         XMLBuilder.AppendLine(cXML.XMLHeaderUTF)
         XMLBuilder.AppendLine("<BOOKDB3>")
-        XMLBuilder.AppendLine("" & vbTab & "<Cats>")
+        XMLBuilder.AppendLine(vbTab & "<Cats>")
         ' Indexes are 1-based.
         For i As Integer = 1 To colObjects.Count
           XMLBuilder.AppendLine(CatByIndex(i).DataAsXML)
         Next i
-        XMLBuilder.AppendLine("" & vbTab & "</Cats>")
+        XMLBuilder.AppendLine(vbTab & "</Cats>")
         XMLBuilder.AppendLine("</BOOKDB3>")
         cFile.WriteUnicodeForced(Filename, XMLBuilder.ToString)
         mvarDirty = False
@@ -231,22 +231,22 @@ LoadError:
     On Error GoTo ErrorHandler
     ' Nothing to sort for zero or one item.
     If colObjects.Count <= 1 Then Exit Sub
-    Dim PeopleArray(colObjects.Count - 1) As clsCat
+    Dim CatArray(colObjects.Count - 1) As clsCat
     Dim ArrayIndex As Integer
     Dim ThisCat As clsCat
     For Each ThisCat In colObjects
-      PeopleArray(ArrayIndex) = ThisCat
+      CatArray(ArrayIndex) = ThisCat
       ArrayIndex = ArrayIndex + 1
     Next
     ' The order comes from clsCat's own comparison.
-    Array.Sort(PeopleArray)
+    Array.Sort(CatArray)
     colObjects.Clear()
-    For ArrayIndex = 0 To PeopleArray.Length - 1
-      ThisCat = PeopleArray(ArrayIndex)
+    For ArrayIndex = 0 To CatArray.Length - 1
+      ThisCat = CatArray(ArrayIndex)
       ' Re-added under the same ID key, so ByID lookups still work after the reorder.
       colObjects.Add(ThisCat, ThisCat.ID)
     Next ArrayIndex
-    PeopleArray = New clsCat() {}
+    CatArray = New clsCat() {}
     Exit Sub
 ErrorHandler:
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())

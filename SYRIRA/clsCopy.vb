@@ -130,23 +130,23 @@ Public Class clsCopy
     On Error GoTo ErrorHandler
     Dim ThisString As String = ""
     Dim Block As String
-    ThisString = "" & vbTab & "<Copy>" & vbCrLf
+    ThisString = vbTab & "<Copy>" & vbCrLf
     ThisString &= BaseDataAsXML()
-    Block = "" & vbTab & vbTab & cXML.Enclose(mvarBarcode, "<Barcode>", "</Barcode>")
+    Block = vbTab & vbTab & cXML.Enclose(mvarBarcode, "<Barcode>", "</Barcode>")
     ThisString = cText.JoinStrings(ThisString, Block & vbCrLf)
-    Block = "" & vbTab & vbTab & cXML.EncloseDate(mvarDateAcquired, "<DateAcquired>", "</DateAcquired>")
+    Block = vbTab & vbTab & cXML.EncloseDate(mvarDateAcquired, "<DateAcquired>", "</DateAcquired>")
     ThisString = cText.JoinStrings(ThisString, (Block & vbCrLf))
-    Block = "" & vbTab & vbTab & cXML.EncloseBool(mvarOnLoan, "<OnLoan>", "</OnLoan>")
+    Block = vbTab & vbTab & cXML.EncloseBool(mvarOnLoan, "<OnLoan>", "</OnLoan>")
     ThisString = cText.JoinStrings(ThisString, (Block & vbCrLf))
-    Block = "" & vbTab & vbTab & cXML.EncloseDate(mvarDateLastLent, "<DateLastLent>", "</DateLastLent>")
+    Block = vbTab & vbTab & cXML.EncloseDate(mvarDateLastLent, "<DateLastLent>", "</DateLastLent>")
     ThisString = cText.JoinStrings(ThisString, Block & vbCrLf)
-    Block = "" & vbTab & vbTab & cXML.EncloseFloat(CDbl(mvarPrice), "<Price>", "</Price>")
+    Block = vbTab & vbTab & cXML.EncloseFloat(CDbl(mvarPrice), "<Price>", "</Price>")
     ThisString = cText.JoinStrings(ThisString, Block & vbCrLf)
-    Block = "" & vbTab & vbTab & cXML.EncloseInt(mvarLoanType, "<LoanType>", "</LoanType>")
+    Block = vbTab & vbTab & cXML.EncloseInt(mvarLoanType, "<LoanType>", "</LoanType>")
     ThisString = cText.JoinStrings(ThisString, Block & vbCrLf)
-    Block = "" & vbTab & vbTab & cXML.EncloseInt(CInt(mvarLocation), "<Location>", "</Location>")
+    Block = vbTab & vbTab & cXML.EncloseInt(CInt(mvarLocation), "<Location>", "</Location>")
     ThisString = cText.JoinStrings(ThisString, Block & vbCrLf)
-    DataAsXML = ThisString & "" & vbTab & "</Copy>"
+    DataAsXML = ThisString & vbTab & "</Copy>"
     Exit Function
 ErrorHandler:
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())

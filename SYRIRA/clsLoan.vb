@@ -69,13 +69,13 @@ Public Class clsLoan
     On Error GoTo ErrorHandler
     Dim ThisString As String = ""
     Dim Block As String
-    ThisString = "" & vbTab & "<Loan>" & vbCrLf
+    ThisString = vbTab & "<Loan>" & vbCrLf
     ThisString &= BaseDataAsXML()
-    Block = "" & vbTab & vbTab & cXML.EncloseDate(mvarDateLent, "<DateLent>", "</DateLent>")
+    Block = vbTab & vbTab & cXML.EncloseDate(mvarDateLent, "<DateLent>", "</DateLent>")
     ThisString = cText.JoinStrings(ThisString, Block & vbCrLf)
-    Block = "" & vbTab & vbTab & cXML.EncloseDate(mvarDateReturned, "<DateReturned>", "</DateReturned>")
+    Block = vbTab & vbTab & cXML.EncloseDate(mvarDateReturned, "<DateReturned>", "</DateReturned>")
     ThisString = cText.JoinStrings(ThisString, Block & vbCrLf)
-    DataAsXML = ThisString & "" & vbTab & "</Loan>"
+    DataAsXML = ThisString & vbTab & "</Loan>"
     Exit Function
 ErrorHandler:
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())

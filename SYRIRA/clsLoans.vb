@@ -25,7 +25,7 @@ Public Class clsLoans
     colOutstanding.Clear()
     For Each ThisLoan In colObjects
       If ThisLoan.OnLoan Then
-        AddToOutstanding((ThisLoan.ID))
+        AddToOutstanding(ThisLoan.ID)
       End If
     Next
   End Sub
@@ -69,7 +69,7 @@ Public Class clsLoans
     Dim TheLoan As clsLoan
     TheLoan = LoanByID(LoanID)
     ' Collection.Add raises if this borrower already has an unreturned loan of this copy indexed.
-    colOutstanding.Add((TheLoan.ID), CStr(TheLoan.BorrowerID) & ":" & CStr(TheLoan.CopyID))
+    colOutstanding.Add(TheLoan.ID, CStr(TheLoan.BorrowerID) & ":" & CStr(TheLoan.CopyID))
   End Sub
   Private Sub RemoveFromOutstanding(ByVal LoanID As Integer)
     Dim TheLoan As clsLoan = LoanByID(LoanID)
@@ -139,11 +139,11 @@ LoadError:
         Dim XMLBuilder As New System.Text.StringBuilder
         XMLBuilder.AppendLine(cXML.XMLHeaderUTF)
         XMLBuilder.AppendLine("<BOOKDB3>")
-        XMLBuilder.AppendLine("" & vbTab & "<Loans>")
+        XMLBuilder.AppendLine(vbTab & "<Loans>")
         For i As Integer = 1 To colObjects.Count
           XMLBuilder.AppendLine(LoanByIndex(i).DataAsXML)
         Next i
-        XMLBuilder.AppendLine("" & vbTab & "</Loans>")
+        XMLBuilder.AppendLine(vbTab & "</Loans>")
         XMLBuilder.AppendLine("</BOOKDB3>")
         cFile.WriteUnicodeForced(Filename, XMLBuilder.ToString)
         RecreateUnreturnedIndex()

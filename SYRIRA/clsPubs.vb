@@ -246,7 +246,7 @@ CatchError:
     ' Changes all books with an ID in colIDS to the IntoID, then deletes the Publisher
     ' by cycling through books.
 
-    Dim CatCount As Integer
+    Dim IDIndex As Integer
     Dim CurrentBook As clsBook
     Dim CurrentID As Long
 
@@ -254,8 +254,8 @@ CatchError:
     Combine = True
 
     ' And get going
-    For CatCount = 1 To colIDS.Count
-      CurrentID = colIDS(CatCount)
+    For IDIndex = 1 To colIDS.Count
+      CurrentID = colIDS(IDIndex)
       For Each CurrentBook In cBooks
         If CurrentBook.PubCode = CurrentID Then CurrentBook.PubCode = IntoID
       Next

@@ -16,7 +16,7 @@ Public Class clsImportV2Authors
     Dim ExtraData(383) As Byte
 
     Dim FileHandle As Short
-    Dim BookCount As Integer
+    Dim TotalCount As Integer
 
     Dim Count As Integer
 
@@ -28,10 +28,10 @@ Public Class clsImportV2Authors
     FileHandle = FreeFile()
     FileOpen(FileHandle, AuthorDatFile, OpenMode.Binary, OpenAccess.Read)
 
-    BookCount = LOF(FileHandle) / 470
+    TotalCount = LOF(FileHandle) / 470
 
 
-    For Count = 1 To BookCount
+    For Count = 1 To TotalCount
       ThisAuthor = New clsAuthor
 
       ' Seek positions are 1-based, so record 3 starts at byte (2 * 470) + 1 = 941. Seeking per
@@ -66,7 +66,7 @@ Public Class clsImportV2Authors
 CatchError:
 
     cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
-    If BookCount = 0 Then Exit Function
+    If TotalCount = 0 Then Exit Function
     Resume Next
   End Function
 End Class
