@@ -12,7 +12,7 @@ Partial Public Class frmBook
         ' not stop the rest of the grid.
         On Error GoTo ErrHandler
 
-        Dim lngTotalCopies, lngCopyCount As Integer
+        Dim lngAvailableCopies, lngCopyCount As Integer
         Dim blnAllOut As Boolean
         Dim zCpy As clsCopy
         Dim zBorrower As clsBorrower
@@ -26,7 +26,7 @@ Partial Public Class frmBook
             ' Copies are indexed from 1.
             For i = 1 To .CopyCount()
                 zCpy = .CopyByIndex(i)
-                ' lngCopyCount counts every copy, while lngTotalCopies counts only those on the
+                ' lngCopyCount counts every copy, while lngAvailableCopies counts only those on the
                 ' shelf.
                 lngCopyCount = lngCopyCount + 1
                 With zCpy
@@ -87,7 +87,7 @@ Partial Public Class frmBook
                         objNewItem.SubItems.Add("")
 
                         blnAllOut = False
-                        lngTotalCopies = lngTotalCopies + 1
+                        lngAvailableCopies = lngAvailableCopies + 1
                     End If
                 End With
             Next i
@@ -105,7 +105,7 @@ Partial Public Class frmBook
                 lblCopiesLabel.Text = lblCopiesLabel.Text & "  " & cLang.GetTranslation("(All booked out)")
             Else
                 ' For example, 3 copies with 1 on loan gives "Total Copies: 3  (2 available)".
-                lblCopiesLabel.Text = lblCopiesLabel.Text & "  (" & lngTotalCopies & " " & cLang.GetTranslation("available)")
+                lblCopiesLabel.Text = lblCopiesLabel.Text & "  (" & lngAvailableCopies & " " & cLang.GetTranslation("available)")
             End If
         End If
 
@@ -345,8 +345,6 @@ ErrHandler:
 
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
         On Error GoTo ErrHandler
-        Dim arrFieldColour(10) As Integer
-        Dim i As Integer
         Dim lngPubCode As Integer
         Dim intAuthLoop As Short
         Dim zBook As clsBook
@@ -719,13 +717,13 @@ ErrHandler:
     End Sub
 
     Private Sub cmdAmazonTitle_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAmazonTitle.Click
-        cAmazon.SeekOnAmazon(txtTitle.Text, True, "YOUR_ASSOCIATE_TAG")
+        cAmazon.SeekOnAmazon(txtTitle.Text, True, AssociatesID)
     End Sub
 
     Private Sub cmdAmazonAuthor_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAmazonAuthor.Click
         ' The button sits under the book's own authors and searches for the one focused there.
         If listAuthors.FocusedItem Is Nothing Then Exit Sub
-        cAmazon.SeekOnAmazon(listAuthors.FocusedItem.Text, True, "YOUR_ASSOCIATE_TAG")
+        cAmazon.SeekOnAmazon(listAuthors.FocusedItem.Text, True, AssociatesID)
     End Sub
 
     Private Sub cmdAddCat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddCat.Click
@@ -770,7 +768,7 @@ ErrHandler:
         Dim arrCatList() As String = e.Data.GetData("System.String[]"), i As Integer, lngCatID As Long
 
         For i = 0 To arrCatList.Length() - 1
-            lngCatID = cCats.CatIDByTitle(CStr(arrCatList(i)))
+            lngCatID = cCats.CatIDByTitle(arrCatList(i))
 
             If lngCatID <> -1 Then
                 cBooks.BookById(CurrentID).AddCategory(CInt(lngCatID))
@@ -799,7 +797,7 @@ ErrHandler:
         Dim arrCatList() As String = e.Data.GetData("System.String[]"), i As Integer, lngCatID As Long
 
         For i = 0 To arrCatList.Length() - 1
-            lngCatID = cCats.CatIDByTitle(CStr(arrCatList(i)))
+            lngCatID = cCats.CatIDByTitle(arrCatList(i))
             cBooks.BookById(CurrentID).RemoveCategory(CInt(lngCatID))
         Next i
 

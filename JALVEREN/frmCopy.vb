@@ -38,8 +38,8 @@ Public Class frmCopy
             txtPrice.Text = cMath.fFormat(CDbl(.Price))
             If .OnLoan Then
                 lblLoanedTo.Text = BorrowerTitle(.BorrowerID)
-                lblLoanDate.Text = CDate(.DateLastLent).Date
-                lblStatus.Text = "On loan since " & CDate(.DateLastLent).Date
+                lblLoanDate.Text = .DateLastLent.Date
+                lblStatus.Text = "On loan since " & .DateLastLent.Date
             Else
                 lblLoanedTo.Text = "N/A"
                 lblLoanDate.Text = "N/A"
@@ -91,7 +91,7 @@ Public Class frmCopy
 	
 	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
 		' Any error is logged, and execution resumes at the statement after the one that failed.
-		On Error GoTo error_Renamed
+		On Error GoTo ErrHandler
 		Dim iChild As clsCopy
 		
 		If ViewOnly Then
@@ -103,7 +103,7 @@ Public Class frmCopy
 			Exit Sub
 		End If
 
-        iChild = cBooks.BookByID(CStr(CurrentBookID)).CopyByID(CurrentID)
+        iChild = cBooks.BookByID(CurrentBookID).CopyByID(CurrentID)
         If Editing Then
 			' If this is an existing record, check the Barcode only if it has been edited.
             If txtBarcode.Text <> iChild.Barcode Then
@@ -136,13 +136,13 @@ Public Class frmCopy
 			' then needs no storing.
 			If cBooks.ChangeBarcode(CurrentBookID, .Barcode, txtBarcode.Text) Then .SetBarcodeByCCopiesOnly(txtBarcode.Text)
 		End With
-		cBooks.BookByID(CStr(CurrentBookID)).AddCopy(iChild)
+		cBooks.BookByID(CurrentBookID).AddCopy(iChild)
 		mvarEnteredID = iChild.ID
 		mvarCancelled = False
 		Me.Hide()
 		System.Windows.Forms.Application.DoEvents()
 		Exit Sub
-error_Renamed: 
+ErrHandler: 
 		cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
 		Resume Next
 	End Sub
@@ -172,16 +172,16 @@ error_Renamed:
 	End Sub
 	
 	Private Function BorrowerTitle(ByVal BorrowerID As Integer) As String
-		Dim NewC As clsBorrower
+		Dim thisBorrower As clsBorrower
 
         ' -5 marks a deleted borrower, so no lookup is made for it.
         If BorrowerID = -5 Then
             BorrowerTitle = "Deleted Borrower"
             Exit Function
         Else
-            NewC = cBorrowers.BorrowerByID(BorrowerID)
+            thisBorrower = cBorrowers.BorrowerByID(BorrowerID)
         End If
-		With NewC
+		With thisBorrower
             BorrowerTitle = Trim(.Surname) & ", " & Trim(.FirstName)
 		End With
 	End Function
@@ -249,7 +249,7 @@ error_Renamed:
             ' CurrentID is set by EditCopy or AddCopy before ShowDialog raises Load, so the stored
             ' location can be selected here.
             If Not CurrentID = Nothing Then
-                With cBooks.BookByID(CStr(CurrentBookID)).CopyByID(CStr(CurrentID))
+                With cBooks.BookByID(CurrentBookID).CopyByID(CurrentID)
                     ' A LocationID of zero or less keeps the first location selected.
                     If Not .LocationID <= 0 Then cmbLocation.SelectedItem = cLocations.ByID(.LocationID)
                 End With
@@ -291,7 +291,7 @@ error_Renamed:
             If Editing = False Then
                 ' Only unsaved new copies are removed; cancelling an edit leaves the existing copy
                 ' in place.
-                cBooks.BookByID(CStr(CurrentBookID)).RemoveCopy(CInt(CurrentID))
+                cBooks.BookByID(CurrentBookID).RemoveCopy(CInt(CurrentID))
             End If
         End If
 

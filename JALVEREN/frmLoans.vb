@@ -133,24 +133,23 @@ Public Class frmLoans
     End Sub
 
     Private Sub frmLoans_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
-        Dim KeyCode As Short = CShort(eventArgs.KeyCode)
-        Dim Shift As Short = CShort(eventArgs.KeyData \ &H10000)
+        Dim KeyCode As Keys = eventArgs.KeyCode
 
         ' Each key acts only on the frame that shows its button.
         Select Case KeyCode
-            Case 115 'F4
+            Case Keys.F4
                 If FrameMain.Visible Then
                     cmdOUT.PerformClick()
                 ElseIf FrameBorr.Visible Then
                     cmdPickBorr.PerformClick()
                 End If
-            Case 119 'F8
+            Case Keys.F8
                 If FrameMain.Visible Then cmdIN.PerformClick()
-            Case 120 'F9
+            Case Keys.F9
                 If FrameLoans.Visible Then cmdCancel.PerformClick()
-            Case 122 'F11
+            Case Keys.F11
                 If FrameLoans.Visible Then cmdClearList.PerformClick()
-            Case 123 'F12
+            Case Keys.F12
                 cmdExit.PerformClick()
         End Select
     End Sub
@@ -176,7 +175,7 @@ Public Class frmLoans
         ShowBorrowerFrame()
     End Sub
 
-    Private Sub lstCurrentBooks_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListCurr.DoubleClick
+    Private Sub ListCurr_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListCurr.DoubleClick
         Dim Code As String
 
         If ListCurr.FocusedItem IsNot Nothing Then
@@ -193,20 +192,18 @@ Public Class frmLoans
     End Sub
 
     Private Sub txtBorrowerID_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtBorrowerID.KeyUp
-        Dim KeyCode As Short = CShort(eventArgs.KeyCode)
-        Dim Shift As Short = CShort(eventArgs.KeyData \ &H10000)
+        Dim KeyCode As Keys = eventArgs.KeyCode
 
-        If KeyCode = 13 Then 'Enter
+        If KeyCode = Keys.Enter Then
             If BorrOK() Then ShowLoansFrame()
         End If
 
     End Sub
 
     Private Sub txtCopyID_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtCopyID.KeyUp
-        Dim KeyCode As Short = CShort(eventArgs.KeyCode)
-        Dim Shift As Short = CShort(eventArgs.KeyData \ &H10000)
+        Dim KeyCode As Keys = eventArgs.KeyCode
 
-        If KeyCode = 13 Then 'Enter
+        If KeyCode = Keys.Enter Then
             If txtCopyID.Text <> "" Then AddIfCopyOK()
         End If
 

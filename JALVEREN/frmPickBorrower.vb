@@ -39,7 +39,7 @@ Friend Class frmPickBorrower
         Dim l As ListViewItem
 
         ' Errors are logged, then execution resumes at the following statement.
-        On Error GoTo L0
+        On Error GoTo ErrHandler
 
         cmbBorrowers.Items.Clear()
         cmbBorrowers.DisplayMember = "Text"
@@ -69,7 +69,7 @@ Friend Class frmPickBorrower
 
 Exit Sub
 
-L0:
+ErrHandler:
 
         LibLorbetoWin.Globals.modGlobals.cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next

@@ -105,14 +105,14 @@ Partial Public Class frmPub
 
     Private Sub FillCombo()
         Dim bk As SYRIRA.clsBook
-        Dim AUI As SYRIRA.clsAuthor
+        Dim thisAuthor As SYRIRA.clsAuthor
 
         cmbBooks.Items.Clear()
 
         For Each bk In cBooks
             If bk.PubCode = Me.CurrentID Then
-                AUI = cAuthors.AuthorByID(bk.AuthorCode)
-                cmbBooks.Items.Add(bk.Title & " - " & AUI.LastFirst)
+                thisAuthor = cAuthors.AuthorByID(bk.AuthorCode)
+                cmbBooks.Items.Add(bk.Title & " - " & thisAuthor.LastFirst)
             End If
         Next
 
