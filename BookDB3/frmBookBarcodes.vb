@@ -26,11 +26,7 @@ Friend Class frmBookBarcodes
     End Sub
     Private Function LoadLastNum() As Integer
 
-        Dim l As Integer
-
-        l = cSettings.sGet("LastBarcode", 500)
-
-        LoadLastNum = l
+        LoadLastNum = cSettings.sGet("LastBarcode", 500)
 
     End Function
     Private Sub SaveLastNum(ByVal LastBarc As Integer)
@@ -43,7 +39,7 @@ Friend Class frmBookBarcodes
 
         Try
 
-            s2 = IO.Path.Combine(DBFolder, "BarcodeComment.ini")
+            s2 = IO.Path.Combine(DBFolder, BARCODE_COMMENT_FILE)
             s = ""
             cFile.ReadTextFile(s2, s)
 
@@ -67,7 +63,7 @@ Friend Class frmBookBarcodes
         Dim thePath As String
 
         Try
-            thePath = IO.Path.Combine(DBFolder, "BarcodeComment.ini")
+            thePath = IO.Path.Combine(DBFolder, BARCODE_COMMENT_FILE)
             cFile.WriteTextFile(thePath, Comment, False)
             Return True
         Catch ex As Exception
@@ -78,7 +74,7 @@ Friend Class frmBookBarcodes
     Private Sub cmdSetup0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cmdSetup_0.Click
         On Error GoTo ErrHandler
         Dim sFile As String
-        sFile = IO.Path.Combine(DBFolder, "NormalBarcodeSettings.ini")
+        sFile = IO.Path.Combine(DBFolder, NORMAL_BARCODES_INI)
 
         Dim newFrm As New frmLabelSetup
         newFrm.Prefix = "BBC_"
@@ -94,7 +90,7 @@ ErrHandler:
     Private Sub cmdSetup1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cmdSetup_1.Click
         On Error GoTo ErrHandler
         Dim sFile As String
-        sFile = IO.Path.Combine(DBFolder, "SpecialBarcodeSettings.ini")
+        sFile = IO.Path.Combine(DBFolder, SPECIAL_BARCODES_INI)
 
         Dim newFrm As New frmLabelSetup
         newFrm.Prefix = "SBC_"
@@ -194,6 +190,6 @@ ErrHandler:
 
     Private Sub cmdDefault_Click(sender As Object, e As EventArgs) Handles cmdDefault.Click
         ' Puts back the font name the window starts with.
-        Me.txtFontName.Text = "3 of 9 Barcode"
+        Me.txtFontName.Text = DefaultBarcodeFont
     End Sub
 End Class

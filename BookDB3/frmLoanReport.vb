@@ -75,7 +75,7 @@ Friend Class frmLoanReport
 
                             ' The copy's loan type serves as the loan period in days, and a type
                             ' of zero or less leaves the loan out.
-                            intLoanType = Val(CStr(.LoanType))
+                            intLoanType = .LoanType
 
                             If intLoanType > 0 Then
                                 intLoanPeriods = intLoanType

@@ -68,13 +68,13 @@ Partial Friend Class frmMain
 	Private Sub CreateFilteredBooks()
 
 		Dim LVI As ListViewItem
-		Dim Cat, Loc As String
+		Dim AuthorText, PublisherText As String
 		Dim Accept As Boolean
 		Dim ThisRec As clsBook
 		Dim CheckFilters As Boolean
 
-		Cat = ""
-		Loc = ""
+		AuthorText = ""
+		PublisherText = ""
 
 		' Empty strings and negative IDs mean "no filter". Only when all four are unset is
 		' BookPassesFilters skipped.
@@ -100,10 +100,10 @@ Partial Friend Class frmMain
 
 					' Indices 1 and 2 follow the order in which BookToListViewItem adds sub items.
 					' Reordering the columns there changes what is passed here.
-					Cat = LVI.SubItems(1).Text
-					Loc = LVI.SubItems(2).Text
+					AuthorText = LVI.SubItems(1).Text
+					PublisherText = LVI.SubItems(2).Text
 
-					Accept = BookPassesFilters(ThisRec, Cat, Loc)
+					Accept = BookPassesFilters(ThisRec, AuthorText, PublisherText)
 				End If
 
 				If Accept = True Then
@@ -122,7 +122,7 @@ Partial Friend Class frmMain
 
 		' Convert a book record into a listviewitem
 
-		Dim LVI, NewLVI As ListViewItem
+		Dim NewLVI As ListViewItem
 		Dim A As String = ""
 		Dim P As String = ""
 		Dim SecA As String = ""
@@ -155,8 +155,7 @@ Partial Friend Class frmMain
 		NewLVI.Tag = ThisRec.ID
 		NewLVI.Name = ThisRec.ID
 
-		LVI = NewLVI
-		Return (LVI)
+		Return NewLVI
 
 	End Function
 
@@ -175,7 +174,7 @@ Partial Friend Class frmMain
 			e.Item = LVI
 		Catch ex As Exception
 			LVI = New ListViewItem("Unknown")
-			Do Until CInt(LVI.SubItems.Count) >= ListPub.Columns.Count
+			Do Until LVI.SubItems.Count >= ListPub.Columns.Count
 				LVI.SubItems.Add("")
 			Loop
 			e.Item = LVI
@@ -228,31 +227,31 @@ Partial Friend Class frmMain
 
 			Splash.lblStatus.Text = "Loading authors"
 			Application.DoEvents()
-			If cAuthors.LoadFromXML(Path.Combine(DBFolder, "BDB3_Authors.xml")) = False Then R = False
+			If cAuthors.LoadFromXML(Path.Combine(DBFolder, XMLFILE_AUTHORS)) = False Then R = False
 
 			Splash.lblStatus.Text = "Loading books"
 			Application.DoEvents()
-			If cBooks.LoadFromXML(Path.Combine(DBFolder, "BDB3_Books.xml")) = False Then R = False
+			If cBooks.LoadFromXML(Path.Combine(DBFolder, XMLFILE_BOOKS)) = False Then R = False
 
 			Splash.lblStatus.Text = "Loading publishers"
 			Application.DoEvents()
-			If cPubs.LoadFromXML(Path.Combine(DBFolder, "BDB3_Publishers.xml")) = False Then R = False
+			If cPubs.LoadFromXML(Path.Combine(DBFolder, XMLFILE_PUB)) = False Then R = False
 
 			Splash.lblStatus.Text = "Loading categories"
 			Application.DoEvents()
-			If cCats.LoadFromXML(Path.Combine(DBFolder, "BDB3_Categories.xml")) = False Then R = False
+			If cCats.LoadFromXML(Path.Combine(DBFolder, XMLFILE_CAT)) = False Then R = False
 
 			Splash.lblStatus.Text = "Loading borrowers"
 			Application.DoEvents()
-			If cBorrowers.LoadFromXML(Path.Combine(DBFolder, "BDB3_Borrowers.xml")) = False Then R = False
+			If cBorrowers.LoadFromXML(Path.Combine(DBFolder, XMLFILE_BORROW)) = False Then R = False
 
 			Splash.lblStatus.Text = "Loading loans"
 			Application.DoEvents()
-			If cLoans.LoadFromXML(Path.Combine(DBFolder, "BDB3_Loans.xml")) = False Then R = False
+			If cLoans.LoadFromXML(Path.Combine(DBFolder, XMLFILE_LOANS)) = False Then R = False
 
 			Splash.lblStatus.Text = "Loading locations"
 			Application.DoEvents()
-			If cLocations.LoadFromXML(Path.Combine(DBFolder, "BDB3_Locations.xml")) = False Then R = False
+			If cLocations.LoadFromXML(Path.Combine(DBFolder, XMLFILE_LOCATIONS)) = False Then R = False
 
 			' SuppressChange stays True while the category and location lists are filled, so code
 			' that checks it can ignore changes made by the fill.
@@ -507,13 +506,13 @@ Partial Friend Class frmMain
 				' throws, the later files are not written, but those already written stay written.
 				cFile.WriteTextFile(CurrentDatabaseFile, "BookDB3 by Lorbeto Software", False)
 
-				cAuthors.WriteXML(Path.Combine(DBFolder, "BDB3_Authors.xml"))
-				cBooks.WriteXML(Path.Combine(DBFolder, "BDB3_Books.xml"))
-				cPubs.WriteXML(Path.Combine(DBFolder, "BDB3_Publishers.xml"))
-				cCats.WriteXML(Path.Combine(DBFolder, "BDB3_Categories.xml"))
-				cBorrowers.WriteXML(Path.Combine(DBFolder, "BDB3_Borrowers.xml"))
-				cLocations.WriteXML(Path.Combine(DBFolder, "BDB3_Locations.xml"))
-				cLoans.WriteXML(Path.Combine(DBFolder, "BDB3_Loans.xml"))
+				cAuthors.WriteXML(Path.Combine(DBFolder, XMLFILE_AUTHORS))
+				cBooks.WriteXML(Path.Combine(DBFolder, XMLFILE_BOOKS))
+				cPubs.WriteXML(Path.Combine(DBFolder, XMLFILE_PUB))
+				cCats.WriteXML(Path.Combine(DBFolder, XMLFILE_CAT))
+				cBorrowers.WriteXML(Path.Combine(DBFolder, XMLFILE_BORROW))
+				cLocations.WriteXML(Path.Combine(DBFolder, XMLFILE_LOCATIONS))
+				cLoans.WriteXML(Path.Combine(DBFolder, XMLFILE_LOANS))
 
 				Return (True)
 

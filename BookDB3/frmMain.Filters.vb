@@ -137,7 +137,7 @@ ErrRoutine:
         On Error GoTo ErrRoutine
         iWhichList = ShowWhat.LoansList
 
-        Dim Heading(10) As String, Widths(10) As Integer
+        Dim Heading(MaxCols) As String, Widths(MaxCols) As Integer
         Dim thisLoan As clsLoan
         Dim newItem As ListViewItem
 

@@ -29,7 +29,7 @@ Partial Class frmMain
 
 
     Private Sub FillAuthorGrid(Optional DisplayID As Integer = -1)
-        On Error GoTo L0
+        On Error GoTo ErrRoutine
         iWhichList = ShowWhat.AuthorList
         SetupAuthorGrid()
         CreateFilteredAuthors()
@@ -49,7 +49,7 @@ Partial Class frmMain
             ListAuthors.FocusedItem.EnsureVisible()
         End If
         Exit Sub
-L0:
+ErrRoutine:
         cLog.AddAction(Err.Description, System.Reflection.MethodInfo.GetCurrentMethod())
         ' Resume Next carries on with the statement after the one that failed, so one error is
         ' logged and the rest of the fill still runs.
@@ -57,7 +57,7 @@ L0:
     End Sub
 
     Private Sub FillCatGrid()
-        On Error GoTo L0
+        On Error GoTo ErrRoutine
         iWhichList = ShowWhat.CatList
 
         ListCat.BeginUpdate()
@@ -84,13 +84,13 @@ L0:
         ListCat.EndUpdate()
 
         Exit Sub
-L0:
+ErrRoutine:
         cLog.AddAction(Err.Description, System.Reflection.MethodInfo.GetCurrentMethod())
         Resume Next
     End Sub
 
     Private Sub FillBorrowerGrid()
-        On Error GoTo L0
+        On Error GoTo ErrRoutine
         iWhichList = ShowWhat.BorrowerList
 
         ListBorr.BeginUpdate()
@@ -114,7 +114,7 @@ L0:
         ListBorr.EndUpdate()
 
         Exit Sub
-L0:
+ErrRoutine:
         cLog.AddAction(Err.Description, System.Reflection.MethodInfo.GetCurrentMethod())
         Resume Next
     End Sub
@@ -139,60 +139,60 @@ L0:
 
             TabControl1.TabPages(iWhichList).Text = cLang.GetTranslation("Books") & " (" & colBooks.Count & ")"
 
-            Dim strings As String
+            Dim sTitle As String
 
 
             Dim bNoFilters As Boolean
 
             ' -1 in FilterLocID and FilterCatID means no filter. Both are set to -1 at load.
             If FilterString = "" And FilterLocID < 0 And FilterCatID < 0 And FilterReadingLevel = "" Then
-                strings = cLang.GetTranslation("Books") & ": "
+                sTitle = cLang.GetTranslation("Books") & ": "
                 bNoFilters = True
             Else
-                strings = cLang.GetTranslation("Books") & " ("
+                sTitle = cLang.GetTranslation("Books") & " ("
                 bNoFilters = False
                 'If it is being filtered then add it to the title
 
                 If FilterCatID <> -1 Then
-                    strings = strings & Trim(cCats.CatByID(FilterCatID).Title) & ", "
+                    sTitle = sTitle & Trim(cCats.CatByID(FilterCatID).Title) & ", "
                 End If
 
                 If FilterLocID <> -1 Then
-                    strings = strings & cLocations.ByID(FilterLocID).Title & ", "
+                    sTitle = sTitle & cLocations.ByID(FilterLocID).Title & ", "
                 End If
 
                 If FilterReadingLevel <> "" Then
-                    strings = strings & cLang.GetTranslation("Reading Level") & " " & FilterReadingLevel & " , "
+                    sTitle = sTitle & cLang.GetTranslation("Reading Level") & " " & FilterReadingLevel & " , "
                 End If
 
                 If Trim(FilterString) <> "" Then
-                    strings = strings & cLang.GetTranslation("Containing:") & " " & "'" & FilterString & "', "
+                    sTitle = sTitle & cLang.GetTranslation("Containing:") & " " & "'" & FilterString & "', "
                 End If
 
                 ' The reading-level part ends in " , ", which also ends in ", ", so this strips
                 ' the last separator whichever filter came last.
-                If strings.EndsWith(", ") Then
-                    strings = strings.Substring(0, Len(strings) - 2)
+                If sTitle.EndsWith(", ") Then
+                    sTitle = sTitle.Substring(0, Len(sTitle) - 2)
                 End If
 
-                strings = Trim(strings) & ") "
+                sTitle = Trim(sTitle) & ") "
             End If
 
             If colBooks.Count = 0 Then
                 If bNoFilters Then
-                    strings = strings & " " & cLang.GetTranslation("No items")
+                    sTitle = sTitle & " " & cLang.GetTranslation("No items")
                 Else
-                    strings = strings & " " & cLang.GetTranslation("No items match your filters")
+                    sTitle = sTitle & " " & cLang.GetTranslation("No items match your filters")
                 End If
             ElseIf colBooks.Count = 1 Then
-                strings = strings & " 1 " & cLang.GetTranslation("item")
+                sTitle = sTitle & " 1 " & cLang.GetTranslation("item")
             Else
                 ' For example, a "Fiction" category filter with 3 matches gives "Books (Fiction) 3
                 ' items". With no filters it gives "Books: 3 items".
-                strings = strings & colBooks.Count & " " & cLang.GetTranslation("items")
+                sTitle = sTitle & colBooks.Count & " " & cLang.GetTranslation("items")
             End If
 
-            CurrentTitle = strings
+            CurrentTitle = sTitle
             UpdateWindowTitle()
 
 
@@ -327,7 +327,7 @@ L0:
             ' Every user close is cancelled first. The window only goes away through ExitProgram,
             ' and only after OKToExit agrees. Other close reasons, such as a Windows shutdown, are
             ' not cancelled here.
-            eventArgs.Cancel = 1
+            eventArgs.Cancel = True
             If OKToExit() Then
                 ExitProgram()
             End If
@@ -401,7 +401,7 @@ L0:
     Private Sub SetupBookGrid()
         ' The arrays run from 0 to 10 and element 0 is unused. Headings and widths are 1-based to
         ' match SetupList.
-        Dim Heading(10) As String, Widths(10) As Integer
+        Dim Heading(MaxCols) As String, Widths(MaxCols) As Integer
         Heading(1) = cLang.GetTranslation("Title")
         Heading(2) = cLang.GetTranslation("Author")
         Heading(3) = cLang.GetTranslation("Publisher")
@@ -430,7 +430,7 @@ L0:
     End Sub
     Private Sub SetupPubGrid()
 
-        Dim Heading(10) As String, Widths(10) As Integer
+        Dim Heading(MaxCols) As String, Widths(MaxCols) As Integer
 
         Heading(1) = cLang.GetTranslation("Publisher")
         Widths(1) = 180
@@ -440,7 +440,7 @@ L0:
     End Sub
     Private Sub SetupCatGrid()
 
-        Dim Heading(10) As String, Widths(10) As Integer
+        Dim Heading(MaxCols) As String, Widths(MaxCols) As Integer
 
         Heading(1) = cLang.GetTranslation("Category")
         Widths(1) = 110
@@ -450,7 +450,7 @@ L0:
     End Sub
     Private Sub SetupBorrGrid()
 
-        Dim Heading(10) As String, Widths(10) As Integer
+        Dim Heading(MaxCols) As String, Widths(MaxCols) As Integer
 
         Heading(1) = cLang.GetTranslation("Surname, Firstname")
         Heading(2) = cLang.GetTranslation("Contact")
@@ -462,7 +462,7 @@ L0:
 
     End Sub
     Private Sub SetupAuthorGrid()
-        Dim Heading(10) As String, Widths(10) As Integer
+        Dim Heading(MaxCols) As String, Widths(MaxCols) As Integer
 
         Heading(1) = cLang.GetTranslation("Last, First")
 

@@ -344,12 +344,9 @@ oops:
 
     End Sub
 
-    Private Sub ListView1_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles ListBooks.KeyUp, ListAuthors.KeyUp, ListPub.KeyUp, ListCat.KeyUp, ListBorr.KeyUp
+    Private Sub Lists_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles ListBooks.KeyUp, ListAuthors.KeyUp, ListPub.KeyUp, ListCat.KeyUp, ListBorr.KeyUp
 
         Dim KeyCode As Short = eventArgs.KeyCode
-        ' The modifier keys sit in the high word of KeyData, so dividing by &H10000 moves them
-        ' down. Example: Shift (&H10000) gives 1 and Ctrl (&H20000) gives 2.
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
 
         ' In view-only mode the Delete key does nothing.
         If ViewOnly Then Exit Sub
@@ -467,7 +464,7 @@ oops:
 
             ' This repeats until a write succeeds or the user answers No; answering No exits
             ' without saving.
-            Do While (1)
+            Do While True
                 If MsgBox("Do you want to try again? (If you say no, your database won't be saved)", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     If WriteDatabase() Then Exit Do
                 Else
@@ -580,7 +577,7 @@ oops:
 
         ' The title is the focused row's item text.
         SeekArg = ListBooks.FocusedItem.Text
-        cAmazon.SeekOnAmazon(SeekArg, True, "YOUR_ASSOCIATE_TAG")
+        cAmazon.SeekOnAmazon(SeekArg, True, AssociatesID)
 
     End Sub
 
@@ -601,7 +598,7 @@ oops:
             End If
         End If
 
-        cAmazon.SeekOnAmazon(SeekArg, True, "YOUR_ASSOCIATE_TAG")
+        cAmazon.SeekOnAmazon(SeekArg, True, AssociatesID)
 
     End Sub
 

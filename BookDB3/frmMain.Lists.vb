@@ -64,7 +64,7 @@ Partial Friend Class frmMain
         ShowAbout()
     End Sub
 
-    Private Sub Timer1_Tick(eventSender As Object, eventArgs As EventArgs) Handles TimerUpdate.Tick
+    Private Sub TimerUpdate_Tick(eventSender As Object, eventArgs As EventArgs) Handles TimerUpdate.Tick
         TimerUpdate.Enabled = False
 
         If Not (ViewOnly) Then
@@ -299,7 +299,7 @@ Partial Friend Class frmMain
     End Sub
 
     Private Function BackupData(ByVal SourcePath As String) As Boolean
-        Dim bErrorCount As Boolean
+        Dim bFailed As Boolean
         Dim cBackup As clsBackup
         Dim FileSpec As String
         Dim ToFolder As String
@@ -328,12 +328,12 @@ Partial Friend Class frmMain
         ' The files are copied to the folder the user picks; a cancel counts as a failure.
         ToFolder = cFileSel.GetPath(cSpecialFolders.MyDocsFolder, True)
         If ToFolder = "" Then
-            bErrorCount = True
+            bFailed = True
         ElseIf Not cBackup.CopyFiles(SourcePath, Split(FileSpec, " "), ToFolder) Then
-            bErrorCount = True
+            bFailed = True
         End If
 
-        If Not (bErrorCount) Then
+        If Not (bFailed) Then
             BackupData = True
         Else
             BackupData = False
@@ -348,7 +348,7 @@ ErrHandler:
     End Function
 
     Private Sub CreateTemplatesIfMissing(ByVal HeaderFilename As String, ByVal FooterFilename As String, ByVal BookTemplateFilename As String)
-        Dim FileNum As StreamWriter
+        Dim oOut As StreamWriter
         Dim i As Short
 
         cFile.MkMissingDir((cFile.PathOnly(HeaderFilename)))
@@ -365,50 +365,50 @@ ErrHandler:
         End If
 
         If Not (cFile.FileExists(BookTemplateFilename)) Then
-            FileNum = cFile.CreateOutputUnicodeFile(BookTemplateFilename)
+            oOut = cFile.CreateOutputUnicodeFile(BookTemplateFilename)
 
-            If FileNum IsNot Nothing Then
-                FileNum.WriteLine("<Table border=1 cellpadding=5 width=650>")
+            If oOut IsNot Nothing Then
+                oOut.WriteLine("<Table border=1 cellpadding=5 width=650>")
 
-                FileNum.WriteLine("<TR><TD>")
-                FileNum.WriteLine(cLang.GetTranslation("Title:") & " <B>@@Title@@</B><BR>")
-                FileNum.WriteLine(cLang.GetTranslation("Alternate Title:") & " <B>@@OriginalTitle@@</B><BR>")
-                FileNum.WriteLine(cLang.GetTranslation("Published by:") & " <B>@@Publisher@@")
-                FileNum.WriteLine("</B> " & cLang.GetTranslation("in") & " <B>@@Date@@")
-                FileNum.WriteLine("</B><BR>")
-                FileNum.Write("ISBN: <B>")
-                FileNum.Write("@@ISBN@@")
-                FileNum.WriteLine("</B><BR>")
+                oOut.WriteLine("<TR><TD>")
+                oOut.WriteLine(cLang.GetTranslation("Title:") & " <B>@@Title@@</B><BR>")
+                oOut.WriteLine(cLang.GetTranslation("Alternate Title:") & " <B>@@OriginalTitle@@</B><BR>")
+                oOut.WriteLine(cLang.GetTranslation("Published by:") & " <B>@@Publisher@@")
+                oOut.WriteLine("</B> " & cLang.GetTranslation("in") & " <B>@@Date@@")
+                oOut.WriteLine("</B><BR>")
+                oOut.Write("ISBN: <B>")
+                oOut.Write("@@ISBN@@")
+                oOut.WriteLine("</B><BR>")
 
-                FileNum.Write("Cost: <B>")
-                FileNum.Write("@@Cost@@")
-                FileNum.WriteLine("</B><BR>")
-                FileNum.WriteLine("</TD><td>")
+                oOut.Write("Cost: <B>")
+                oOut.Write("@@Cost@@")
+                oOut.WriteLine("</B><BR>")
+                oOut.WriteLine("</TD><td>")
 
-                FileNum.WriteLine(cLang.GetTranslation("Author:") & " <B>@@Surname@@, @@FirstNames@@</B><BR>")
-                FileNum.WriteLine(" " & cLang.GetTranslation("And") & " <B>@@2ndSurname@@, @@2ndFirstNames@@</B><BR>")
-                FileNum.WriteLine(cLang.GetTranslation("Reading level:") & " <B>@@ReadingLevel@@</B><BR>")
-                FileNum.WriteLine(cLang.GetTranslation("Points:") & " <B>@@Points@@</B><BR>")
+                oOut.WriteLine(cLang.GetTranslation("Author:") & " <B>@@Surname@@, @@FirstNames@@</B><BR>")
+                oOut.WriteLine(" " & cLang.GetTranslation("And") & " <B>@@2ndSurname@@, @@2ndFirstNames@@</B><BR>")
+                oOut.WriteLine(cLang.GetTranslation("Reading level:") & " <B>@@ReadingLevel@@</B><BR>")
+                oOut.WriteLine(cLang.GetTranslation("Points:") & " <B>@@Points@@</B><BR>")
 
-                FileNum.WriteLine("</TD></TR>")
+                oOut.WriteLine("</TD></TR>")
 
-                FileNum.WriteLine("<TR><TD colspan=2>")
-                FileNum.Write(cLang.GetTranslation("Category:") & " <B>")
+                oOut.WriteLine("<TR><TD colspan=2>")
+                oOut.Write(cLang.GetTranslation("Category:") & " <B>")
                 For i = 0 To 10
-                    FileNum.Write("@@CAT" & i & "@@ ")
+                    oOut.Write("@@CAT" & i & "@@ ")
                     If i < 10 Then
-                        FileNum.Write(" - ")
+                        oOut.Write(" - ")
                     End If
                 Next i
-                FileNum.Write("</B><BR>")
-                FileNum.Write("<HR>")
-                FileNum.WriteLine("@@Desc@@ &nbsp;")
-                FileNum.WriteLine("</TD>")
+                oOut.Write("</B><BR>")
+                oOut.Write("<HR>")
+                oOut.WriteLine("@@Desc@@ &nbsp;")
+                oOut.WriteLine("</TD>")
 
-                FileNum.WriteLine("</TR>")
-                FileNum.WriteLine("</TABLE>")
-                FileNum.Write("<BR><BR>")
-                FileNum.Close()
+                oOut.WriteLine("</TR>")
+                oOut.WriteLine("</TABLE>")
+                oOut.Write("<BR><BR>")
+                oOut.Close()
             End If
         End If
     End Sub
@@ -541,9 +541,9 @@ ErrHandler:
     End Sub
 
     Private Function BookPassesFilters(ByVal ThisRec As clsBook, ByVal AuthorString As String,
-                               ByVal PublisherTItle As String) As Boolean
+                               ByVal PublisherTitle As String) As Boolean
         Dim PassedFilters As Boolean
-        Dim locIndex As Integer
+        Dim CopyIndex As Integer
 
         ' The books list has filters to apply.
         ' Filters may be applied to: The book name, original title,
@@ -557,7 +557,7 @@ ErrHandler:
             If InStr(1, ThisRec.Title, FilterString, CompareMethod.Text) <> 0 Or
                InStr(1, ThisRec.OriginalTitle, FilterString, CompareMethod.Text) <> 0 Or
                InStr(1, AuthorString, FilterString, CompareMethod.Text) <> 0 Or
-               InStr(1, PublisherTItle, FilterString, CompareMethod.Text) <> 0 Or
+               InStr(1, PublisherTitle, FilterString, CompareMethod.Text) <> 0 Or
                InStr(1, ThisRec.CallNum, FilterString, CompareMethod.Text) <> 0 Or
                InStr(1, ThisRec.ISBN, FilterString, CompareMethod.Text) <> 0 Or
                InStr(1, ThisRec.PubYear, FilterString, CompareMethod.Text) <> 0 Then
@@ -590,12 +590,12 @@ ErrHandler:
         If PassedFilters Then
             If FilterLocID >= 0 Then
                 PassedFilters = False
-                For locIndex = 1 To ThisRec.CopyCount
-                    If ThisRec.CopyByIndex(locIndex).LocationID = FilterLocID Then
+                For CopyIndex = 1 To ThisRec.CopyCount
+                    If ThisRec.CopyByIndex(CopyIndex).LocationID = FilterLocID Then
                         PassedFilters = True
                         Exit For
                     End If
-                Next locIndex
+                Next CopyIndex
                 If Not (PassedFilters) Then
                     PassedFilters = False
                 End If
@@ -647,12 +647,9 @@ ErrHandler:
 
     Private Function Combine(ByRef selIDS As Collection, ByRef selTitles As Collection) As Long
         Dim cCombine As frmCombine
-        Dim combinedID As Long
 
         cCombine = New frmCombine()
-        combinedID = cCombine.Combine(selIDS, selTitles)
-
-        Return combinedID
+        Return cCombine.Combine(selIDS, selTitles)
     End Function
 
     Private Sub ListAuthors_RetrieveVirtualItem(sender As Object, e As RetrieveVirtualItemEventArgs) Handles ListAuthors.RetrieveVirtualItem

@@ -50,7 +50,6 @@ Partial Friend Class frmMain
             MsgBox("Please create a database before trying to import data")
             Exit Sub
         End If
-        Dim iBooks = cBooks.Count
         Try
 
             ' Default folder order: the saved setting (or Program Files\BookDB2 when unset), then
@@ -70,7 +69,7 @@ Partial Friend Class frmMain
             End If
             ' books.dat is the only file checked up front. Any other missing or bad file makes its
             ' importer fail and throws below.
-            If Not cFile.FileExists(Path.Combine(sSelectedPath, "books.dat")) Then
+            If Not cFile.FileExists(Path.Combine(sSelectedPath, FILE_BOOKS)) Then
                 MsgBox("Please try again, choosing a path which contains a BookDB2 database. (books.dat, authors.dat, etc.)")
                 Exit Sub
             End If
@@ -78,38 +77,38 @@ Partial Friend Class frmMain
             cSettings.sSet(sSettingName, sSelectedPath)
             ' Order follows references: books carry publisher and author codes, and copies carry a
             ' BookID and LocationID. So lookups and books are imported before copies.
-            Dim cPubs = New clsImportV2Pubs
-            If Not cPubs.Import(Path.Combine(sSelectedPath, "publishers.dat")) Then
+            Dim cImportPubs = New clsImportV2Pubs
+            If Not cImportPubs.Import(Path.Combine(sSelectedPath, FILE_PUB)) Then
                 Throw New Exception("There was an error importing your Publishers")
             End If
-            Dim cAuthors = New clsImportV2Authors
-            If Not cAuthors.Import(Path.Combine(sSelectedPath, "authors.dat")) Then
+            Dim cImportAuthors = New clsImportV2Authors
+            If Not cImportAuthors.Import(Path.Combine(sSelectedPath, FILE_AUTHORS)) Then
                 Throw New Exception("There was an error importing your Authors")
             End If
-            Dim cBorrowers = New clsImportV2Borrowers
-            If Not cBorrowers.Import(Path.Combine(sSelectedPath, "borrowers.dat")) Then
+            Dim cImportBorrowers = New clsImportV2Borrowers
+            If Not cImportBorrowers.Import(Path.Combine(sSelectedPath, FILE_BORROW)) Then
                 Throw New Exception("There was an error importing your Borrowers")
             End If
-            Dim cCats = New clsImportV2Cat
-            If Not cCats.Import(Path.Combine(sSelectedPath, "categories.dat")) Then
+            Dim cImportCats = New clsImportV2Cat
+            If Not cImportCats.Import(Path.Combine(sSelectedPath, FILE_CAT)) Then
                 Throw New Exception("There was an error importing your Categories")
             End If
-            Dim cLocations = New clsImportV2Locations
-            If Not cLocations.Import(Path.Combine(sSelectedPath, "locations.dat")) Then
+            Dim cImportLocations = New clsImportV2Locations
+            If Not cImportLocations.Import(Path.Combine(sSelectedPath, FILE_LOCATIONS)) Then
                 Throw New Exception("There was an error importing your Locations")
             End If
             Dim cImportBooks = New clsImportV2Books
-            Dim cCopies = New clsImportV2Copies
+            Dim cImportCopies = New clsImportV2Copies
             ' Copies are imported only when the books imported.
-            If cImportBooks.Import(Path.Combine(sSelectedPath, "books.dat")) Then
-                If Not cCopies.Import(Path.Combine(sSelectedPath, "copies.dat")) Then
+            If cImportBooks.Import(Path.Combine(sSelectedPath, FILE_BOOKS)) Then
+                If Not cImportCopies.Import(Path.Combine(sSelectedPath, FILE_COPIES)) Then
                     Throw New Exception("There was an error importing your Copies")
                 End If
             Else
                 Throw New Exception("There was an error importing your Books ")
             End If
-            Dim cLoans = New clsImportV2Loans
-            If Not cLoans.Import(Path.Combine(sSelectedPath, "loans.dat")) Then
+            Dim cImportLoans = New clsImportV2Loans
+            If Not cImportLoans.Import(Path.Combine(sSelectedPath, FILE_LOANS)) Then
                 Throw New Exception("There was an error importing your Loans")
             End If
             ' Every failed step throws to the Catch, so the database is written only when all
@@ -487,7 +486,7 @@ ErrHandler:
                 sExportLine = Replace(sExportLine, "@@added@@", Trim(CStr(oBook.DateAdded)), 1, -1, CompareMethod.Text)
 
                 sExportLine = Replace(sExportLine, "@@format@@", Trim(FormatName(oBook.BookFormat)), 1, -1, CompareMethod.Text)
-                sExportLine = Replace(sExportLine, "@@language@@", System.Net.WebUtility.HtmlEncode(Trim(CStr(oBook.Language))), 1, -1, CompareMethod.Text)
+                sExportLine = Replace(sExportLine, "@@language@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.Language)), 1, -1, CompareMethod.Text)
                 sExportLine = Replace(sExportLine, "@@callnum@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.CallNum)), 1, -1, CompareMethod.Text)
                 sExportLine = Replace(sExportLine, "@@pages@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.Pages)), 1, -1, CompareMethod.Text)
                 sExportLine = Replace(sExportLine, "@@Desc@@", System.Net.WebUtility.HtmlEncode(Trim(oBook.Desc)), 1, -1, CompareMethod.Text)

@@ -15,7 +15,7 @@ Module modImportCSV
     Public Function ImportCSV(Filename As String) As Boolean
         ' Errors are logged and Resume Next carries on at the next statement. A bad date or
         ' number, or a row shorter than the header, loses only that one field.
-        On Error GoTo L0
+        On Error GoTo ErrHandler
 
         Dim TitleCol As Short = -1
         Dim CatCol As Short = -1
@@ -47,12 +47,11 @@ Module modImportCSV
         Dim AddSecondAuthor As Boolean
         Dim TagsIncludeCategory As Boolean
 
-        Dim CatName As String = ""
+        Dim FileText As String = ""
         TagsCollection.Clear()
         ImportCSV = False
-        ' CatName receives the entire file text here, not a category name.
-        cFile.LoadTextFile(Filename, CatName, False)
-        Dim A() As String = Split(CatName, vbCrLf)
+        cFile.LoadTextFile(Filename, FileText, False)
+        Dim A() As String = Split(FileText, vbCrLf)
 
         If UBound(A) > 0 Then
             BusyMouse()
@@ -312,8 +311,7 @@ Module modImportCSV
                         Else
                             ' Each non-empty tag cell becomes one whole category without
                             ' splitting. Collection items are 1-based.
-                            Dim k As Integer = TagsCollection.Count
-                            For I = 1 To k
+                            For I = 1 To TagsCollection.Count
                                 C = New clsCat
                                 C.Title = cText.RemoveQuotes(TA(CInt(TagsCollection.Item(I))))
                                 If C.Title <> "" Then
@@ -390,7 +388,7 @@ Module modImportCSV
         NormalMouse()
         MsgBox(cLang.GetTranslation("That file contains no data"))
         Exit Function
-L0:
+ErrHandler:
         cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())
         Resume Next
     End Function

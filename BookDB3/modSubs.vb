@@ -85,7 +85,7 @@ Module modSubs
     ''' read-only files, and an open failing other than on a lock, return at once.
     ''' </summary>
     Public Sub WaitUntilNotBusy(Filename As String)
-        On Error GoTo L0
+        On Error GoTo ErrHandler
 
         Dim F As Short
 
@@ -99,7 +99,7 @@ Module modSubs
 ' Resume re-runs the failed open after a one-second pause with no retry limit, so this blocks for
 ' as long as the file stays locked. Any failure other than a sharing or lock violation, such as
 ' the file deleted meanwhile or refused for access rights, returns at once.
-L0:
+ErrHandler:
         If Err.GetException().HResult <> &H80070020 And Err.GetException().HResult <> &H80070021 Then Exit Sub
         cDelay.Sleep(1000)
         Resume
